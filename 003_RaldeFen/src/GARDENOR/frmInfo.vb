@@ -1,0 +1,349 @@
+Imports System.IO
+Imports GARDENOR.cLanguage
+
+Namespace GARDENOR
+Public Class frmInfo
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    Private Modifying As Boolean = False
+    Private Changed As Boolean = False
+    ''' <summary>
+    ''' Snapshots taken in frmInfo_Shown; frmInfo_Saving compares against them to decide whether to
+    ''' rename or re-export.
+    ''' </summary>
+    Private NewFile As String = String.Empty
+    Private NewFileEx As String = String.Empty
+    Private OrgFile As String = String.Empty
+    Private _hasChanged As Boolean = False
+
+    ''' <summary>
+    ''' A non-empty TempFileName switches the dialog to new-file mode, where the target is the
+    ''' Location and Name fields.
+    ''' </summary>
+    Public TempFileName As String = String.Empty
+    Public OrgFileName As String = String.Empty
+
+    Private MovedFrom As String = String.Empty
+    Private Exporter As New ClassExport(String.Empty)
+    Private oLeng As New CLanguage
+
+    Public Property HasChanged() As Boolean
+        Get
+            Return Me._hasChanged
+        End Get
+        Set(ByVal value As Boolean)
+            Me._hasChanged = value
+        End Set
+    End Property
+
+
+    ''' <summary>
+    ''' Always ".xml" in the shown folder, whatever the source extension.
+    ''' </summary>
+    Public Property Filename() As String
+        Get
+            Return txtLocation.Text & "\" & txtFileName.Text & ".xml"
+        End Get
+        Set(ByVal value As String)
+
+        End Set
+    End Property
+
+    Private Sub txtFileComment_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFileComment.TextChanged
+        Modifying = True
+    End Sub
+
+    Private Sub frmInfo_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ' Filling the fields before Shown raised TextChanged, so the flag is reset here.
+        Modifying = False
+        NewFile = txtFileComment.Text
+        NewFileEx = txtFileName.Text
+        OrgFile = txtFileName.Text
+
+        If TempFileName = String.Empty Then
+            Select Case ClassExport.GetFileType(OrgFileName)
+                Case ClassExport.FileType.XmlFile, ClassExport.FileType.LogFile, ClassExport.FileType.MazatrolFile, ClassExport.FileType.ZipFile
+                    txtFileComment.Enabled = True
+                Case ClassExport.FileType.Conversational
+                    txtFileComment.Enabled = True
+                Case Else
+                    txtFileComment.Enabled = False
+            End Select
+
+            ' The whole file is read only to count machinings; splitting is offered only for more
+            ' than one.
+            Dim _mcf As New ClassExport.ClassMCFile(File.ReadAllText(OrgFileName))
+            If _mcf.MachiningCount > 1 Then
+                btnSplitSave.Enabled = True
+            Else
+                btnSplitSave.Enabled = False
+            End If
+
+        Else
+            txtFileComment.Enabled = True
+            txtFileName.SelectAll()
+            txtFileName.Focus()
+            Dim _mc As New ClassExport.ClassMCFile(IO.File.ReadAllText(TempFileName))
+
+            If _mc.MachiningCount > 1 Then
+                btnSplitSave.Enabled = True
+            Else
+                btnSplitSave.Enabled = False
+            End If
+
+
+        End If
+
+        Me.Text = (Me.Text & " - " & System.IO.Path.GetFileName(OrgFile))
+
+        If Me.txtFileName.Enabled = True Then
+            ToolTip1.Show(oLeng.GetText("TemplateSn", "Change name of template-file here"), txtFileName, 2500)
+        End If
+
+        If txtFileComment.Enabled = True Then
+            ToolTip2.Show(oLeng.GetText("TemplateFn", "Enter the filename without path or extension"), txtFileComment, 2500)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' With no TempFileName the file is renamed first, in its own folder, then moved. A clash on
+    ''' rename leaves HasChanged False and the dialog open, with nothing moved.
+    ''' </summary>
+    Private Sub frmInfo_Saving(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If TempFileName = String.Empty Then
+            Dim FNE As String = String.Empty
+
+            If Not NewFileEx = txtFileName.Text Then
+                Dim Ext As String = System.IO.Path.GetExtension(OrgFileName)
+                ' The original extension is kept, so "C:\Jobs\a.log" renamed to "b" becomes
+                ' "C:\Jobs\b.log", not the ".xml" path that Filename reports.
+                FNE = System.IO.Path.GetDirectoryName(OrgFileName) & "\" & txtFileName.Text & Ext
+                If File.Exists(FNE) Then
+                    MsgBox(oLeng.GetText("FileAlreadyExistShort", "File already exists"), MsgBoxStyle.Exclamation)
+                    HasChanged = False
+                    Exit Sub
+                Else
+                    File.Move(OrgFileName, FNE)
+                    HasChanged = True
+                End If
+            End If
+
+            ' The move takes the renamed path when a rename ran; otherwise the unchanged name with
+            ' the original extension.
+            If Not MovedFrom = String.Empty Then
+                If Not FNE = String.Empty Then
+                    File.Move(FNE, MovedFrom & "\" & System.IO.Path.GetFileName(FNE))
+                Else
+                    Dim Ext As String = System.IO.Path.GetExtension(OrgFileName)
+                    File.Move(OrgFileName, MovedFrom & "\" & txtFileName.Text & Ext)
+                End If
+            End If
+
+            If Not NewFile = txtFileComment.Text Then
+                Select Case ClassExport.GetFileType(OrgFileName)
+                    Case ClassExport.FileType.LogFile, ClassExport.FileType.MazatrolFile, ClassExport.FileType.ZipFile, ClassExport.FileType.Conversational
+                        ' An Information box offers only OK, so the back-up and in-place export
+                        ' run whenever this branch is reached.
+                        If MsgBox(oLeng.GetText("TemplateRenamed", "Template changed, back-up existing and save with new name?"), MsgBoxStyle.Information) = MsgBoxResult.Ok Then
+                            ' The back-up overwrites any earlier ".bak" of the same file.
+                            File.Copy(OrgFileName, OrgFileName & ".bak", True)
+                            If Not ClassExport.ExportFile(OrgFileName, OrgFileName) Then
+                                MsgBox(oLeng.GetText("TemplateCantbBus", "Template can not be exported to standard format, back-up {0} for now"))
+                            End If
+
+
+                        End If
+                End Select
+
+
+                ' This runs for every file type once the comment text differs from the snapshot,
+                ' whether or not the export above succeeded.
+                Call ClassExport.ExportFileToStandardOfficeFormat(OrgFileName, txtFileComment.Text)
+            End If
+
+        Else
+            ' In temp-file mode nothing is written here; only overwriting the target is confirmed
+            ' before returning OK.
+            If File.Exists(txtLocation.Text & "\" & txtFileName.Text & ".xml") Then
+                If MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), txtFileName.Text), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then
+                    Exit Sub
+                End If
+            End If
+        End If
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub txtFileComment_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtFileComment.Validating
+
+    End Sub
+
+    Private Sub frmInfo_Closed(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+
+    End Sub
+
+    Private Sub txtLocation_KeyUp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Changed = True
+    End Sub
+
+    Public Sub UpdateInfo()
+
+
+        Dim sFile As String = txtLocation.Text & "\" & txtFileName.Text & ".xml"
+        ' If the target xml does not exist yet, the temp file supplies the comment and machining
+        ' data.
+        If Not File.Exists(sFile) And Not TempFileName = String.Empty Then
+            sFile = TempFileName
+        End If
+
+        txtFileComment.Text = ClassExport.GetFileComment(sFile, ClassExport.Format.NotDetermined)
+        Dim tFile As String = System.IO.Path.GetTempFileName
+        ClassExport.ExportFile(sFile, tFile)
+        Dim _format As ClassExport.Format = ClassExport.GetCustomerFormat(tFile)
+        Dim Items(0) As String
+        Dim ValueTexts(0) As String
+        Dim Values(0) As String
+        Dim TableNos(0) As String
+        Dim IsDifficult(0) As String
+        Exporter.GetMCinfoFromXML(tFile, _format, Items, ValueTexts, Values, TableNos, IsDifficult)
+
+        Me.lvDetails.Items.Clear()
+
+        ' Items sets the row count, so the other arrays must be at least as long as Items.
+        For x As Integer = 0 To Items.Length - 1
+            With Me.lvDetails.Items.Add(Items(x))
+                .SubItems.Add(ValueTexts(x))
+                .SubItems.Add(Values(x))
+                .SubItems.Add(TableNos(x))
+            End With
+        Next
+
+    End Sub
+
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
+        Dim Frm As New frmBrowse
+        Frm.Path = txtLocation.Text
+        Frm.Filename = txtFileName.Text & ".xml"
+        If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            txtFileName.Text = IO.Path.GetFileNameWithoutExtension(Frm.Filename)
+            UpdateInfo()
+        End If
+    End Sub
+
+    Private Sub frmInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim language As String = MainFrm.Settings.ReadString("Language", "Language", String.Empty)
+
+        ' English and an empty setting keep the designer texts. Exporter gets the same language
+        ' file so its messages match the form.
+        If Not language = String.Empty And Not language.ToLower() = "english" Then
+            oLeng.LanguageFile = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & language & ".language"
+            oLeng.Translate(Me)
+
+            Exporter.SetLanguage(oLeng.GetLanguageFile())
+        End If
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Turn formats are previewed from the source file; other formats are previewed from a
+    ''' standard-format temp copy.
+    ''' </summary>
+    Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click, lvDetails.DoubleClick
+        Dim Frm As New frmView
+        Dim sFile As String
+        Dim tFile As String = IO.Path.GetTempFileName
+
+        If Not TempFileName = String.Empty Then
+            sFile = TempFileName
+        Else
+            sFile = OrgFileName
+        End If
+
+        If MainFrm.Demo Then
+            Frm.Chop = True
+        End If
+
+        ClassExport.ExportFile(sFile, tFile)
+        Dim iNewFileType As ClassExport.Format = ClassExport.GetCustomerFormat(tFile)
+
+        ClassExport.GetFileComment(tFile, ClassExport.Format.NotDetermined)
+
+        If iNewFileType = ClassExport.Format.TurnTwentyOne Or iNewFileType = ClassExport.Format.TurnTwo Or iNewFileType = ClassExport.Format.TurnTwentyFive Then
+            Frm.Filename = sFile
+        Else
+            Frm.Filename = tFile
+        End If
+
+        Frm.OrgFilename = txtLocation.Text & "\" & txtFileName.Text & ".xml"
+        Frm.MazakType = ClassExport.TypeIntoString(iNewFileType)
+        Frm.FileComment = ClassExport.GetFileComment(sFile, ClassExport.Format.NotDetermined)
+        Frm.PreviewLanguage = MainFrm.CurrentMachine.Setting("PreviewLanguage", String.Empty)
+        Frm.Inch = MainFrm.CurrentMachine.Setting("InchCheckForLog", False)
+        Frm.Show()
+        ' The temp file is queued for cleanup, not deleted, because the preview window stays open
+        ' after Show returns.
+        MainFrm.CleanupList.Add(tFile)
+    End Sub
+
+    Private Sub btnMove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMove.Click
+        If TempFileName = String.Empty Then
+            fbdMove.Description = String.Format(oLeng.GetText("MoveDesc2", "Select the folder where you want to move the file {0} to"), OrgFileName)
+            fbdMove.SelectedPath = System.IO.Path.GetDirectoryName(OrgFileName) & "\"
+
+            If fbdMove.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Dim SelPath1 As String = System.IO.Path.GetDirectoryName(fbdMove.SelectedPath & txtFileName.Text)
+                If Not System.IO.Path.GetDirectoryName(OrgFileName).ToLower = SelPath1.ToLower Then
+                    ' Choosing a folder moves nothing yet; the move happens in frmInfo_Saving.
+                    MovedFrom = fbdMove.SelectedPath
+                    txtLocation.Text = fbdMove.SelectedPath
+                End If
+            End If
+
+            HasChanged = True
+        Else
+            fbdMove.Description = oLeng.GetText("MoveDesc1", "Select the folder where you want to move the file")
+            fbdMove.SelectedPath = System.IO.Path.GetDirectoryName(txtLocation.Text) & "\"
+            If fbdMove.ShowDialog = Windows.Forms.DialogResult.OK Then
+                txtLocation.Text = fbdMove.SelectedPath
+            End If
+        End If
+    End Sub
+
+
+    ''' <summary>
+    ''' Splitting writes files only in temp-file mode.
+    ''' </summary>
+    Private Sub btnSplitSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSplitSave.Click
+        If Not TempFileName = String.Empty Then
+            Dim listOfFiles As List(Of String) = ClassExport.SplitMazatrolFile(File.ReadAllText(TempFileName), ClassExport.Format.NotDetermined, oLeng)
+
+            ' Nothing means the split failed; the dialog stays open.
+            If listOfFiles Is Nothing Then
+                MessageBox.Show(oLeng.GetText("CantSplitFile", "Unable to split file"), oLeng.GetText("CantSplit", "Can't split"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End If
+
+            For Each strItem As String In listOfFiles
+                Dim mcs As New ClassExport.ClassMCFile(strItem)
+                Call mcs.GetMCName(oLeng)
+                ' OrElse means the overwrite prompt appears only when the target file already
+                ' exists, and a No skips just that piece.
+                If Not File.Exists(txtLocation.Text & "\" & mcs.GetMCName(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), mcs.GetMCName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                    ' Each piece is named after its first machining name, so two pieces with the
+                    ' same name ask again for the same file.
+                    File.WriteAllText(txtLocation.Text & "\" & mcs.GetMCName(0) & ".xml", strItem)
+                    HasChanged = True
+                End If
+            Next
+        End If
+
+        ' Retry is returned whether or not any piece was written.
+        Me.DialogResult = Windows.Forms.DialogResult.Retry
+        Me.Close()
+    End Sub
+End Class
+End Namespace

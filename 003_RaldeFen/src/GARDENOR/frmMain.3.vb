@@ -1,0 +1,563 @@
+Imports System.ComponentModel
+Imports System.IO
+
+Namespace GARDENOR
+Partial Public Class frmMain
+    Inherits DevComponents.DotNetBar.Office2007RibbonForm
+
+    ''' <summary>
+    ''' Holds the mode of the last paste, taken from the clipboard drop effect.
+    ''' </summary>
+    Private ti As opcode
+    Private tj As cLanguage.CLanguage
+    Private tk As Boolean
+    Private tm As cSaveMenu
+    Private [to] As IContainer
+
+    '-----------------------License commands-----------------------
+    Private Declare Function CheckLicIsOk Lib "license.dll" (ByVal k As Integer) As Integer
+
+    ''' <summary>
+    ''' A ByVal String in a Declare is passed as an ANSI buffer the DLL can write into. The string
+    ''' must already be at least BufferLength characters long.
+    ''' </summary>
+    Private Declare Function GetLicenseNumber Lib "license.dll" (ByVal Number As String, ByVal BufferLength As Integer) As Integer
+    '-----------------------License commands-----------------------
+
+    '----------------------------------------------------- File Manager-------------------------------------------------
+#Region "File Manager"
+
+    Private Sub FileManager_Paste(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If My.Computer.Clipboard.ContainsFileDropList Then
+            Dim dao As IDataObject = My.Computer.Clipboard.GetDataObject
+
+            'Get original control position
+            Dim gPoint As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
+
+            'Convert it to client location
+            FileManagerView.PointToClient(gPoint)
+
+            Dim filePath As String = String.Empty
+
+            If dao.GetDataPresent(DataFormats.FileDrop) Then
+                Dim i As Integer
+                ' The trailing backslash lets each file name be appended directly, e.g. "D:\Prog"
+                ' becomes "D:\Prog\P1.prg".
+                Dim DropPath As String = FileManagerView.FullFolder() & "\"
+
+                ' Copy is the default until the clipboard drop effect is read.
+                ti = opcode.Copied
+
+                'retrieve the mode of drop
+                Dim bt(3) As Byte
+                ' Explorer stores the cut or copy choice as a 4-byte "Preferred DropEffect" value.
+                ' Only the low byte is checked: 2 is move, and 5 is copy plus link (1 or 4).
+                CType(My.Computer.Clipboard.GetData("Preferred DropEffect"), MemoryStream).Read(bt, 0, bt.Length)
+
+                'check if the drop mode is Move or Copy
+                Select Case bt(0)
+                    'Move=2
+                    Case 2
+                        ti = opcode.Moved
+                        'Copy=5
+                    Case 5
+                        ti = opcode.Copied
+                    Case Else
+                        ' Any other drop effect ends the paste and no file is touched.
+                        Exit Sub
+                End Select
+
+                Try
+                    If DropPath <> String.Empty Then
+
+                        Dim filesPasted() As String = CType(dao.GetData(DataFormats.FileDrop), String())
+                        For i = 0 To filesPasted.Length - 1
+                            filePath = filesPasted(i)
+                            ' Files whose target path equals their source are skipped, compared
+                            ' case-insensitively. Pasting into the folder they came from would
+                            ' otherwise copy a file onto itself.
+                            If Not filesPasted(i).ToLower = (DropPath & Path.GetFileName(filesPasted(i))).ToLower Then
+                                Select Case ti
+                                    Case opcode.Moved
+                                        ' AllDialogs shows the shell progress and overwrite
+                                        ' prompts. DoNothing means a user cancel returns quietly
+                                        ' instead of throwing.
+                                        My.Computer.FileSystem.MoveFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+
+                                    Case opcode.Copied
+                                        My.Computer.FileSystem.CopyFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+
+                                End Select
+                            End If
+                        Next
+                    End If
+
+                Catch ex As Exception
+                    ' The first failure ends the loop. Files already moved or copied stay where
+                    ' they went.
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                End Try
+
+                Select Case ti
+                    Case opcode.Copied
+                        FileManagerView.RefreshView(False)
+                        ' filePath holds the last path in the clipboard list, so only that file is
+                        ' selected. It stays empty if the list was empty.
+                        FileManagerView.SelFolderSelect(Path.GetFileName(filePath))
+                    Case opcode.Moved
+                        FileManagerView.RefreshView(False)
+                End Select
+
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Paste is offered only while the clipboard holds a file list. The paste handlers check the
+    ''' same condition.
+    ''' </summary>
+    Private Sub FileManager_Popup(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        If My.Computer.Clipboard.ContainsFileDropList Then
+            ButtonItemPasteEx.Enabled = True
+        Else
+            ButtonItemPasteEx.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' This does the same as FileManager_Paste but does not skip same-path files and has no catch.
+    ''' An error from the file system leaves this handler.
+    ''' </summary>
+    Private Sub FileManager_PasteVersion(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If My.Computer.Clipboard.ContainsFileDropList Then
+            Dim dao As IDataObject = My.Computer.Clipboard.GetDataObject
+
+            'Get original control position
+            Dim gPoint As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
+
+            'Convert it to client location
+            FileManagerView.PointToClient(gPoint)
+
+            If dao.GetDataPresent(DataFormats.FileDrop) Then
+                Dim i As Integer
+                Dim DropPath As String = FileManagerView.FullFolder() & "\"
+
+                ti = opcode.Copied
+
+                'retrieve the mode of drop
+                Dim bt(3) As Byte
+                CType(My.Computer.Clipboard.GetData("Preferred DropEffect"), MemoryStream).Read(bt, 0, bt.Length)
+
+                'check if the drop mode is Move or Copy
+                Select Case bt(0)
+                    'Move=2
+                    Case 2
+                        ti = opcode.Moved
+                        'Copy=5
+                    Case 5
+                        ti = opcode.Copied
+                    Case Else
+                        Exit Sub
+                End Select
+
+                If DropPath <> String.Empty Then
+
+                    Dim filesPasted() As String = CType(dao.GetData(DataFormats.FileDrop), String())
+                    For i = 0 To filesPasted.Length - 1
+                        Select Case ti
+                            Case opcode.Moved
+                                My.Computer.FileSystem.MoveFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+
+                            Case opcode.Copied
+                                My.Computer.FileSystem.CopyFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+
+                        End Select
+                    Next
+                End If
+
+                Select Case ti
+                    Case opcode.Copied
+                        FileManagerView.RefreshView(False)
+                    Case opcode.Moved
+                        FileManagerView.RefreshView(False)
+                End Select
+            End If
+        End If
+    End Sub
+
+    Private Sub FileManager_EnablePasteScript(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        FileManagerView.EnableScriptPaste()
+    End Sub
+
+    Private Sub FileManager_EditEx(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim SelectMazakNumber As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\CONNECT.EXE"
+        ' GetTempFileName creates an empty file. It is deleted at the end whatever the tool
+        ' returns.
+        Dim DataFileName As String = System.IO.Path.GetTempFileName()
+        Dim start_info As ProcessStartInfo
+        Dim proc As Process = Nothing
+        ' Describe the program to run: filename and arguments.
+        start_info = New ProcessStartInfo()
+        start_info.FileName = SelectMazakNumber
+        ' The "runas" verb asks for elevation and only takes effect with UseShellExecute set to
+        ' True. If the user declines, Process.Start throws and proc stays Nothing.
+        start_info.Verb = "runas"
+        ' The temp path is quoted so a profile folder with spaces still arrives as one argument.
+        start_info.Arguments = """" & DataFileName & """"
+
+        ' Use a normal window style.
+        start_info.WindowStyle = ProcessWindowStyle.Normal
+        start_info.UseShellExecute = True
+
+        Dim Frm As frmSelectMazak = New frmSelectMazak
+        ' The machine choice is made before the tool starts. Its value is later passed to the
+        ' converter as the third parameter.
+        Dim IRetValue As Integer = Frm.ShowDialog2()
+
+        Try
+            proc = Process.Start(start_info)
+        Catch ex As Exception
+            MessageBox.Show(tj.GetText("CreateError", "Unable to start the program!"), tj.GetText("Creating", "Creating"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If Not proc Is Nothing Then
+                ' WaitForExit blocks the UI thread until the connection tool closes, so the window
+                ' does not repaint meanwhile.
+                proc.WaitForExit()
+            End If
+        End Try
+
+        If Not proc Is Nothing Then
+            ' Only exit code 1 leads to saving. Any other code, or a failed start, skips straight
+            ' to cleanup.
+            If proc.ExitCode = 1 Then
+                Dim OutDataFileName As New SaveFileDialog
+                OutDataFileName.InitialDirectory = Main_Document.SelectPath
+
+                OutDataFileName.FileName = "Pugin_List"
+                OutDataFileName.Filter = "OutDataFile" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+                ' DataFileType comes from the CONFIG section and falls back to ".dat" when it is
+                ' not set.
+                OutDataFileName.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+                If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    Dim DF As cDatafile = New cDatafile("DB")
+                    Me.Cursor = Cursors.WaitCursor
+                    DF.SetP1(DataFileName)
+                    DF.SetP2(OutDataFileName.FileName)
+                    DF.SetP3(IRetValue)
+                    DF.SetP4(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
+                    ' DoWork runs on the UI thread, so the wait cursor stays until it returns.
+                    DF.DoWork()
+                    Me.Cursor = Cursors.Default
+                End If
+            End If
+        End If
+        If Not proc Is Nothing Then proc.Dispose()
+        ' Delete errors are ignored so a locked temp file does not stop the command.
+        Try
+            File.Delete(DataFileName)
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    Private Sub ButtonItemEditDirectXText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub ButtonItemReceiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim SelectMazakNumber As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\CONNECT.EXE"
+        Dim DataFileName As String = System.IO.Path.GetTempFileName()
+        Dim start_info As ProcessStartInfo
+        Dim proc As Process = Nothing
+        ' Describe the program to run: filename and arguments.
+        start_info = New ProcessStartInfo()
+        start_info.FileName = SelectMazakNumber
+        start_info.Verb = "runas"
+        start_info.Arguments = """" & DataFileName & """"
+
+        ' Use a normal window style.
+        start_info.WindowStyle = ProcessWindowStyle.Normal
+        start_info.UseShellExecute = True
+
+        Try
+            proc = Process.Start(start_info)
+        Catch ex As Exception
+            MessageBox.Show(tj.GetText("CreateError", "Unable to start the program!"), tj.GetText("Creating", "Creating"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If Not proc Is Nothing Then
+                proc.WaitForExit()
+            End If
+        End Try
+
+        If Not proc Is Nothing Then
+            ' Exit code 1 saves the data as Pugin_List. Any other exit code still offers the same
+            ' temp file as Log_List.
+            If proc.ExitCode = 1 Then
+                Dim OutDataFileName As New SaveFileDialog
+                OutDataFileName.FileName = "Pugin_List"
+                OutDataFileName.Filter = "InDataFile"
+                OutDataFileName.DefaultExt = ".pin"
+                If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    ' This copies the raw tool output unchanged, unlike FileManager_EditEx, which
+                    ' converts it.
+                    FileCopy(DataFileName, OutDataFileName.FileName)
+                End If
+            Else
+                Dim OutDataFileName2 As New SaveFileDialog
+                OutDataFileName2.FileName = "Log_List"
+                OutDataFileName2.Filter = "InDataFile"
+                OutDataFileName2.DefaultExt = ".pin"
+                If OutDataFileName2.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    FileCopy(DataFileName, OutDataFileName2.FileName)
+                End If
+            End If
+        End If
+        If Not proc Is Nothing Then proc.Dispose()
+        Try
+            File.Delete(DataFileName)
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    Private Sub ButtonItemEditSCRIPTConverter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim OutDataFileName As New OpenFileDialog
+
+        Dim Frm As frmSelectMazak = New frmSelectMazak
+        ' The machine choice is asked before the input file, and its value goes to the converter
+        ' as the third parameter.
+        Dim IRetValue As Integer = Frm.ShowDialog2()
+        OutDataFileName.FileName = String.Empty
+        OutDataFileName.Filter = "InDataFile"
+        OutDataFileName.DefaultExt = ".pin"
+
+        If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            Dim OutDataFileName2 As New SaveFileDialog
+            OutDataFileName2.InitialDirectory = Main_Document.SelectPath
+            ' The suggested output name keeps the input base name, e.g. "P1.pin" gives "P1".
+            OutDataFileName2.FileName = System.IO.Path.GetFileNameWithoutExtension(OutDataFileName.FileName)
+            OutDataFileName2.Filter = "OutDataFile" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+            OutDataFileName2.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+            If OutDataFileName2.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                Dim DF As cDatafile = New cDatafile("DB")
+                Me.Cursor = Cursors.WaitCursor
+                DF.SetP1(OutDataFileName.FileName)
+                DF.SetP2(OutDataFileName2.FileName)
+                DF.SetP3(IRetValue)
+                DF.SetP4(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
+                DF.DoWork()
+                Me.Cursor = Cursors.Default
+            End If
+        End If
+
+    End Sub
+
+    Private Sub Main_Ribbon_DragDrop(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub Main_Ribbon_PreviewKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    End Sub
+
+    Private Sub Main_Ribbon_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    End Sub
+
+    Private Sub Main_Ribbon_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    End Sub
+
+    Private Sub ButtonItemShowManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim helpmanual As String = "MazView"
+        Dim language As String
+        ' With no language loaded, the Hungarian manual is used.
+        If tj.Language Is Nothing Then
+            language = "hungarian"
+        Else
+            ' The language is the file name without extension, lower-cased, e.g.
+            ' "C:\App\English.lng" gives "english".
+            language = Path.GetFileNameWithoutExtension(tj.Language.ToLower)
+        End If
+        If language = "hungarian" Then
+            helpmanual = "MazView"
+        End If
+        If language = "german" Then
+            helpmanual = "MAZVIEWD"
+        End If
+        If language = "english" Then
+            helpmanual = "MAZVIEWE"
+        End If
+        ' Every language other than Hungarian and English ends up with MAZVIEWD, so German and
+        ' e.g. "french" get the same manual.
+        If language <> "hungarian" And language <> "english" Then
+            helpmanual = "MAZVIEWD"
+        End If
+        Call DWHelp.Help.ShowHelp(helpmanual, "xml", String.Empty, True)
+        Call DWHelp.Help.ShowHelp(helpmanual, "xml", String.Empty, True)
+    End Sub
+
+    Private Sub ComboBoxExFilterList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        ' Each key updates the pending text, and only Enter applies it.
+        FileManagerView.ActionToWillDoText(TextBoxX1.Text)
+        If e.KeyCode = Keys.Enter Then
+            FileManagerView.WillWorkChanged(TextBoxX1.Text)
+        End If
+    End Sub
+
+    Private Sub ButtonItemChangeLanguage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        frmConfig.ShowDialog(Me)
+
+        ' An empty Language setting leaves all texts as they are. The manual caption and the
+        ' layout recalculation below still run.
+        If Settings.ReadString("CONFIG", "Language", "") <> String.Empty Then
+            ' The language file sits next to the executable, e.g. "english" gives "<exe
+            ' folder>\english.lng".
+            tj.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Settings.ReadString("CONFIG", "Language", "") & ".lng"
+            tj.Unicode = True
+            ' The form, the menu bar and the dock are translated one by one. Items in each are not
+            ' reached through the others.
+            tj.Translate(Me, Me)
+            tj.Translate(NewMainMenuBar, Me)
+            tj.Translate(DotNetBarDock1, Me)
+            tm.LoadLanguage(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Settings.ReadString("CONFIG", "Language", "") & ".lng")
+
+            btnPEN_TITLE.Text = tj.GetText("SELECT_TOOLS", "PEN", "Pen")
+            Main_Ribbon.SystemText.MaximizeRibbonText = tj.GetText("SELECT_TOOLS", "MaximizeRibbon", "Maximize the Ribbon")
+            Main_Ribbon.SystemText.MinimizeRibbonText = tj.GetText("SELECT_TOOLS", "MinimizeRibbon", "Minimize the Ribbon")
+            Main_Ribbon.SystemText.QatAddItemText = tj.GetText("SELECT_TOOLS", "QatAddItem", "Add to Quick Access Toolbar")
+            Main_Ribbon.SystemText.QatCustomizeMenuLabel = tj.GetText("SELECT_TOOLS", "QatCustomizeMenu", "Customize Quick Access Toolbar")
+            Main_Ribbon.SystemText.QatCustomizeText = tj.GetText("SELECT_TOOLS", "QatCustomize", "Customize Quick Access Toolbar")
+            Main_Ribbon.SystemText.QatDialogAddButton = tj.GetText("SELECT_TOOLS", "QatDialogAdd", "Add >>")
+            Main_Ribbon.SystemText.QatDialogCancelButton = tj.GetText("SELECT_TOOLS", "QatDialogCancel", "Cancel")
+            Main_Ribbon.SystemText.QatDialogCaption = tj.GetText("SELECT_TOOLS", "QatDialogCaption", "Customize Quick Access Toolbar")
+            Main_Ribbon.SystemText.QatDialogCategoriesLabel = tj.GetText("SELECT_TOOLS", "QatDialogCategories", "Choose commands from:")
+            Main_Ribbon.SystemText.QatDialogOkButton = tj.GetText("SELECT_TOOLS", "QatDialogOk", "OK")
+            ' The placement checkbox text has an empty default when the language file has no
+            ' entry.
+            Main_Ribbon.SystemText.QatDialogPlacementCheckbox = tj.GetText("SELECT_TOOLS", "QatDialogPlacement", String.Empty)
+            Main_Ribbon.SystemText.QatDialogRemoveButton = tj.GetText("SELECT_TOOLS", "QatDialogRemove", "<< Remove")
+            Main_Ribbon.SystemText.QatPlaceAboveRibbonText = tj.GetText("SELECT_TOOLS", "QatPlaceAbove", "Place Quick Access Toolbar above the Ribbon")
+            Main_Ribbon.SystemText.QatPlaceBelowRibbonText = tj.GetText("SELECT_TOOLS", "QatPlaceBelow", "Place Quick Access Toolbar below the Ribbon")
+            Main_Ribbon.SystemText.QatRemoveItemText = tj.GetText("SELECT_TOOLS", "QatRemoveItem", "Remove from Quick Access Toolbar")
+        End If
+
+        ButtonItemShowManual.Text = tj.GetText("SHOWMANUAL", "Manual")
+
+        ' Texts change length after translation, so the tabs and bars are measured again.
+        superTabControl1.RecalcLayout()
+        ButtonsMachineMaker.RecalcLayout()
+
+        ButtonsMachineSetting.RecalcSize()
+
+        bar2.RecalcLayout()
+        superTabControl2.RecalcLayout()
+        ButtonsMachines.RecalcLayout()
+
+    End Sub
+
+    Private Sub ButtonItemConvertFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' While tk is True, no selected file is converted.
+        If tk Then
+            MsgBox(tj.GetText("ConvertLocked", "The conversion is not allowed now!"), MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        Dim bConvert As Boolean = False
+        Try
+            For Each fileName As String In FileManagerView.GetSelectedFiles()
+                ' Selected paths that no longer exist are skipped without a message.
+                If File.Exists(fileName) Then
+                    Select Case cSaveMenu.GetFileState(fileName)
+                        Case cSaveMenu.FileState.Normal
+                            bConvert = True
+                        Case cSaveMenu.FileState.Locked
+                    End Select
+                    Dim fileFormat As cSaveMenu.FileFormat = cSaveMenu.GetFileFormat(fileName)
+                    If bConvert Then
+                        Select Case fileFormat
+                            Case cSaveMenu.FileFormat.Text
+                                ' The output sits beside the source and differs only in extension,
+                                ' e.g. "D:\P1.dat" gives "D:\P1.txt". An existing file of that
+                                ' name is the converter's concern.
+                                Dim textFile As String = Path.ChangeExtension(fileName, ".txt")
+                                cConvert.ConvertText(fileName, textFile)
+                            Case cSaveMenu.FileFormat.Compressed
+                                Dim compressedFile As String = Path.ChangeExtension(fileName, ".cmp")
+                                cConvert.ConvertCompressed(fileName, compressedFile)
+                            Case cSaveMenu.FileFormat.Extended
+                                Dim extendedFile As String = Path.ChangeExtension(fileName, ".ext")
+                                cConvert.ConvertExtended(fileName, extendedFile)
+                        End Select
+                    End If
+                End If
+            Next
+            ' The view and filter list are rebuilt only after the whole loop. An exception shows a
+            ' message and skips the refresh.
+            FileManagerView.RefreshView(False)
+            ComboBoxExFilterList.Items.Clear()
+            Me.RefreshFileList()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+    Private Sub ButtonItemWillWork_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        FileManagerView.WillWorkChanged(TextBoxX1.Text)
+    End Sub
+
+    Private Sub btnEncodeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        For Each fileName As String In FileManagerView.GetSelectedFiles()
+            If File.Exists(fileName) Then
+                Dim baseName As String = Path.GetFileNameWithoutExtension(fileName)
+                Dim folder As String = Path.GetDirectoryName(fileName) & "\"
+                ' All paths are built from the selected file's folder and base name. For
+                ' "D:\P1.prg" they are "D:\_P1.dat", "D:\P1.hdr", "D:\P1.prg" and "D:\P1.tbl".
+                cConvert.EncodeFiles(folder & "_" & baseName & ".dat", folder & baseName & ".hdr", folder & baseName & ".prg", folder & baseName & ".tbl", cSaveMenu.FileFormat.Compressed)
+            End If
+        Next
+    End Sub
+
+    Private Sub btnDecodeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        For Each fileName As String In FileManagerView.GetSelectedFiles()
+            If File.Exists(fileName) Then
+                Dim fileFormat As cSaveMenu.FileFormat = cSaveMenu.GetFileFormat(fileName)
+                ' Packed and Compressed files are split into data, program and table parts before
+                ' decoding. Text files have only a data part, and other formats are skipped.
+                If fileFormat = cSaveMenu.FileFormat.Packed Or fileFormat = cSaveMenu.FileFormat.Compressed Then
+                    Dim tempData As String = Path.GetTempFileName()
+                    Dim tempTable As String = Path.GetTempFileName()
+                    Dim tempProgram As String = Path.GetTempFileName()
+                    ' The decoded output goes beside the source with a ".unp" extension, e.g.
+                    ' "D:\P1.dat" gives "D:\P1.unp".
+                    Dim outFile As String = Path.ChangeExtension(fileName, ".unp")
+                    Dim header As String = String.Empty
+                    Dim archiveName As String = String.Empty
+                    cDecode.ReadArchive(fileName, archiveName, header, tempData, tempProgram, tempTable)
+                    cDecode.Decode(tempData, header, tempProgram, tempTable, outFile)
+                ElseIf fileFormat = cSaveMenu.FileFormat.Text Then
+                    Dim tempData As String = Path.GetTempFileName()
+                    ' Text files decode to ".dec", so they do not collide with ".unp" output of
+                    ' the same base name.
+                    Dim outFile As String = Path.ChangeExtension(fileName, ".dec")
+                    Dim header As String = String.Empty
+                    Dim archiveName As String = String.Empty
+                    cDecode.ReadArchive(fileName, archiveName, header, tempData)
+                    cDecode.Decode(tempData, header, outFile)
+                End If
+            End If
+        Next
+    End Sub
+
+#End Region
+    '----------------------------------------------------- File Manager-------------------------------------------------
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            ' Components are released only on an explicit Dispose. The base class always runs
+            ' through Finally, even if that throws.
+            If disposing AndAlso [to] IsNot Nothing Then
+                [to].Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+End Class
+End Namespace

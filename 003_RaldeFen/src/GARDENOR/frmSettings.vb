@@ -1,0 +1,355 @@
+Imports DevComponents.DotNetBar
+Imports ExpTreeLib
+Imports System.ComponentModel
+Imports GARDENOR.cLanguage
+Imports System.IO
+
+Namespace GARDENOR
+Public Class frmSettings
+    Private xSelected As String
+    Private MySettings As cSettings
+    Private HasChanged As Boolean = False
+    Private OldIndex As Integer = -1
+    Private Lang As New GARDENOR.cLanguage.CLanguage
+
+    Sub New()
+        ' Dieser Aufruf ist erforderlich, wenn WinForms Designer verwendet wird.
+        InitializeComponent()
+
+        ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
+
+    End Sub
+
+    Public WriteOnly Property SelectedMachine() As Object
+        Set(ByVal Value As Object)
+            xSelected = Value
+        End Set
+    End Property
+    Private Function SelectValue(ByRef cmb As ComboBox, ByVal search As String) As Boolean
+        For Each itm As String In cmb.Items
+            If itm.ToUpper = search.ToUpper Then
+                cmb.SelectedItem = itm
+                Return True
+            End If
+        Next
+
+        Return False
+    End Function
+
+#Region "Button Funktionen"
+
+    Public Sub ValidateFolder(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSendPath.Validating, txtRecPath.Validating, txtRootPath.Validating
+        Dim xValue As String = DirectCast(sender, TextBox).Text
+        If Not Directory.Exists(xValue) Then
+            If MsgBox(Lang.GetText("DirectoryNotExist", "Das angegebene Verzeichnis existiert nicht. Soll das Verzeichnis erstellt werden?"), MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                Try
+                    Directory.CreateDirectory(xValue)
+                Catch ex As Exception
+                    MsgBox(Lang.GetText("DirectoryCreateFailed", "Das Verzeichnis konnte nicht erstellt werden!"), MsgBoxStyle.Critical)
+                End Try
+            End If
+        End If
+    End Sub
+    Private Sub GetPortNames(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim ports() As String = IO.Ports.SerialPort.GetPortNames 'get ports
+        cmbPort.Items.Clear() 'make sure list is empty
+        For Each xItm In ports 'loop through list
+            cmbPort.Items.Add(xItm) 'display in list box
+        Next
+        MySettings = New cSettings(String.Empty)
+        MySettings.SetType = cSettings.SettingsType.INI
+        Dim language As String = frmMain.Settings.ReadString("System\GARDENOR", "Language", String.Empty)
+        If language <> String.Empty And language.ToLower <> "Viewer_Settings_File" Then
+            Lang.LanguageFile = Path.GetDirectoryName(Application.ExecutablePath) & "\" & language & ".ini"
+            Lang.Translate(Me)
+        End If
+
+        Me.pnlCncNetRemote.TitleText = Lang.GetText("frmSettings", "pnlCncNetRemote", Me.pnlCncNetRemote.TitleText)
+        Me.pnlCommunication.TitleText = Lang.GetText("frmSettings", "pnlCommunication", Me.pnlCommunication.TitleText)
+        Me.pnlExtensions.TitleText = Lang.GetText("frmSettings", "pnlExtensions", Me.pnlExtensions.TitleText)
+        Me.pnlLanguage.TitleText = Lang.GetText("frmSettings", "pnlLanguage", Me.pnlLanguage.TitleText)
+        Me.pnlMisc.TitleText = Lang.GetText("frmSettings", "pnlMisc", Me.pnlMisc.TitleText)
+        Me.pnlPath.TitleText = Lang.GetText("frmSettings", "pnlPath", Me.pnlPath.TitleText)
+        Me.pnlPreview.TitleText = Lang.GetText("frmSettings", "pnlPreview", Me.pnlPreview.TitleText)
+        Me.pnlPrint.TitleText = Lang.GetText("frmSettings", "pnlPrint", Me.pnlPrint.TitleText)
+        tiCncNet.Text = Lang.GetText("frmSettings", "panCncNet", tiCncNet.Text)
+        tiCommunication.Text = Lang.GetText("frmSettings", "tpCommunication", tiCommunication.Text)
+        tiFileExtensions.Text = Lang.GetText("frmSettings", "tpFileExtensions", tiFileExtensions.Text)
+        tiMisc.Text = Lang.GetText("frmSettings", "tpMisc", tiMisc.Text)
+        tiPaths.Text = Lang.GetText("frmSettings", "tpPaths", tiPaths.Text)
+        tiViewer.Text = Lang.GetText("frmSettings", "tpViewer", tiViewer.Text)
+        tiPrint.Text = Lang.GetText("frmSettings", "tpPrint", tiPrint.Text)
+        lblPresets.Text = Lang.GetText("frmSettings", Global.ac.oe(-1020351852), lblPresets.Text)
+
+        If language <> String.Empty And language.ToLower <> "Viewer_Settings_File" Then
+            tiCncNet.Visible = False
+        End If
+
+        cmbLanguage.Items.Clear()
+        cmbLanguage.Items.Add("Viewer_Settings_File")
+        Try
+            Dim files() As String = Directory.GetFiles(Path.GetDirectoryName(Application.ExecutablePath), "*.ini")
+            For Each itm As String In files
+                cmbLanguage.Items.Add(Path.GetFileNameWithoutExtension(itm))
+            Next
+        Catch ex As Exception
+        End Try
+
+
+        cmbPreviewLanguage.Items.Clear()
+        Try
+            Dim files() As String = Directory.GetFiles(Path.GetDirectoryName(Application.ExecutablePath), "*.lng")
+            For Each itm As String In files
+                cmbPreviewLanguage.Items.Add(Mid(Path.GetExtension(itm), 2, 1).ToUpper & Mid(Path.GetExtension(itm), 3))
+            Next
+        Catch ex As Exception
+        End Try
+
+        SelectValue(cmbLanguage, language)
+
+        'wählt den Eintrag, der durch die Anwendung übergeben wurde, aus
+        ReloadMachines()
+        SelectValue(cmbMachines, xSelected)
+
+        If cmbMachines.Text = String.Empty Then
+            Me.tcTabControl.Enabled = False
+            HasChanged = False
+            btnSave.Enabled = False
+            Return
+        End If
+
+        Me.tcTabControl.Enabled = True
+        HasChanged = False
+        btnSave.Enabled = False
+    End Sub
+#End Region
+    
+    Private Sub ReloadMachines()
+        cmbMachines.Items.Clear()
+        For Each itm As String In Directory.GetFiles(frmMain.SettingsPath, "*.sne")
+            cmbMachines.Items.Add(Path.GetFileNameWithoutExtension(itm))
+        Next
+    End Sub
+
+    Private Sub LoadMsnFile(ByVal cmb As ComboBox, ByVal mID As String)
+        cmb.Items.Clear()
+        Dim xSim As New SimItem
+        cmb.Items.Add(xSim)
+
+
+        If Not Path.GetFileName(mID).ToLower = "defaults.ini" Then
+            mID &= "Defaults.ini"
+        End If
+
+
+        Dim tmp As New cIni(mID)
+        Dim i As Integer = 1
+        Do
+            Dim xSect As String = tmp.GetString("list", i.ToString, String.Empty)
+            If xSect <> String.Empty Then
+                Dim xValue As String = tmp.GetString(xSect, "caption", String.Empty)
+                xSim = New SimItem
+                xSim.item = xValue
+                xSim.section = xSect
+                cmb.Items.Add(xSim)
+            End If
+
+            i += 1
+        Loop Until i > 64
+    End Sub
+
+    Private Sub cmbMachines_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMachines.SelectedIndexChanged
+        If HasChanged Then
+            If OldIndex <> -1 Then
+                If MsgBox(Lang.GetText("SaveChanges", _
+                                       "Die Änderungen wurden noch nicht gespeichert. Sollen die Änderungen nun gespeichert werden?"), _
+                          MsgBoxStyle.YesNo, _
+                          Lang.GetText("SaveChanges_Headline", _
+                                       "Einstellungen ändern")) = MsgBoxResult.Yes Then
+                    SaveSettings(cmbMachines.Items(OldIndex))
+                End If
+            End If
+            OldIndex = cmbMachines.SelectedIndex
+        End If
+
+        If cmbMachines.Text <> String.Empty Then
+            txtCncNetIni.Text = frmMain.Settings.ReadString(Global.ac.oe(-1020363186), "UserInterface.RootPath", String.Empty)
+            If txtCncNetIni.Text <> String.Empty Then
+                LoadMsnFile(cmbCncNetMaskin, txtCncNetIni.Text)
+            End If
+
+            MySettings.Path = frmMain.SettingsPath & "\" & cmbMachines.Text & ".sne"
+            MySettings.LoadSetting("Options.ComPort", cmbPort, Global.ac.oe(-1020394801))
+            MySettings.LoadSetting("Options.Baud", cmbBaud, Global.ac.oe(-1020358081))
+            MySettings.LoadSetting("Options.Control", cmbControl, Global.ac.oe(-1020392754))
+            MySettings.LoadSetting("Options.SendPath", txtSendPath, "...")
+            MySettings.LoadSetting("Options.RecPath", txtRecPath, "...")
+            MySettings.LoadSetting("Options.FTPRoot", txtRootPath, "...")
+            MySettings.LoadSetting("Options.UseRevisions", chkUseRevisions, True)
+            MySettings.LoadSetting("Options.AddLeadingZeros", chkLeadingZeros, True)
+            MySettings.LoadSetting("Options.SortNumeric", chkSortNumeric, True)
+            MySettings.LoadSetting(Global.ac.oe(-1020360453), txtFileExtension, Global.ac.oe(-1020388643))
+            MySettings.LoadSetting("Special.List.FileExtensions", txtFileExtensions, Global.ac.oe(-1020351929))
+            MySettings.LoadSetting("Options.Preview.Language", cmbPreviewLanguage, frmMain.Settings.ReadString("System\GARDENOR", "Language", "Viewer_Settings_File"))
+            MySettings.LoadSetting("Options.PrintFont", chkInch, False)
+            MySettings.LoadSetting("Options.PrintIndex", rbAdjustWidth, True)
+            MySettings.LoadSetting(Global.ac.oe(-1020351609), rbUseFont)
+            MySettings.LoadSetting("Options.PrintIndexFlip", chkPrintIndex, True)
+            MySettings.LoadSetting("Options.PrintFontFamily", fdPrintFont)
+            MySettings.LoadSetting("Options.cncNetMachine", cmbCncNetMaskin, Global.ac.oe(-1020363186), String.Empty)
+        Else
+            Me.tcTabControl.Enabled = False
+            HasChanged = False
+            btnSave.Enabled = False
+            Return
+        End If
+
+        Me.tcTabControl.Enabled = True
+        HasChanged = False
+        btnSave.Enabled = False
+    End Sub
+
+    Private Sub btnNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNew.Click
+        Dim xSet As String = InputBox(Lang.GetText("frmSettings_messageMachine", "Neue Maschine"), Lang.GetText("frmSettings_messageMachine_Headline", "Maschinenbezeichnung"))
+
+        If HasChanged Then
+            If MsgBox(Lang.GetText("SaveChanges", _
+                                       "Die Änderungen wurden noch nicht gespeichert. Sollen die Änderungen nun gespeichert werden?"), _
+                          MsgBoxStyle.YesNo, _
+                          Lang.GetText("SaveChanges_Headline", _
+                                       "Einstellungen ändern")) = MsgBoxResult.Yes Then
+                SaveSettings(cmbMachines.Text)
+            End If
+        End If
+
+        If xSet <> String.Empty Then
+            'Datei anlegen
+            File.WriteAllText(frmMain.SettingsPath & "\" & xSet & ".sne", "[Options]")
+        End If
+
+        'neu laden
+        ReloadMachines()
+
+        'markieren
+        SelectValue(cmbMachines, xSet)
+        HasChanged = True
+        Me.tcTabControl.Enabled = True
+        btnSave.Enabled = True
+    End Sub
+
+    Private Sub SaveSettings(ByVal xFile As String)
+        MySettings.Path = frmMain.SettingsPath & "\" & xFile & ".sne"
+        MySettings.SaveSetting("Options.ComPort", cmbPort, "System\GARDENOR")
+        MySettings.SaveSetting("Options.Baud", cmbBaud, "System\GARDENOR")
+        MySettings.SaveSetting("Options.Control", cmbControl, "System\GARDENOR")
+        MySettings.SaveSetting("Options.SendPath", txtSendPath, "System\GARDENOR")
+        MySettings.SaveSetting("Options.RecPath", txtRecPath, "System\GARDENOR")
+        MySettings.SaveSetting("Options.FTPRoot", txtRootPath, "System\GARDENOR")
+        MySettings.SaveSetting("Options.UseRevisions", chkUseRevisions, "System\GARDENOR")
+        MySettings.SaveSetting("Options.AddLeadingZeros", chkLeadingZeros, "System\GARDENOR")
+        MySettings.SaveSetting("Options.SortNumeric", chkSortNumeric, "System\GARDENOR")
+        MySettings.SaveSetting(Global.ac.oe(-1020360453), txtFileExtension, "System\GARDENOR")
+        MySettings.SaveSetting("Special.List.FileExtensions", txtFileExtensions, "System\GARDENOR")
+        MySettings.SaveSetting("Options.Preview.Language", cmbPreviewLanguage, "System\GARDENOR")
+        MySettings.SaveSetting("Options.PrintFont", chkInch, "System\GARDENOR")
+        MySettings.SaveSetting("Options.PrintIndex", rbAdjustWidth, "System\GARDENOR")
+        MySettings.SaveSetting(Global.ac.oe(-1020351609), rbUseFont, "System\GARDENOR")
+        MySettings.SaveSetting("Options.PrintIndexFlip", chkPrintIndex, "System\GARDENOR")
+        MySettings.SaveSetting("Options.PrintFontFamily", fdPrintFont, "System\GARDENOR")
+    End Sub
+
+#Region "Button Funktionen"
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        SaveSettings(cmbMachines.Text)
+
+        frmMain.Settings.WriteString("System\GARDENOR", "Language", cmbLanguage.Text)
+        frmMain.Settings.WriteString(Global.ac.oe(-1020363186), "UserInterface.RootPath", txtCncNetIni.Text)
+        MySettings.SaveSetting("Options.cncNetMachine", cmbCncNetMaskin, Global.ac.oe(-1020363186))
+        HasChanged = False
+        btnSave.Enabled = False
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        If HasChanged Then
+            If MsgBox(Lang.GetText("SaveChanges", _
+                                           "Die Änderungen wurden noch nicht gespeichert. Sollen die Änderungen nun gespeichert werden?"), _
+           MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                SaveSettings(cmbMachines.Text)
+            End If
+        End If
+        Me.Close()
+    End Sub
+    Private Sub Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPort.SelectedIndexChanged, cmbBaud.SelectedIndexChanged, cmbControl.SelectedIndexChanged, txtSendPath.TextChanged, txtRecPath.TextChanged, txtRootPath.TextChanged, chkSortNumeric.Click, chkLeadingZeros.Click, chkUseRevisions.Click, cmbLanguage.SelectedIndexChanged, cmbPreviewLanguage.SelectedIndexChanged, rbUseFont.CheckedChanged, rbAdjustWidth.CheckedChanged, chkPrintIndex.CheckedChanged, chkInch.CheckedChanged, txtFileExtension.TextChanged, txtFileExtensions.TextChanged, txtCncNetIni.TextChanged, cmbCncNetMaskin.SelectedIndexChanged
+        'Status für changed aktivieren
+        btnSave.Enabled = True
+        HasChanged = True
+    End Sub
+
+    Private Sub btnRootBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRootBrowse.Click
+        Dim fdlg As New FolderBrowserDialog
+        fdlg.Description = Lang.GetText("frmSettings_btnRoot", "Bitte geben Sie das Stammverzeichnis an")
+        fdlg.SelectedPath = txtRootPath.Text
+        If fdlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            txtRootPath.Text = fdlg.SelectedPath
+        End If
+    End Sub
+
+    Private Sub btnSendBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendBrowse.Click
+        Dim fdlg As New FolderBrowserDialog
+        fdlg.Description = Lang.GetText("frmSettings_btnSend", "Bitte geben Sie das Sendeverzeichnis an")
+        fdlg.SelectedPath = txtSendPath.Text
+        If fdlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            txtSendPath.Text = fdlg.SelectedPath
+        End If
+    End Sub
+
+    Private Sub btnRecBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRecBrowse.Click
+        Dim fdlg As New FolderBrowserDialog
+        fdlg.Description = Lang.GetText("frmSettings_btnRec", "Bitte geben Sie das Empfangsverzeichnis an")
+        fdlg.SelectedPath = txtRecPath.Text
+        If fdlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            txtRecPath.Text = fdlg.SelectedPath
+        End If
+    End Sub
+
+    Private Sub btnFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click
+        If fdPrintFont.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Changed(Nothing, Nothing)
+        End If
+    End Sub
+
+#End Region
+
+    Public NotInheritable Class SimItem
+        Private xItem As String
+        Private xSection As String
+
+        Public Sub New()
+            xItem = String.Empty
+            xSection = String.Empty
+        End Sub
+
+        Public Property item() As String
+            Get
+                Return xItem
+            End Get
+            Set(ByVal value As String)
+                xItem = value
+            End Set
+        End Property
+
+        Public Property section() As String
+            Get
+                Return xSection
+            End Get
+            Set(ByVal value As String)
+                xSection = value
+            End Set
+        End Property
+
+        Public Overrides Function ToString() As String
+            Return xItem
+        End Function
+    End Class
+End Class
+End Namespace

@@ -1,0 +1,21 @@
+Namespace GARDENOR
+''' <summary>
+''' Settings must be assigned by the caller before closing with the box checked.
+''' </summary>
+Public Class frmUpdate
+
+    Public Settings As cSettings
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+
+        If chkDontShow.Checked = True Then
+
+            'Aktuelle Version unterdrücken
+            Settings.WriteBool(cUpdateSettings.IniSection.Updates, cUpdateSettings.IniKey.DontShowThisVersionAgain, False)
+        End If
+
+        Me.Close()
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,49 @@
+Option Strict On
+Option Explicit On
+
+Imports System
+Imports System.IO
+Imports System.Resources
+
+Namespace RaldeFen
+Public Class frmSelectMazak
+
+    Private Sub cmbMazak_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MachineComboBox.SelectedIndexChanged
+        ' OK stays disabled until an item is picked.
+        OkButton.Enabled = True
+    End Sub
+
+    Private Function mazakvalue() As Integer
+        ' Matches the literal item strings from the designer, so editing those strings makes this
+        ' return 0.
+        If MachineComboBox.Text = "Mazak (Classic)" Then
+            Return 1
+        ElseIf MachineComboBox.Text = "Mazak Mill Plus" Then
+            Return 4
+        Else
+            Return 0
+        End If
+    End Function
+
+    ''' <summary>
+    ''' The choice is read however the dialog closed; closing with nothing picked yields 0.
+    ''' </summary>
+    Public Function ShowDialog2() As Integer
+        Me.ShowDialog()
+        Return mazakvalue()
+    End Function
+
+    Public Shared Function SettingsPath() As String
+        SettingsPath = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath)
+    End Function
+
+    Private Sub Form_Language(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim ldg As New Settings.Ini(SettingsPath() & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
+        Dim lg As New Language.Language
+        ' The language file is read from the executable's folder, not the settings folder.
+        lg.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & ldg.ReadString("Language", "FileName", String.Empty) & ".ini")
+        lg.Unicode = True
+        lg.Translate(Me, Me)
+    End Sub
+End Class
+End Namespace
