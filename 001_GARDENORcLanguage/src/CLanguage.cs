@@ -10,6 +10,7 @@ using Settings;
 using ButtonItem = DevComponents.DotNetBar.ButtonItem;
 using ComboBox = System.Windows.Forms.ComboBox;
 using ContextMenu = System.Windows.Forms.ContextMenu;
+using Crc32 = Force.Crc32.Crc32Algorithm;
 using ContextMenuStrip = System.Windows.Forms.ContextMenuStrip;
 using Control = System.Windows.Forms.Control;
 using ExpandablePanel = DevComponents.DotNetBar.ExpandablePanel;

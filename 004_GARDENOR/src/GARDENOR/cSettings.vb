@@ -87,7 +87,7 @@ Public Class cSettings
         Select Case mType
             Case SettingsType.Ini
                 Dim iSetting = New cIni(mPath)
-                iSetting.WriteBoolean(sSection, sParameter, sValue)
+                iSetting.WriteBool(sSection, sParameter, sValue)
                 Exit Select
 
         End Select
@@ -108,6 +108,10 @@ Public Class cSettings
                     .UniCode = Unicode
                 }
                 sOut = iSetting.GetString(sSection, sParameter, sDefault)
+                ' A quoted value is read without its quotes, as Windows' profile functions read it.
+                If sOut IsNot Nothing AndAlso sOut.Length > 1 AndAlso sOut.StartsWith("""") AndAlso sOut.EndsWith("""") Then
+                    sOut = sOut.Substring(1, sOut.Length - 2)
+                End If
                 Exit Select
             Case Else
                 sOut = sDefault
@@ -122,7 +126,7 @@ Public Class cSettings
         Select Case mType
             Case SettingsType.Ini
                 Dim iSetting = New cIni(mPath)
-                IntOut = iSetting.GetInteger(sSection, sParameter, iDefault)
+                IntOut = iSetting.ReadInteger(sSection, sParameter, iDefault)
                 Exit Select
 
             Case Else
@@ -141,7 +145,7 @@ Public Class cSettings
                 ' Booleans are stored as integers. CInt(True) is -1 and CInt(False) is 0, and
                 ' CBool turns any nonzero value into True, so a stored "1" or "-1" both read back
                 ' as checked.
-                bOut = CBool(iSetting.GetInteger(sSection, sParameter, CInt(bDefault)))
+                bOut = CBool(iSetting.ReadInteger(sSection, sParameter, CInt(bDefault)))
                 Exit Select
 
             Case Else
@@ -412,6 +416,33 @@ Public Class cSettings
                 LoadSetting(sSetting, oControl, sSection, sDefault)
             End If
         End If
+    End Function
+
+    ''' <summary>
+    ''' LoadCaption that also knows DotNetBar's items and panels: an item's text, a panel's title
+    ''' and a tab panel's tab caption.
+    ''' </summary>
+    Public Function LoadCaptionEx(ByVal sSetting As String, ByVal oControl As Object, ByVal sSection As String, ByVal sDefault As String) As Boolean
+        If TypeOf oControl Is DevComponents.DotNetBar.BaseItem Then
+            oControl.Text = ReadString(sSection, sSetting, sDefault)
+        ElseIf TypeOf oControl Is DevComponents.DotNetBar.ExpandablePanel Then
+            oControl.TitleText = ReadString(sSection, sSetting, sDefault)
+        ElseIf TypeOf oControl Is DevComponents.DotNetBar.TabControlPanel OrElse TypeOf oControl Is DevComponents.DotNetBar.SuperTabControlPanel Then
+            oControl.TabItem.Text = ReadString(sSection, sSetting, sDefault)
+        Else
+            Return LoadCaption(sSetting, oControl, sSection, sDefault)
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Writes the caption that LoadCaptionEx reads back.
+    ''' </summary>
+    Public Function SaveCaption(ByVal sSetting As String, ByVal oControl As Object, ByVal sSection As String) As Boolean
+        If TypeOf oControl Is DevComponents.DotNetBar.ExpandablePanel Then
+            Return WriteString(sSection, sSetting, oControl.TitleText)
+        End If
+        Return WriteString(sSection, sSetting, oControl.Text)
     End Function
 
     Public Shared Function SelectInCombo(ByRef c As ComboBox, ByVal s As String) As Boolean

@@ -108,6 +108,43 @@ namespace Settings
             return null;
         }
 
+        public string[,] GetSection(string SectionName)
+        {
+            List<string[]> pairs = new List<string[]>();
+            bool sectionCorrect = false;
+            foreach (string line in IniLines)
+            {
+                if (line.StartsWith("["))
+                {
+                    string[] section = line.Split('[', ']');
+                    sectionCorrect = section.Length == 3 && section[1].ToLower() == SectionName.ToLower();
+                }
+                else if (sectionCorrect)
+                {
+                    string[] key = line.Split(new char[] { '=' }, 2);
+                    if (key.Length == 2) pairs.Add(key);
+                }
+            }
+            string[,] result = new string[pairs.Count, 2];
+            for (int i = 0; i < pairs.Count; i++)
+            {
+                result[i, 0] = pairs[i][0];
+                result[i, 1] = pairs[i][1];
+            }
+            return result;
+        }
+
+        public string[] GetSections()
+        {
+            List<string> sections = new List<string>();
+            foreach (string line in IniLines)
+            {
+                string[] section = line.Split('[', ']');
+                if (line.StartsWith("[") && section.Length == 3) sections.Add(section[1]);
+            }
+            return sections.ToArray();
+        }
+
         public void EraseSection(string section)
         {
             bool sectionFound = false;
