@@ -82,6 +82,7 @@ namespace DevComponents.DotNetBar
         public RibbonBar() { Controls.Add(_title); Strip.LayoutStyle = ToolStripLayoutStyle.Flow; TitleStyle = new ElementStyle(); Dock = DockStyle.Left; Width = 200; }
         public override string Text { get => base.Text; set { base.Text = value; _title.Text = value; } }
         public ElementStyle TitleStyle { get; set; }
+        public bool TitleVisible { get => _title.Visible; set => _title.Visible = value; }
         public ElementStyle TitleStyleMouseOver { get; set; } = new ElementStyle();
         public ElementStyle BackgroundMouseOverStyle { get; set; } = new ElementStyle();
         public eHorizontalItemsAlignment HorizontalItemAlignment { get; set; }
@@ -159,6 +160,7 @@ namespace DevComponents.DotNetBar
 
     public class PanelEx : Panel
     {
+        public Color DisabledBackColor { get; set; }
         public ElementStyle Style { get; set; } = new ElementStyle();
         public ElementStyle StyleMouseOver { get; set; } = new ElementStyle();
         public ElementStyle StyleMouseDown { get; set; } = new ElementStyle();

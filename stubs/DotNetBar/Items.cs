@@ -45,6 +45,7 @@ namespace DevComponents.DotNetBar
         public bool Visible { get => _visible; set { _visible = value; if (Mirror != null) Mirror.Visible = value; } }
         public bool Enabled { get => _enabled; set { _enabled = value; if (Mirror != null) Mirror.Enabled = value; } }
         public string Tooltip { get; set; }
+        public Cursor Cursor { get; set; }
         public object Tag { get; set; }
         public bool ShowSubItems { get; set; } = true;
         public eDotNetBarStyle Style { get; set; }
@@ -113,6 +114,10 @@ namespace DevComponents.DotNetBar
         public Image Image { get => _image; set { _image = value; if (Mirror != null && !(Mirror is ToolStripMenuItem)) Mirror.Image = value; } }
         public eImagePosition ImagePosition { get; set; }
         public eButtonStyle ButtonStyle { get; set; }
+        public int SubItemsExpandWidth { get; set; }
+        public int ImagePaddingHorizontal { get; set; }
+        public Size ImageFixedSize { get; set; }
+        public void RecalcSize() => Refresh();
         public bool Checked
         {
             get => _checked;
@@ -160,6 +165,7 @@ namespace DevComponents.DotNetBar
         public eVerticalItemsAlignment VerticalItemAlignment { get; set; }
         public int ItemSpacing { get; set; }
         public ElementStyle BackgroundStyle { get; set; }
+        public ElementStyle TitleStyle { get; set; } = new ElementStyle();
     }
 
     public class ImageItem : PopupItem { }
@@ -206,6 +212,8 @@ namespace DevComponents.DotNetBar
         public object SelectedItem { get => Inner.SelectedItem; set => Inner.SelectedItem = value; }
         public ComboBoxStyle DropDownStyle { get => Inner.DropDownStyle; set => Inner.DropDownStyle = value; }
         public int DropDownHeight { get => Inner.DropDownHeight; set => Inner.DropDownHeight = value; }
+        public int ComboWidth { get => Inner.Width; set => Inner.Width = value; }
+        public bool Stretch { get; set; }
         public bool FormattingEnabled { get; set; }
         public Font Font { get => Inner.Font; set => Inner.Font = value; }
         public event EventHandler SelectedIndexChanged;

@@ -5,7 +5,7 @@ Imports GARDENOR.cLanguage
 
 Namespace GARDENOR
 Public Class frmBrowse
-    Private lang As New CLanguage
+    Private lang As New cLanguage.CLanguage
 
     Private _path As String
     Private _filename As String

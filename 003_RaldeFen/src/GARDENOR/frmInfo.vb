@@ -25,7 +25,7 @@ Public Class frmInfo
 
     Private MovedFrom As String = String.Empty
     Private Exporter As New ClassExport(String.Empty)
-    Private oLeng As New CLanguage
+    Private oLeng As New cLanguage.CLanguage
 
     Public Property HasChanged() As Boolean
         Get

@@ -40,7 +40,7 @@ Public Class frmSelectMazak
         Dim oCSettings As New cSettings(SettingsPath() + ac.oe(-1020388232) + Path.GetFileNameWithoutExtension(Application.ExecutablePath) + ac.oe(-1020365980))
         ' The language file is read from the executable's folder, and its name comes from the
         ' shared settings file.
-        Dim oCLanguage As New CLanguage With {
+        Dim oCLanguage As New cLanguage.CLanguage With {
             .LanguageFile = Path.GetDirectoryName(Application.ExecutablePath) + ac.oe(-1020388232) + oCSettings.ReadString(ac.oe(-1020368039), ac.oe(-1020367705), String.Empty) + ac.oe(-1020367740),
             .Unicode = True
         }

@@ -61,10 +61,10 @@ Public Class frmTrial
         Me.Text = "Testversion V" & Version.FileVersion
 
         'Sprache laden, wenn vorhanden
-        Dim sLanguageFile As String = Settings.FromSettingsDotNet().Settings.ReadString(cLanguageSettings.IniSection.ApplicationOptions, cLanguageSettings.IniKey.LanguageFile, String.Empty)
+        Dim sLanguageFile As String = New Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini").ReadString("Options", "Language", String.Empty)
 
         If sLanguageFile <> String.Empty And sLanguageFile.ToLower <> "english" Then
-            Msg.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Languages\" & sLanguageFile & ".ini"
+            Msg.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & sLanguageFile & ".lng"
             Msg.Translate(Me)
         End If
 

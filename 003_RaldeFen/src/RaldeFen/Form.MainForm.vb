@@ -28,7 +28,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        mnt = New ExportForm(SettingsPath() & "\" & cboCurrentMachine.Text & ".ini", _appSettings)
+        mnt = New ExportForm(SettingsPath() & "\" & SelectionComboBox.Text & ".ini", _appSettings)
         mnt.LoadSettings(_appSettings)
         If Program.ShowSplash Then MsgBox("У меня нет настроек для подключения к серверу, до следующего обновления просмотр образов не работает, как скачаю новую версию, сделаю", MsgBoxStyle.Information)
 
@@ -51,11 +51,11 @@ Partial Public Class frmMain
                     OriginalCRC = CStr(CLng(OriginalCRC))
                 End If
                 If _machineSettings.Setting("Options/UseNowDate", True) AndAlso mnt.NeedsNewName() Then
-                    OriginalCRC = LocalizedText.GetNewNameForFile(cboCurrentMachine.Text, New Date(1974, 1, 1))
+                    OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, New Date(1974, 1, 1))
                 End If
                 ' An empty name, or a new name requested with UseNowDate on, is generated from the
                 ' machine name and the fixed date.
-                If OriginalCRC = String.Empty Then OriginalCRC = LocalizedText.GetNewNameForFile(cboCurrentMachine.Text, New Date(1974, 1, 1))
+                If OriginalCRC = String.Empty Then OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, New Date(1974, 1, 1))
 
                 'Info
                 ic = New frmInfo
@@ -75,7 +75,7 @@ Partial Public Class frmMain
                 End If
                 ' ExtensionBox shows the received size in bytes.
                 ic.ExtensionBox.Text = FileLen(FileCrc).ToString
-                ic.FileDateBox.Text = File.GetLastWriteTime(FileCrc).ToString
+                ic.SizeBox.Text = File.GetLastWriteTime(FileCrc).ToString
                 ic.Text &= _language.GetText(22, 0)
                 mnt.SaveSettings(_machineSettings)
 
@@ -138,7 +138,7 @@ Partial Public Class frmMain
         ' With Terminate set, the file goes through ReceiveToFile instead of the dialogs in
         ' ApplyUpdate.
         If _machineSettings.ReadBool("Options", "Terminate", False) Then
-            ReceiveToFile(cboCurrentMachine.Text, False)
+            ReceiveToFile(SelectionComboBox.Text, False)
         Else
             Me.ApplyUpdate(False)
         End If
@@ -151,11 +151,11 @@ Partial Public Class frmMain
     Private Sub HandleShortcutKeys(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F4
-                If cboCurrentMachine.Focused = False Then
-                    cboCurrentMachine.Focus()
+                If SelectionComboBox.Focused = False Then
+                    SelectionComboBox.Focus()
                     ' F4 opens or closes the machine list only when the list does not already have
                     ' focus.
-                    cboCurrentMachine.DroppedDown = Not cboCurrentMachine.DroppedDown
+                    SelectionComboBox.DroppedDown = Not SelectionComboBox.DroppedDown
                 End If
 
             Case Keys.F5
@@ -172,7 +172,7 @@ Partial Public Class frmMain
 
         If e.KeyCode = Keys.F12 Then
             ButtonItemSixth.Visible = Not ButtonItemSixth.Visible
-            SearchContainer.Visible = Not SearchContainer.Visible
+            ContainerSixth.Visible = Not ContainerSixth.Visible
 
             'Это для обновления интерфейза 
             ViewRibbonBar.RecalcLayout()
@@ -184,7 +184,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim stg As New frmSettings
-        stg.SelectedMachine = cboCurrentMachine.Text
+        stg.SelectedMachine = SelectionComboBox.Text
         stg.ShowDialog()
 
         'Refresh the options
@@ -270,8 +270,8 @@ Partial Public Class frmMain
 
         ' The splash is shown only with a valid licence.
         If Program.ShowSplash = False Then
-            spl.UserNameLabel.Text = q
-            spl.GetVersionLabel.Text = t
+            spl.ProductLabel.Text = q
+            spl.VersionLabel.Text = t
             spl.Show()
         End If
 
@@ -290,13 +290,13 @@ Partial Public Class frmMain
         ' An empty language keeps the built-in texts. Otherwise the .lng file with that name
         ' beside the executable translates the form, menus and ribbon captions.
         If LangFile <> String.Empty And LangFile.ToLower <> "@russian" Then
-            _language.LanguageFile(Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("Options", "Language", String.Empty) & ".lng")
+            _language.LanguageFile = Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("Options", "Language", String.Empty) & ".lng"
             _language.Unicode = True
 
             'Lang
             _language.Translate(Me, Me)
             _language.Translate(TreeContextMenu, Me)
-            _language.Translate(AppMenuBar, Me)
+            _language.Translate(ContextMenuMain, Me)
             _language.Translate(ContextMenuSecond, Me)
 
             _fileConverter.Load(Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("Options", "Language", String.Empty) & ".lng")
@@ -327,7 +327,7 @@ Partial Public Class frmMain
         LoadSettingsFiles()
 
         'ブラウザ設定
-        _appSettings.LoadSetting("MainForm", cboCurrentMachine)
+        _appSettings.LoadSetting("MainForm", SelectionComboBox)
         _appSettings.LoadSetting("MainForm.SaveBrowser", MenuItemSixth)
         _appSettings.LoadSetting("MainForm.ViewBrowser", MenuItemFifth)
 
@@ -353,7 +353,7 @@ Partial Public Class frmMain
         SecondaryButton.Enabled = True
 
         ' Without a restored machine, the first one in the list is chosen.
-        If cboCurrentMachine.Text = String.Empty AndAlso cboCurrentMachine.Items.Count > 0 Then cboCurrentMachine.SelectedIndex = 0
+        If SelectionComboBox.Text = String.Empty AndAlso SelectionComboBox.Items.Count > 0 Then SelectionComboBox.SelectedIndex = 0
 
         ' The saved layout is applied only when both saved sizes are at least 100. A DivWidth of
         ' 80 skips position, size and maximised state together. Missing keys default to the
@@ -487,9 +487,9 @@ Partial Public Class frmMain
 
         ' Each machine has its own settings file named after the combo text. Switching machines
         ' also stores the selection in the program settings.
-        _machineSettings.Path = SettingsPath() & "\" & cboCurrentMachine.Text & ".ini"
+        _machineSettings.Path = SettingsPath() & "\" & SelectionComboBox.Text & ".ini"
         _machineSettings.Load()
-        _appSettings.SaveSetting("MainForm", cboCurrentMachine)
+        _appSettings.SaveSetting("MainForm", SelectionComboBox)
 
         Try
             Dim r As New CShItem(_machineSettings.ReadString("Options", "RootPath", "0:\"))
@@ -575,7 +575,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        My.Forms.AboutBox.ShowDialog()
+        My.Forms.frmAbout.ShowDialog()
     End Sub
 
 #End Region

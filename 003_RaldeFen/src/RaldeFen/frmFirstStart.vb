@@ -83,7 +83,7 @@ Public Class frmFirstStart
         SetItem(extensionComboBox, sEditor)
         currentMachineCheckBox.Checked = bChecked
 
-        oLanguage.LanguageFile(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\" & sLanguage & ".lng")
+        oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\" & sLanguage & ".lng"
         oLanguage.Unicode = True
         oLanguage.Translate(Me, Me)
     End Sub
@@ -97,7 +97,7 @@ Public Class frmFirstStart
             bSetEvent = True
             sLanguage = oIniSettings.ReadString("Main", "Language", "German")
             oLanguage = New Language.Language
-            oLanguage.LanguageFile(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\" & languageComboBox.Text & ".lng")
+            oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\" & languageComboBox.Text & ".lng"
             oLanguage.Unicode = True
             oLanguage.Translate(Me, Me)
             bSetEvent = False
@@ -109,7 +109,7 @@ Public Class frmFirstStart
         ' selected language over language.lng.
         bSetEvent = True
         oLanguage = New Language.Language
-        oLanguage.LanguageFile(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\language.lng")
+        oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\language.lng"
         oLanguage.Unicode = True
         oLanguage.Translate(Me, Me)
         bSetEvent = False

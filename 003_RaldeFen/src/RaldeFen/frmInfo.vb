@@ -290,7 +290,7 @@ Public Class frmInfo
         ' An empty value or "english" in any case keeps the built-in texts. Otherwise the file is
         ' "<exe folder>\<Language>.ini".
         If Language <> String.Empty And Language.ToLower <> "english" Then
-            mLanguage.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Language & ".ini")
+            mLanguage.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Language & ".ini"
             ' The folder path is saved and restored around Translate so it is not replaced by
             ' translated text.
             Dim txt As String = DirectoryBox.Text

@@ -2,7 +2,6 @@ Namespace RaldeFen
 Partial Public Class frmMain
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
 
-    Private Declare Ansi Function SendMessageA Lib "User32.dll" (ByVal hWnd As IntPtr, ByVal wMsg As UInteger, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
 
     Private Sub RestartApplication(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim sFilename As String = IO.Path.GetDirectoryName(Application.ExecutablePath)
@@ -53,7 +52,7 @@ Partial Public Class frmMain
         ' is running.
         If InteractiveControl.Visible Then
             InteractiveControl.CurrentFile()
-        ElseIf (Workspace.Visible) Then
+        ElseIf (SearchView.Visible) Then
             Exit Sub
         End If
 
@@ -104,8 +103,8 @@ Partial Public Class frmMain
         Dim selectfile As String = String.Empty
         If InteractiveControl.Visible Then
             selectfile = InteractiveControl.CurrentFile()
-        ElseIf Workspace.Visible Then
-            selectfile = Workspace.SelectedFilename()
+        ElseIf SearchView.Visible Then
+            selectfile = SearchView.SelectedFilename()
         End If
         If Not selectfile = String.Empty Then
             If IO.File.Exists(selectfile) Then
@@ -121,7 +120,7 @@ Partial Public Class frmMain
                 Dlginfo.DirectoryBox.Text = IO.Path.GetDirectoryName(selectfile)
                 ' ExtensionBox receives the size in bytes returned by FileLen.
                 Dlginfo.ExtensionBox.Text = FileLen(selectfile).ToString
-                Dlginfo.Datum.Text = IO.File.GetLastWriteTime(selectfile).ToString
+                Dlginfo.SizeBox.Text = IO.File.GetLastWriteTime(selectfile).ToString
                 Dlginfo.ProgramNameBox.Text = LocalizedText.GetFileComment(selectfile, LocalizedText.MachineType.Unknown)
 
                 For Each Li As ListViewItem In ItemListView.Items
@@ -165,8 +164,8 @@ Partial Public Class frmMain
 
             If InteractiveControl.Visible Then
                 Filename = InteractiveControl.CurrentFile()
-            ElseIf Workspace.Visible Then
-                Filename = Workspace.SelectedFilename()
+            ElseIf SearchView.Visible Then
+                Filename = SearchView.SelectedFilename()
             End If
             OpenViewer(Filename, _appSettings.ReadString("General", "Language", String.Empty), False)
         End If
@@ -239,10 +238,10 @@ Partial Public Class frmMain
         If InteractiveControl.SelectedCount() > 0 And InteractiveControl.SelectedCount() < 2 Then
             PrimaryButton.Enabled = True
             MenuItemEighth.Enabled = True
-            btEdit.Enabled = True
+            ContextMenuItemThird.Enabled = True
             RenameMenuItem.Enabled = True
             DeleteMenuItem.Enabled = True
-            miSaveWP.Enabled = True
+            MenuItemTwentyThird.Enabled = True
 
         End If
 
@@ -253,9 +252,9 @@ Partial Public Class frmMain
 
             PrimaryButton.Enabled = False
             MenuItemEighth.Enabled = False
-            btEdit.Enabled = True
+            ContextMenuItemThird.Enabled = True
             RenameMenuItem.Enabled = False
-            miSaveWP.Enabled = False
+            MenuItemTwentyThird.Enabled = False
             DeleteMenuItem.Enabled = True
         End If
     End Sub
@@ -266,8 +265,8 @@ Partial Public Class frmMain
     Private Sub ShowHelpTips(ByVal sender As Object, ByVal e As System.EventArgs)
         MainToolTip.Show(StringResolver.GetString(1285877940), ExplorerTree)
         HintToolTip.Show(StringResolver.GetString(1285878589), InteractiveControl)
-        FileToolTip.Show(StringResolver.GetString(1285878441), ItemListView)
-        StatusToolTip.Show(StringResolver.GetString(1285881147), WorkplanPanel)
+        ToolTipThird.Show(StringResolver.GetString(1285878441), ItemListView)
+        StatusToolTip.Show(StringResolver.GetString(1285881147), StatusPanel)
         PanelToolTip.Show(StringResolver.GetString(1285881315), MenuStripMain)
     End Sub
 
@@ -284,10 +283,10 @@ Partial Public Class frmMain
                 AboutButtonItem.Enabled = False
                 PrimaryButton.Enabled = False
                 MenuItemEighth.Enabled = False
-                btEdit.Enabled = False
+                ContextMenuItemThird.Enabled = False
                 RenameMenuItem.Enabled = False
                 DeleteMenuItem.Enabled = False
-                miSaveWP.Enabled = False
+                MenuItemTwentyThird.Enabled = False
                 PasteMenuItem.Enabled = False
                 PropertiesMenuItem.Enabled = False
                 NewFolderMenuItem.Enabled = False
@@ -299,17 +298,17 @@ Partial Public Class frmMain
                 AboutButtonItem.Enabled = True
                 PrimaryButton.Enabled = True
                 MenuItemEighth.Enabled = True
-                btEdit.Enabled = True
+                ContextMenuItemThird.Enabled = True
                 RenameMenuItem.Enabled = True
                 DeleteMenuItem.Enabled = True
-                miSaveWP.Enabled = True
+                MenuItemTwentyThird.Enabled = True
                 PasteMenuItem.Enabled = True
                 PropertiesMenuItem.Enabled = True
                 NewFolderMenuItem.Enabled = True
             End If
         Else
             ' In the workspace an empty selected filename means nothing is selected.
-            If Workspace.SelectedFilename() = String.Empty Then
+            If SearchView.SelectedFilename() = String.Empty Then
                 OpenButtonItem.Enabled = False
                 PrintButtonItem.Enabled = False
                 ExitButtonItem.Enabled = False
@@ -317,10 +316,10 @@ Partial Public Class frmMain
                 AboutButtonItem.Enabled = False
                 PrimaryButton.Enabled = False
                 MenuItemEighth.Enabled = False
-                btEdit.Enabled = False
+                ContextMenuItemThird.Enabled = False
                 RenameMenuItem.Enabled = False
                 DeleteMenuItem.Enabled = False
-                miSaveWP.Enabled = False
+                MenuItemTwentyThird.Enabled = False
                 PasteMenuItem.Enabled = False
                 PropertiesMenuItem.Enabled = False
                 NewFolderMenuItem.Enabled = False
@@ -332,10 +331,10 @@ Partial Public Class frmMain
                 AboutButtonItem.Enabled = True
                 PrimaryButton.Enabled = True
                 MenuItemEighth.Enabled = True
-                btEdit.Enabled = True
+                ContextMenuItemThird.Enabled = True
                 RenameMenuItem.Enabled = True
                 DeleteMenuItem.Enabled = True
-                miSaveWP.Enabled = True
+                MenuItemTwentyThird.Enabled = True
                 PasteMenuItem.Enabled = True
                 PropertiesMenuItem.Enabled = True
                 NewFolderMenuItem.Enabled = True
@@ -385,7 +384,7 @@ Partial Public Class frmMain
 
                 ExplorerTree.TreeView.SelectedNode = tn
 
-                FolderContextMenu.Show(CType(ExplorerTree.TreeView, Control), p)
+                ContextMenuMain.Show(CType(ExplorerTree.TreeView, Control), p)
             End If
         End If
     End Sub
@@ -420,7 +419,7 @@ Partial Public Class frmMain
             If License.Lic.ShowTrialForm(104,
                                         StringResolver.GetString(1285880854),
                                         StringResolver.GetString(1285880868),
-                                        _language.Lang) <> Windows.Forms.DialogResult.OK Then
+                                        _language.Language) <> Windows.Forms.DialogResult.OK Then
                 System.Windows.Forms.Application.Exit()
             End If
         End If

@@ -61,5 +61,31 @@ Partial Class frmMain
     Friend WithEvents ButtonItemSeventh As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ButtonItemEighth As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents LabelMain As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents SearchView As FileSearchView
+    Friend WithEvents TextBoxItemMain As DevComponents.DotNetBar.TextBoxItem
+    Friend WithEvents ContainerSixth As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents MainTimer As System.Windows.Forms.Timer
+    Friend WithEvents ToolTipThird As System.Windows.Forms.ToolTip
+    Friend WithEvents ContextMenuItemThird As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuItemSeventh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemTwentyFourth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemTwentyFifth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemTwentySixth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextSeparatorSecond As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorNinth As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorTenth As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ColumnHeaderThird As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeaderFourth As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ButtonItemNinth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemTenth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemEleventh As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemTwelfth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemThirteenth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemFourteenth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemFifteenth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemSixteenth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemSeventeenth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemEighteenth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItemNineteenth As DevComponents.DotNetBar.ButtonItem
 End Class
 End Namespace

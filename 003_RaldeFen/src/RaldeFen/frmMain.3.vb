@@ -33,15 +33,15 @@ Partial Public Class frmMain
         Else
             ' The file view takes precedence. The parameter view is used only when the file view
             ' is hidden, and it contributes its single selected file.
-            If NcParameter.Visible Then
-                If NcParameter.SelectedFile = String.Empty = False Then
+            If SearchView.Visible Then
+                If SearchView.SelectedFile = String.Empty = False Then
                     Dim dataObj As New DataObject
                     Dim Bytes3 As Byte() = {2, 0, 0, 0}
                     Dim audioData As New IO.MemoryStream()
                     audioData.Write(Bytes3, 0, Bytes3.Length)
 
                     Dim DropList As New Specialized.StringCollection
-                    DropList.Add(NcParameter.SelectedFile)
+                    DropList.Add(SearchView.SelectedFile)
                     dataObj.SetFileDropList(DropList)
                     dataObj.SetData("Preferred DropEffect", audioData)
                     My.Computer.Clipboard.SetDataObject(dataObj)
@@ -69,15 +69,15 @@ Partial Public Class frmMain
                 My.Computer.Clipboard.SetDataObject(dataObj)
             End If
         Else
-            If NcParameter.Visible Then
-                If NcParameter.SelectedFile = String.Empty = False Then
+            If SearchView.Visible Then
+                If SearchView.SelectedFile = String.Empty = False Then
                     Dim dataObj As New DataObject
                     Dim Bytes3 As Byte() = {5, 0, 0, 0}
                     Dim audioData As New IO.MemoryStream()
                     audioData.Write(Bytes3, 0, Bytes3.Length)
 
                     Dim DropList As New Specialized.StringCollection
-                    DropList.Add(NcParameter.SelectedFile)
+                    DropList.Add(SearchView.SelectedFile)
                     dataObj.SetFileDropList(DropList)
                     dataObj.SetData("Preferred DropEffect", audioData)
                     My.Computer.Clipboard.SetDataObject(dataObj)
@@ -164,11 +164,11 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub UpdateMenuState(ByVal e As Object, ByVal as1 As System.ComponentModel.CancelEventArgs)
         If ExplorerTree.SelectedItem.Path = ExplorerTree.RootItem.Path Then
-            btnListRemove.Enabled = False
-            btnListOpen.Enabled = False
+            MenuItemTwentySixth.Enabled = False
+            MenuItemTwentyFifth.Enabled = False
         Else
-            btnListRemove.Enabled = True
-            btnListOpen.Enabled = True
+            MenuItemTwentySixth.Enabled = True
+            MenuItemTwentyFifth.Enabled = True
         End If
 
         If My.Computer.Clipboard.ContainsFileDropList Then
@@ -444,14 +444,14 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub OnSearchKeyDown(ByVal e As Object, ByVal as1 As System.Windows.Forms.KeyEventArgs)
 
-        InteractiveControl.SearchText = txtSearch.Text
+        InteractiveControl.SearchText = TextBoxItemMain.Text
 
         If as1.KeyCode = Keys.Enter Then
             If InteractiveControl.Visible Then
-                InteractiveControl.SearchFiles(txtSearch.Text)
+                InteractiveControl.SearchFiles(TextBoxItemMain.Text)
             Else
-                If NcParameter.Visible Then
-                    NcParameter.SearchParameter(txtSearch.Text)
+                If SearchView.Visible Then
+                    SearchView.SearchParameter(TextBoxItemMain.Text)
                 End If
             End If
         End If
@@ -468,11 +468,11 @@ Partial Public Class frmMain
         Form.CurrentMachine = _machineSettings
         Form.ShowDialog(Me)
         If _appSettings.ReadString("General", "LANGUAGE", String.Empty) = String.Empty = False Then
-            _language.LanguageFile(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("General", "LANGUAGE", String.Empty) & ".lng")
+            _language.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("General", "LANGUAGE", String.Empty) & ".lng"
             _language.Unicode = True
             _language.Translate(Me, Me)
             _language.Translate(TreeContextMenu, Me)
-            _language.Translate(FileContextMenu, Me)
+            _language.Translate(ContextMenuMain, Me)
             _language.Translate(ContextMenuSecond, Me)
 
             ' The converter loads the same language file so that its messages match the interface
@@ -577,7 +577,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub RefreshSearch(ByVal e As Object, ByVal as1 As EventArgs)
-        InteractiveControl.SearchFiles(txtSearch.Text)
+        InteractiveControl.SearchFiles(TextBoxItemMain.Text)
     End Sub
 
     Private Sub OnIdlePlaceholder(ByVal e As Object, ByVal as1 As EventArgs)
@@ -705,10 +705,10 @@ Partial Public Class frmMain
             Dim helpfile As String = "RaldeFen_DE.chm"
 
             Dim sprache As String
-            If String.IsNullOrEmpty(_language.Lang) Then
+            If String.IsNullOrEmpty(_language.Language) Then
                 sprache = "de"
             Else
-                sprache = Path.GetFileNameWithoutExtension(_language.Lang.ToLower)
+                sprache = Path.GetFileNameWithoutExtension(_language.Language.ToLower)
             End If
 
             If sprache = "de" Then

@@ -8,7 +8,6 @@ Partial Public Class frmMain
 
 #Region " Deklarationen "
 
-    Private Declare Ansi Function SendMessageA Lib "User32.dll" (ByVal hWnd As IntPtr, ByVal msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
 
 #End Region
 
@@ -71,9 +70,9 @@ Partial Public Class frmMain
     ''' showing. Otherwise this just switches back to the earlier results without searching again.
     ''' </summary>
     Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Favorite.Language = _language
+        SearchView.Language = _language
 
-        With Favorite : .Initialize(True)
+        With SearchView : .Initialize(True)
 
             If .ResultCount = 0 OrElse .Visible Then
                 Dim dlg As New frmSearch
@@ -94,18 +93,18 @@ Partial Public Class frmMain
                     _appSettings.WriteBool("Search", "SearchProgramNumbers", dlg.SearchProgramNumbers)
 
                     InteractiveControl.Hide()
-                    Favorite.Show()
-                    Favorite.StartSearch(dlg.Folder, dlg.FindWhat, dlg.Filter, dlg.SubFolders, dlg.SearchComments, dlg.SearchPComments, dlg.SearchProgramNumbers, False)
+                    SearchView.Show()
+                    SearchView.StartSearch(dlg.Folder, dlg.FindWhat, dlg.Filter, dlg.SubFolders, dlg.SearchComments, dlg.SearchPComments, dlg.SearchProgramNumbers, False)
 
                     ' A non-empty filter box is applied again after the search starts.
-                    If _Filter.Text <> String.Empty Then
-                        Favorite.Filter(_Filter.Text)
+                    If ComboBoxMain.Text <> String.Empty Then
+                        SearchView.Filter(ComboBoxMain.Text)
                     End If
 
                 End If
             Else
                 InteractiveControl.Hide()
-                Favorite.Show()
+                SearchView.Show()
             End If
         End With
     End Sub
@@ -114,14 +113,14 @@ Partial Public Class frmMain
 
         With InteractiveControl : .Show()
         End With
-        With Favorite : .Hide()
+        With SearchView : .Hide()
         End With
     End Sub
 
     Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Only enables items when a file is selected. An empty selection leaves them as they were,
         ' and UpdateMenuState runs either way.
-        If Favorite.SelectedFile <> String.Empty Then
+        If SearchView.SelectedFile <> String.Empty Then
             PrimaryButton.Enabled = True
             MenuItemEighth.Enabled = True
             MenuItemNinth.Enabled = True
@@ -139,9 +138,9 @@ Partial Public Class frmMain
     Private Sub OnFileDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
         ' The folder is set before the file name, which names a file inside that folder.
-        Favorite.Hide()
-        ExplorerTree.SelectPath = Path.GetDirectoryName(Favorite.SelectedFile)
-        InteractiveControl.SelectedFileName = Path.GetFileName(Favorite.SelectedFile)
+        SearchView.Hide()
+        ExplorerTree.SelectPath = Path.GetDirectoryName(SearchView.SelectedFile)
+        InteractiveControl.SelectedFileName = Path.GetFileName(SearchView.SelectedFile)
         InteractiveControl.Show()
         InteractiveControl.Focus()
 
@@ -164,8 +163,8 @@ Partial Public Class frmMain
         m_Search.SearchProgramNumbers = _appSettings.ReadBool("Search", "SearchProgramNumbers", False)
 
         If m_Search.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Favorite.Filter()
-            Favorite.StartSearch(m_Search.Folder, m_Search.FindWhat, m_Search.Filter, m_Search.SubFolders, m_Search.SearchComments, m_Search.SearchPComments, m_Search.SearchProgramNumbers, False)
+            SearchView.Filter()
+            SearchView.StartSearch(m_Search.Folder, m_Search.FindWhat, m_Search.Filter, m_Search.SubFolders, m_Search.SearchComments, m_Search.SearchPComments, m_Search.SearchProgramNumbers, False)
 
 
             '********************************************************************************************************
@@ -177,8 +176,8 @@ Partial Public Class frmMain
             _appSettings.WriteBool("Search", "SearchInPrgComments", m_Search.SearchPComments)
             _appSettings.WriteBool("Search", "SearchProgramNumbers", m_Search.SearchProgramNumbers)
 
-            If _Filter.Text <> String.Empty Then
-                Favorite.Filter(_Filter.Text)
+            If ComboBoxMain.Text <> String.Empty Then
+                SearchView.Filter(ComboBoxMain.Text)
             End If
 
         End If
@@ -335,13 +334,13 @@ Partial Public Class frmMain
         'enable compare button if 2 and only 2 files are selected
         '********************************************************************************************************
         If InteractiveControl.SelectedItems IsNot Nothing Then
-            _Compare.Enabled = (InteractiveControl.SelectedItems.Count = 2)
+            ButtonItemNineteenth.Enabled = (InteractiveControl.SelectedItems.Count = 2)
 
-            CP_btn.Enabled = (InteractiveControl.SelectedItems.Count = 2)
+            ButtonItemNineteenth.Enabled = (InteractiveControl.SelectedItems.Count = 2)
         Else
-            _Compare.Enabled = False
+            ButtonItemNineteenth.Enabled = False
 
-            CP_btn.Enabled = False
+            ButtonItemNineteenth.Enabled = False
 
         End If
 
@@ -419,9 +418,9 @@ Partial Public Class frmMain
             myProg = InteractiveControl.SelectedFileName
 
 
-        ElseIf Favorite.Visible Then
+        ElseIf SearchView.Visible Then
 
-            myProg = Favorite.SelectedFile
+            myProg = SearchView.SelectedFile
 
         End If
 

@@ -12,7 +12,6 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Public API"
-    Private Declare Ansi Function SendMessageA Lib "User32.dll" (ByVal p0 As IntPtr, ByVal p1 As UInteger, ByVal p2 As IntPtr, ByVal p3 As IntPtr) As IntPtr
 #End Region
 
 #Region "Private Vars"
@@ -332,13 +331,13 @@ Partial Public Class frmMain
             ExtractZipFile(sFilename, String.Empty, sTemp)
             sFilename = sTemp
             SecondaryButton.Enabled = False
-            ProgramFirmwareMenuItem.Enabled = False
+            MenuItemNinth.Enabled = False
             DeleteMenuItem.Enabled = False
             ' _isBusy stays True while the extracted content of an archive is shown.
             _isBusy = True
         Else
             SecondaryButton.Enabled = True
-            ProgramFirmwareMenuItem.Enabled = True
+            MenuItemNinth.Enabled = True
             DeleteMenuItem.Enabled = True
             _isBusy = False
         End If
@@ -350,10 +349,10 @@ Partial Public Class frmMain
         PrimaryButton.Enabled = False
         SecondaryButton.Enabled = True
         MenuItemEighth.Enabled = False
-        ProgramFirmwareMenuItem.Enabled = True
+        MenuItemNinth.Enabled = True
         RenameMenuItem.Enabled = False
         DeleteMenuItem.Enabled = True
-        ShiftMenuItem.Enabled = False
+        OpenButtonItem.Enabled = False
         ItemListView.Items.Clear()
 
         System.Windows.Forms.Cursor.Current = oCursor
@@ -376,9 +375,9 @@ Partial Public Class frmMain
         ' filled below, so the delete at the end is needed on both paths.
         sTempFile = System.IO.Path.GetTempFileName()
         If System.IO.Path.GetExtension(sFilename.ToUpper()) = StringResolver.Resolve(1285827263) Then
-            Me.ConvertToPlainTextItem.Enabled = True
+            Me.ButtonItemEighteenth.Enabled = True
         Else
-            Me.ConvertToPlainTextItem.Enabled = False
+            Me.ButtonItemEighteenth.Enabled = False
         End If
 
         ItemListView.Items.Clear()
@@ -449,9 +448,9 @@ Partial Public Class frmMain
             If (iPluginType = LocalizedText.MachineType.Model640) Or _
                (iPluginType = LocalizedText.MachineType.MillTurn640) Or _
                (iPluginType = LocalizedText.MachineType.MillTurn640Pro) Then
-                HexDataItem.Enabled = True
+                ButtonItemSeventeenth.Enabled = True
             Else
-                HexDataItem.Enabled = False
+                ButtonItemSeventeenth.Enabled = False
             End If
 
         End If
@@ -637,7 +636,7 @@ Partial Public Class frmMain
                     InfoFM.DirectoryBox.Text = System.IO.Path.GetDirectoryName(sOutputFile)
 
                     InfoFM.ExtensionBox.Text = FileLen(sOutputFile).ToString()
-                    InfoFM.DateBox.Text = System.IO.File.GetLastWriteTime(sOutputFile).ToString()
+                    InfoFM.SizeBox.Text = System.IO.File.GetLastWriteTime(sOutputFile).ToString()
 
                     InfoFM.ProgramNameBox.Text = LocalizedText.GetMemoryText(sOutputFile, LocalizedText.MachineType.Unknown)
                     With oMachine

@@ -141,7 +141,7 @@ Public Class frmSearch
         ' An empty setting, or English in any letter case, keeps the designer's English texts.
         If f <> String.Empty And f.ToLower <> "english" Then
             ' For a setting of German this loads Languages\German.ini from the program's folder.
-            l.LanguageFile(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Languages\" & f & ".ini")
+            l.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Languages\" & f & ".ini"
             l.Translate(Me)
         End If
 

@@ -41,7 +41,7 @@ Public Class frmSelectMazak
         Dim ldg As New Settings.Ini(SettingsPath() & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
         Dim lg As New Language.Language
         ' The language file is read from the executable's folder, not the settings folder.
-        lg.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & ldg.ReadString("Language", "FileName", String.Empty) & ".ini")
+        lg.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & ldg.ReadString("Language", "FileName", String.Empty) & ".ini"
         lg.Unicode = True
         lg.Translate(Me, Me)
     End Sub

@@ -41,7 +41,7 @@ Public Class frmSplash
 		' Language
 		Dim languageFileName As String = m_Ini.ReadString("General", "Language", String.Empty)
 		If languageFileName <> String.Empty And languageFileName.ToLower() <> "english" Then
-			m_Language.LanguageFile(IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & languageFileName & ".lng")
+			m_Language.LanguageFile = IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & languageFileName & ".lng"
 			m_Language.Translate(Me)
 		End If
 	End Sub

@@ -114,7 +114,7 @@ Public Class frmUSB
 		' m_Settings must be assigned through Settings before the form loads. An empty name or
 		' "english" in any case keeps the built-in English texts.
 		If languageFileName <> String.Empty And languageFileName.ToLower() <> "english" Then
-			m_Language.LanguageFile(IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & languageFileName & ".lng")
+			m_Language.LanguageFile = IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & languageFileName & ".lng"
 			m_Language.Translate(Me)
 		End If
 		' Laufwerke auflisten

@@ -35,7 +35,7 @@ Public Class frmUpdate
 
         ' English is the built-in text, so no translation file is loaded for it.
         If sLang <> String.Empty And sLang.ToLower <> "en.us" Then
-            oLanguage.LanguageFile(Path.GetDirectoryName(Application.ExecutablePath) & "\" & sLang & "\translations.ini")
+            oLanguage.LanguageFile = Path.GetDirectoryName(Application.ExecutablePath) & "\" & sLang & "\translations.ini"
             oLanguage.Translate(Me)
         End If
 

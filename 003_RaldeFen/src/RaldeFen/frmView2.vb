@@ -50,7 +50,7 @@ Public Class frmView2
     Private Sub frmView3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sUserName = String.Empty
         sLicNum = String.Empty
-        If MyServices.Forms.MainForm Is Nothing Then
+        If My.Application.MainForm Is Nothing Then
             Dim lice As New License.Lic
             Try
                 ' A failed delete is ignored so loading still goes on.
@@ -77,7 +77,7 @@ Public Class frmView2
         ' A Nothing sLang compares equal to String.Empty in Visual Basic, so no translation is
         ' loaded.
         If sLang <> String.Empty AndAlso sLang.ToLower <> "english" Then
-            Language.LanguageFile(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Languages\" & sLang & ".stella-language")
+            Language.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Languages\" & sLang & ".stella-language"
             Language.Translate(Me)
         End If
         PreviewPanel.PreviewLanguage = sPreviewLang
