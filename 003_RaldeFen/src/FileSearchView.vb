@@ -367,12 +367,12 @@ Public NotInheritable Class FileSearchView
 						End If
 
 						If lookInfoOnly AndAlso isMatch = False Then
-							infoText = LocalizedText.pp(folderPath & "\" & fileName, fileType)
+							infoText = LocalizedText.GetFileComment(folderPath & "\" & fileName, fileType)
 							isMatch = MatchText(infoText, keyword)
 						End If
 
 						If lookInfoLabel AndAlso isMatch = False Then
-							Dim labels() As String = LocalizedText.awk(folderPath & "\" & fileName)
+							Dim labels() As String = LocalizedText.GetLongProgrammName(folderPath & "\" & fileName)
 							For labelIndex As Integer = 0 To labels.Length - 1
 								Dim labelText As String = labels(labelIndex)
 								isMatch = MatchText(labelText, keyword)
@@ -395,7 +395,7 @@ Public NotInheritable Class FileSearchView
 					If isMatch AndAlso (findData.Attributes And FileAttributes.Directory) <> FileAttributes.Directory Then
 
 						' When the file info step left the type unset, it is looked up on its own.
-						If fileType = 0 Then fileType = LocalizedText.pm(folderPath & "\" & fileName)
+						If fileType = 0 Then fileType = LocalizedText.DetectMachineType(folderPath & "\" & fileName)
 
 						' Subitem order sets the column indexes used by ItemComparer (0 name, 1
 						' size, 2 folder, 3 info, 4 type, 5 date) and by FilterItems (2 folder).
@@ -405,7 +405,7 @@ Public NotInheritable Class FileSearchView
 						item.SubItems.Add((CLng(findData.SizeHigh) << 32 Or (CLng(findData.SizeLow) And &HFFFFFFFFL)).ToString())
 						item.SubItems.Add(folderPath)
 						item.SubItems.Add(infoText)
-						item.SubItems.Add(LocalizedText.pk(fileType))
+						item.SubItems.Add(LocalizedText.MachineTypeName(fileType))
 						' Converted to local time and written in the current culture's format,
 						' which is what Date.Parse in column 5 sorting reads back.
 						item.SubItems.Add((Date.FromFileTime(CLng(findData.LastWriteTime.High) << 32 Or findData.LastWriteTime.Low)).ToString())

@@ -41,7 +41,7 @@ Partial Public Class frmMain
                 'Save current machine data, maybe updated
                 mnt.SaveSettings(_machineSettings)
 
-                Dim crc As LocalizedText.MachineType = LocalizedText.GetFileMachineType(FileCrc)
+                Dim crc As LocalizedText.MachineType = LocalizedText.DetectMachineType(FileCrc)
                 ' A type mismatch only warns; the save still goes ahead.
                 If intfc <> crc Then MsgBox(_language.GetText(21, "Machine type " & LocalizedText.MachineTypeName(intfc) & " differs from " & LocalizedText.MachineTypeName(crc) & "."), MsgBoxStyle.Exclamation, "Mazview")
 
@@ -299,7 +299,7 @@ Partial Public Class frmMain
             _language.Translate(AppMenuBar, Me)
             _language.Translate(ContextMenuSecond, Me)
 
-            _fileConverter.Load(Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("Options", "Language", String.Empty) & ".lng")
+            _fileConverter.LanguageFile(Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("Options", "Language", String.Empty) & ".lng")
             Me.MainRibbon.SystemText.MaximizeRibbonText = _language.GetText(143, 0, 147)
             Me.MainRibbon.SystemText.MinimizeRibbonText = _language.GetText(143, 1, 11)
             Me.MainRibbon.SystemText.QatAddItemText = _language.GetText(143, 2, 16)

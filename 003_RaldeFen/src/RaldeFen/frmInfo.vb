@@ -78,7 +78,7 @@ Public Class frmInfo
         ' An empty TempFileName means the dialog works on OrgFileName on disk. Otherwise it edits
         ' a temp file that is saved elsewhere.
         If TempFileName = String.Empty Then
-            Select Case LocalizedText.awy(OrgFileName)
+            Select Case LocalizedText.GetFileKind(OrgFileName)
                 Case LocalizedText.FileKind.M32BIN, LocalizedText.FileKind.M32Standard, LocalizedText.FileKind.Funuc400, LocalizedText.FileKind.FANUC20
                     ProgramNameBox.Enabled = True
                 Case LocalizedText.FileKind.Heidenhain
@@ -164,20 +164,20 @@ Public Class frmInfo
             If mOldRaldeFenName <> ProgramNameBox.Text Then
 
 
-                Select Case LocalizedText.awy(OrgFileName)
+                Select Case LocalizedText.GetFileKind(OrgFileName)
                     Case LocalizedText.FileKind.Heidenhain, LocalizedText.FileKind.M32Standard, LocalizedText.FileKind.Funuc400, LocalizedText.FileKind.FANUC20
                         If MsgBox(mLanguage.GetText("NovaNameWarningText", "Changing all RaldeFen names may cause some problems if your file is used for other machines or doing something strange.Press OK to continue."), MsgBoxStyle.OkCancel Or MsgBoxStyle.Information) = MsgBoxResult.Ok Then
                             ' The backup path appends to the full name, e.g. "A1.cnc" gives
                             ' "A1.cnc.org". An older backup is overwritten.
                             System.IO.File.Copy(OrgFileName, OrgFileName & ".org", True)
-                            If Not LocalizedText.axt(OrgFileName, OrgFileName) Then
+                            If Not LocalizedText.CreateUtf8File(OrgFileName, OrgFileName) Then
                                 MsgBox(mLanguage.GetText("GetMachineTimeError", "System couldn't get machine time from this file.Do you want to save info anyway?"))
                             End If
                         End If
                 End Select
                 ' This runs whenever the name text differs, including when the warning is
                 ' cancelled or the file kind is not listed above.
-                LocalizedText.pk(OrgFileName, ProgramNameBox.Text)
+                LocalizedText.SetFileDateModify(OrgFileName, ProgramNameBox.Text)
             End If
 
         Else
@@ -235,11 +235,11 @@ Public Class frmInfo
         If Not System.IO.File.Exists(cFilename) And TempFileName <> String.Empty Then
             cFilename = TempFileName
         End If
-        Me.ProgramNameBox.Text = LocalizedText.pq(cFilename, LocalizedText.MachineType.Unknown)
+        Me.ProgramNameBox.Text = LocalizedText.GetFileComment(cFilename, LocalizedText.MachineType.Unknown)
 
         ' GetTempFileName creates a uniquely named empty file on disk.
         Dim tmpFilename As String = System.IO.Path.GetTempFileName
-        LocalizedText.axt(cFilename, tmpFilename)
+        LocalizedText.CreateUtf8File(cFilename, tmpFilename)
 
 
         Dim Text As String()
@@ -250,12 +250,12 @@ Public Class frmInfo
         ' The loop below indexes all four arrays by the length of Text, so the others must be at
         ' least as long.
         ReDim Text(0), ToolNo(0), LastTime(0), RunCount(0)
-        Dim Machine As LocalizedText.MachineType = LocalizedText.pn(tmpFilename)
+        Dim Machine As LocalizedText.MachineType = LocalizedText.DetectMachineType(tmpFilename)
 
 
         Dim LastTimes As Integer
         Dim ExtraInfo(0) As String
-        mVTSetup.pk(tmpFilename, Machine, Text, ToolNo, LastTime, RunCount, ExtraInfo)
+        mVTSetup.LoadData(tmpFilename, Machine, Text, ToolNo, LastTime, RunCount, ExtraInfo)
 
 
         InfoListView.Items.Clear()
@@ -296,7 +296,7 @@ Public Class frmInfo
             Dim txt As String = DirectoryBox.Text
             mLanguage.Translate(Me)
             DirectoryBox.Text = txt
-            mVTSetup.pk(mLanguage.LanguageFile())
+            mVTSetup.LanguageFile(mLanguage.LanguageFile())
 
 
         End If
@@ -327,11 +327,11 @@ Public Class frmInfo
             frmView.Chop = True
         End If
 
-        LocalizedText.axt(FileToOpen, tFilename)
+        LocalizedText.CreateUtf8File(FileToOpen, tFilename)
 
-        Dim Machine As LocalizedText.MachineType = LocalizedText.pn(tFilename)
+        Dim Machine As LocalizedText.MachineType = LocalizedText.DetectMachineType(tFilename)
 
-        LocalizedText.pq(tFilename, LocalizedText.MachineType.Unknown)
+        LocalizedText.GetFileComment(tFilename, LocalizedText.MachineType.Unknown)
 
 
         ' These three machine types preview the original file rather than the converted temp copy.
@@ -344,10 +344,10 @@ Public Class frmInfo
         ' mCurrentMachine must be set before preview, because it is read below.
         frmView._settings = CurrentMachine
         frmView.OrgFilename = DirectoryBox.Text & "\" & FileNameBox.Text & ".cnc"
-        frmView.MazakType = LocalizedText.pk(Machine)
+        frmView.MazakType = LocalizedText.MachineTypeName(Machine)
 
         'Show filecomment
-        frmView.FileComment = LocalizedText.pq(FileToOpen, LocalizedText.MachineType.Unknown)
+        frmView.FileComment = LocalizedText.GetFileComment(FileToOpen, LocalizedText.MachineType.Unknown)
 
         'Get language
         frmView.sPreviewLang = mCurrentMachine.Setting("Language", String.Empty)
@@ -405,7 +405,7 @@ Public Class frmInfo
     ''' </summary>
     Private Sub SaveAllButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllButton.Click
         If TempFileName = String.Empty Then
-            Dim Machine As LocalizedText.MachineType = LocalizedText.pn(OrgFileName)
+            Dim Machine As LocalizedText.MachineType = LocalizedText.DetectMachineType(OrgFileName)
 
             Dim nFiles As List(Of String) = LocalizedText.pk(System.IO.File.ReadAllText(OrgFileName), LocalizedText.MachineType.Unknown, mLanguage)
 
@@ -474,7 +474,7 @@ Public Class frmInfo
         ' The output sits next to the original with its extension replaced, e.g. "A1.cnc" gives
         ' "A1.split".
         Dim cTarget As String = System.IO.Path.ChangeExtension(OrgFileName, ".split")
-        LocalizedText.axt(OrgFileName, cTarget)
+        LocalizedText.CreateUtf8File(OrgFileName, cTarget)
 
     End Sub
 

@@ -178,8 +178,8 @@ Partial Public Class frmMain
         Dlg.sLang = language
         Dim Temp As String = IO.Path.GetTempFileName
         Dim FileType As LocalizedText.FileKind
-        LocalizedText.CopyFile(fileName, Temp)
-        FileType = LocalizedText.GetFileType(fileName)
+        LocalizedText.CreateUtf8File(fileName, Temp)
+        FileType = LocalizedText.GetFileKind(fileName)
 
         If Program.ShowSplash Then
             Dlg.Chop = True

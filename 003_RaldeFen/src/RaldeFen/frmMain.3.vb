@@ -535,13 +535,13 @@ Partial Public Class frmMain
 
                 If File.Exists(item) = True Then
 
-                    Select Case LocalizedText.GetNcType(item)
+                    Select Case LocalizedText.GetFileKind(item)
                         Case LocalizedText.FileKind.NC_TYP_WINDOWS
                             Continue32 = True
                         Case LocalizedText.FileKind.NC_MAZATROL_TYP_NICHT_ERKANNT
                     End Select
 
-                    Dim ncTyp As LocalizedText.MachineType = LocalizedText.GetNcDeviceType(item)
+                    Dim ncTyp As LocalizedText.MachineType = LocalizedText.DetectMachineType(item)
 
                     If Continue32 = True Then
                         Select Case ncTyp
@@ -596,7 +596,7 @@ Partial Public Class frmMain
         For Each item As String In filterList
             If File.Exists(item) = True Then
 
-                Dim Result As LocalizedText.MachineType = LocalizedText.GetNcDeviceType(item)
+                Dim Result As LocalizedText.MachineType = LocalizedText.DetectMachineType(item)
 
                 If Result = LocalizedText.MachineType.Tool640 Or Result = LocalizedText.MachineType.MillTurn640 Then
                     Dim TemP2 As String = IO.Path.GetTempFileName()
@@ -642,8 +642,8 @@ Partial Public Class frmMain
                     Dim pr As String
                     Dim ge As String = String.Empty
 
-                    Dim Result As LocalizedText.MachineType = LocalizedText.GetNcDeviceType(item)
-                    Dim deviceType As LocalizedText.FileKind = LocalizedText.GetNcType(item)
+                    Dim Result As LocalizedText.MachineType = LocalizedText.DetectMachineType(item)
+                    Dim deviceType As LocalizedText.FileKind = LocalizedText.GetFileKind(item)
 
 
                     ppp = LocalizedText.GetLongProgrammName(item)

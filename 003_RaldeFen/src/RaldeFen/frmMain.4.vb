@@ -219,11 +219,11 @@ Partial Public Class frmMain
 
             'Copy file
 
-            LocalizedText.CopyFile(Fn, oldX)
+            LocalizedText.CreateUtf8File(Fn, oldX)
             ' GetTempFileName creates an empty file on disk, which CopyFile then fills. Each call
             ' yields a distinct name, so the two copies never overwrite each other.
             Dim oldX2 As String = IO.Path.GetTempFileName
-            LocalizedText.CopyFile(Fn2, oldX2)
+            LocalizedText.CreateUtf8File(Fn2, oldX2)
 
             '********************************************************************************************************
 
@@ -254,21 +254,21 @@ Partial Public Class frmMain
 
             Dim m_A1 As String = StringResolver.GetString(1285833378)
             Dim m_A2 As String = StringResolver.GetString(1285833378)
-            m_A1 = LocalizedText.MachineTypeText(LocalizedText.DetectMachineType(Fn, True))
-            m_A2 = LocalizedText.MachineTypeText(LocalizedText.DetectMachineType(Fn2, True))
+            m_A1 = LocalizedText.MachineTypeName(LocalizedText.DetectMachineType(Fn, True))
+            m_A2 = LocalizedText.MachineTypeName(LocalizedText.DetectMachineType(Fn2, True))
 
             ' An Unknown or MAZBIN detection forces binary mode and takes the Mazak type from the
             ' "Mazak" entry in the machine settings. So Binary can end up True here even when the
             ' file kind was not MAZBIN.
-            If m_A1 = LocalizedText.MachineTypeText(LocalizedText.MachineType.Unknown) Or m_A1 = LocalizedText.MachineTypeText(LocalizedText.MachineType.MAZBIN) Then
-                m_Compare.MazakType = _machineSettings.Setting("Mazak", LocalizedText.MachineTypeText(LocalizedText.MachineType.Unknown))
+            If m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MAZBIN) Then
+                m_Compare.MazakType = _machineSettings.Setting("Mazak", LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown))
                 m_Compare.Binary = True
             Else
                 m_Compare.MazakType = m_A1
             End If
 
-            If m_A2 = LocalizedText.MachineTypeText(LocalizedText.MachineType.Unknown) Or m_A2 = LocalizedText.MachineTypeText(LocalizedText.MachineType.MAZBIN) Then
-                m_Compare.MazakType2 = _machineSettings.Setting("Mazak", LocalizedText.MachineTypeText(LocalizedText.MachineType.Unknown))
+            If m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MAZBIN) Then
+                m_Compare.MazakType2 = _machineSettings.Setting("Mazak", LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown))
                 m_Compare.Binary2 = True
             Else
                 m_Compare.MazakType2 = m_A2
@@ -276,7 +276,7 @@ Partial Public Class frmMain
 
             ' These machine types, and any binary file, are compared from the original path. Every
             ' other file is compared from its temp copy.
-            If m_A1 = LocalizedText.MachineTypeText(LocalizedText.MachineType.MATRIXMILL) Or m_A1 = LocalizedText.MachineTypeText(LocalizedText.MachineType.SMART) Or m_A1 = LocalizedText.MachineTypeText(LocalizedText.MachineType.SMOOTH) Or m_A1 = LocalizedText.MachineTypeText(LocalizedText.MachineType.SMOOTHC) Or m_A1 = LocalizedText.MachineTypeText(LocalizedText.MachineType.Model32Bin) Then
+            If m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MATRIXMILL) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMART) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTH) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTHC) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Model32Bin) Then
                 m_Compare.Filename = Fn
             Else
                 If m_Compare.Binary Then
@@ -286,7 +286,7 @@ Partial Public Class frmMain
                 End If
             End If
 
-            If m_A2 = LocalizedText.MachineTypeText(LocalizedText.MachineType.MATRIXMILL) Or m_A2 = LocalizedText.MachineTypeText(LocalizedText.MachineType.SMART) Or m_A2 = LocalizedText.MachineTypeText(LocalizedText.MachineType.SMOOTH) Or m_A2 = LocalizedText.MachineTypeText(LocalizedText.MachineType.SMOOTHC) Or m_A2 = LocalizedText.MachineTypeText(LocalizedText.MachineType.Model32Bin) Then
+            If m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MATRIXMILL) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMART) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTH) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTHC) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Model32Bin) Then
                 m_Compare.Filename2 = Fn2
             Else
                 If m_Compare.Binary2 Then
@@ -298,8 +298,8 @@ Partial Public Class frmMain
 
             '********************************************************************************************************
 
-            m_Compare.FileComment = LocalizedText.ReadFileComment(Fn, LocalizedText.MachineType.Unknown)
-            m_Compare.FileComment2 = LocalizedText.ReadFileComment(Fn2, LocalizedText.MachineType.Unknown)
+            m_Compare.FileComment = LocalizedText.GetFileComment(Fn, LocalizedText.MachineType.Unknown)
+            m_Compare.FileComment2 = LocalizedText.GetFileComment(Fn2, LocalizedText.MachineType.Unknown)
 
             m_Compare.PreviewLanguage = _machineSettings.Setting("Language", String.Empty)
             m_Compare.Inch = _machineSettings.Setting("Inch", False)

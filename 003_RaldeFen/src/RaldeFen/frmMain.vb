@@ -395,7 +395,7 @@ Partial Public Class frmMain
 
             ' Parsing always works on a UTF-8 copy in the temp file, never on the original.
             LocalizedText.CreateUtf8File(sFilename, sTempFile)
-            iPluginType = LocalizedText.GetMachineTypeFromFile(sTempFile)
+            iPluginType = LocalizedText.DetectMachineType(sTempFile)
 
             ' Zero is MachineType.Unknown: when the file does not reveal its machine type, the
             ' type configured for the current machine is used instead.
@@ -406,7 +406,7 @@ Partial Public Class frmMain
             End If
 
             If Not (_language Is Nothing) Then
-                Me._fileConverter.Load(_language.LanguageFile())
+                Me._fileConverter.LanguageFile(_language.LanguageFile())
             End If
 
             Me._fileConverter.LoadData(sTempFile _
@@ -425,10 +425,10 @@ Partial Public Class frmMain
             ' file whose extension differs in case keeps the value LoadData returned.
             Select Case System.IO.Path.GetExtension(sFilename)
                 Case StringResolver.Resolve(1285829691)
-                    sColumnsValue(0) = LocalizedText.GetMemoryText(sTempFile, LocalizedText.MachineType.Unknown)
+                    sColumnsValue(0) = LocalizedText.GetFileComment(sTempFile, LocalizedText.MachineType.Unknown)
 
                 Case StringResolver.Resolve(1285830089)
-                    sColumnsValue(0) = LocalizedText.ReadMemoryText(sFilename)
+                    sColumnsValue(0) = LocalizedText.GetFileComment(sFilename)
 
             End Select
 
@@ -639,7 +639,7 @@ Partial Public Class frmMain
                     InfoFM.ExtensionBox.Text = FileLen(sOutputFile).ToString()
                     InfoFM.DateBox.Text = System.IO.File.GetLastWriteTime(sOutputFile).ToString()
 
-                    InfoFM.ProgramNameBox.Text = LocalizedText.GetMemoryText(sOutputFile, LocalizedText.MachineType.Unknown)
+                    InfoFM.ProgramNameBox.Text = LocalizedText.GetFileComment(sOutputFile, LocalizedText.MachineType.Unknown)
                     With oMachine
                         .Text = .Text & System.IO.Path.GetFileName(sOutputFile)
                         InfoFM.ShowDialog()
@@ -665,7 +665,7 @@ Partial Public Class frmMain
         Else
             ' Without a match the name is built from the selected settings name and a constant
             ' date, so it does not depend on when the data arrived.
-            sName = LocalizedText.BuildFileName(SelectionComboBox.Text, #1/1/1974#)
+            sName = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, #1/1/1974#)
         End If
         Return sName
     End Function
