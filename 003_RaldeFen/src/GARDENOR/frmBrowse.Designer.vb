@@ -32,7 +32,7 @@ Partial Class frmBrowse
         Me.Panel3 = New System.Windows.Forms.Panel
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnSelect = New System.Windows.Forms.Button
-        Me.mazFileList = New FileListControl
+        Me.mazFileList = New ContentHost
         Me.Panel1.SuspendLayout()
         Me.Panel4.SuspendLayout()
         Me.Panel2.SuspendLayout()
@@ -121,20 +121,20 @@ Partial Class frmBrowse
         'mazFileList
         '
         Me.mazFileList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.mazFileList.fileExtension = Nothing
-        Me.mazFileList.fileFilter = "*.*"
-        Me.mazFileList.fileMask = ""
-        Me.mazFileList.FileSystemObject = ""
-        Me.mazFileList.FullRowSelect = True
-        Me.mazFileList.LabelWrap = True
+        Me.mazFileList.sa(CType(Nothing, String))
+        Me.mazFileList.rx("*.*")
+        Me.mazFileList.rz("")
+        Me.mazFileList.CurrentFile("")
+        Me.mazFileList.rx(True)
+        Me.mazFileList.ry(True)
         Me.mazFileList.Location = New System.Drawing.Point(12, 10)
-        Me.mazFileList.MultiSelect = True
+        Me.mazFileList.rw(True)
         Me.mazFileList.Name = "mazFileList"
-        Me.mazFileList.rootPath = ""
-        Me.mazFileList.rootPathFont = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.mazFileList.SelectedItem = Nothing
-        Me.mazFileList.ShowHiddenFiles = True
-        Me.mazFileList.ShowSystemFiles = False
+        Me.mazFileList.LoadFolder("")
+        Me.mazFileList.rw(New System.Drawing.Font("Tahoma", 10.0!))
+        Me.mazFileList.SelectedItem(CType(Nothing, System.Windows.Forms.ListViewItem))
+        Me.mazFileList.SetShowHidden(True)
+        Me.mazFileList.sa(False)
         Me.mazFileList.Size = New System.Drawing.Size(641, 250)
         Me.mazFileList.TabIndex = 0
         '
@@ -158,7 +158,7 @@ Partial Class frmBrowse
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents mazFileList As FileListControl
+    Friend WithEvents mazFileList As ContentHost
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents btnCancel As System.Windows.Forms.Button

@@ -13,12 +13,12 @@ Public Class frmBrowse
     Public Property Path() As String
         Get
             ' The value is read back from the list, so it follows the list's current root.
-            _path = mazFileList.rootPath
+            _path = mazFileList.CurrentPath
             Return _path
         End Get
         Set(ByVal value As String)
             _path = value
-            mazFileList.rootPath = _path
+            mazFileList.LoadFolder(_path)
         End Set
     End Property
 
@@ -28,30 +28,30 @@ Public Class frmBrowse
         End Get
         Set(ByVal value As String)
             _filename = value
-            mazFileList.fileMask = _filename
+            mazFileList.rz(_filename)
         End Set
     End Property
 
-    Private Sub selectItem(ByVal fName As String) Handles mazFileList.ItemSelected
+    Private Sub selectItem(ByVal fName As String) Handles mazFileList.Activation
         btnSelect.Enabled = True
 
         txtFilename.Text = System.IO.Path.GetFileNameWithoutExtension(fName)
 
         ' The name is shown without its extension, but Filename returns the full path. For
         ' example, "a.xml" in root "C:\d" gives "C:\d\a.xml".
-        _filename = mazFileList.rootPath & "\" & txtFilename.Text & ".xml"
+        _filename = mazFileList.CurrentPath & "\" & txtFilename.Text & ".xml"
     End Sub
 
     ''' <summary>
     ''' A double click goes through the Select handler, so it gets the same overwrite prompt. The
     ''' event arguments are not used there.
     ''' </summary>
-    Private Sub mazFileList_ItemDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mazFileList.ItemDoubleClick
+    Private Sub mazFileList_ItemDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mazFileList.FileListMouse
         Button1_Click(sender, Nothing)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
-        If System.IO.File.Exists(mazFileList.rootPath & "\" & txtFilename.Text & ".xml") Then
+        If System.IO.File.Exists(mazFileList.CurrentPath & "\" & txtFilename.Text & ".xml") Then
             If MsgBox(String.Format(lang.GetText("MSG_OVERWRITE_EXISTING_ENTRY", "The entry '{0}' already exists. Overwrite it?"), txtFilename.Text), MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 DialogResult = Windows.Forms.DialogResult.OK
             Else
@@ -64,9 +64,9 @@ Public Class frmBrowse
     End Sub
 
     Private Sub txtFilename_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilename.KeyPress
-        mazFileList.fileMask = txtFilename.Text & ".xml"
+        mazFileList.rz(txtFilename.Text & ".xml")
 
-        _filename = mazFileList.rootPath & "\" & txtFilename.Text & ".xml"
+        _filename = mazFileList.CurrentPath & "\" & txtFilename.Text & ".xml"
     End Sub
 
     Private Sub frmBrowse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -77,12 +77,12 @@ Public Class frmBrowse
             lang.Translate(Me)
         End If
 
-        mazFileList.fileExtension = ".xml"
+        mazFileList.sa(".xml")
         ' Values set through Path and Filename before the form is shown are applied to the list
         ' here.
-        mazFileList.fileMask = _filename
-        mazFileList.rootPath = _path
-        mazFileList.DoubleClickActivation = True
+        mazFileList.rz(_filename)
+        mazFileList.LoadFolder(_path)
+        mazFileList.sb(True)
     End Sub
 End Class
 End Namespace

@@ -112,7 +112,7 @@ Partial Public Class frmMain
                     ' file was saved into the folder currently shown.
                     If InteractiveControl.CurrentPath().ToLower = Path.GetDirectoryName(ic.Filename).ToLower Then InteractiveControl.ExtendPath(ic.Filename)
                     InteractiveControl.UpdateViews()
-                    InteractiveControl.SelectFile(Path.GetFileName(ic.Filename))
+                    InteractiveControl.CurrentFile(Path.GetFileName(ic.Filename))
                 End If
             End If
         End If
@@ -159,11 +159,11 @@ Partial Public Class frmMain
                 End If
 
             Case Keys.F5
-                InteractiveControl.ReloadViews(False)
+                InteractiveControl.RefreshList(False)
         End Select
 
         If e.KeyCode = Keys.F5 Then
-            InteractiveControl.ReloadViews(False)
+            InteractiveControl.RefreshList(False)
         End If
 
         If e.KeyCode = Keys.Menu Then
@@ -379,7 +379,7 @@ Partial Public Class frmMain
         ' folder is opened and the file selected.
         If Environment.GetCommandLineArgs.Length > 1 Then
             ExplorerTree.SelectPath = Path.GetDirectoryName(Environment.GetCommandLineArgs(1))
-            InteractiveControl.SelectFile(Path.GetFileName(Environment.GetCommandLineArgs(1)))
+            InteractiveControl.CurrentFile(Path.GetFileName(Environment.GetCommandLineArgs(1)))
             InteractiveControl.Focus()
         End If
 
@@ -507,7 +507,7 @@ Partial Public Class frmMain
             Exit Sub
         End Try
 
-        InteractiveControl.ReloadViews(False)
+        InteractiveControl.RefreshList(False)
 
         UpdateMenuState()
         ExplorerTree.Cursor = Cursors.Default

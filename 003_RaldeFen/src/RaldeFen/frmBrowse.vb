@@ -18,12 +18,12 @@ Public Class frmBrowse
         Get
             ' Reads the list's current folder, so the result follows browsing rather than the last
             ' value set.
-            _path = FileList.ry()
+            _path = FileList.CurrentPath()
             Return _path
         End Get
         Set(ByVal value As String)
             _path = value
-            FileList.ry(_path)
+            FileList.LoadFolder(_path)
         End Set
     End Property
 
@@ -44,7 +44,7 @@ Public Class frmBrowse
         FileNameTextBox.Text = System.IO.Path.GetFileNameWithoutExtension(fileName)
         ' The extension is always replaced with ".flm"; picking "a.txt" in folder C:\Docs gives
         ' C:\Docs\a.flm.
-        _filename = FileList.ry() + "\" + FileNameTextBox.Text + ".flm"
+        _filename = FileList.CurrentPath() + "\" + FileNameTextBox.Text + ".flm"
 
     End Sub
 
@@ -57,8 +57,8 @@ Public Class frmBrowse
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
 
-        _filename = FileList.ry() + "\" + FileNameTextBox.Text + ".flm"
-        If System.IO.File.Exists(FileList.ry() + "\" + FileNameTextBox.Text + ".flm") Then
+        _filename = FileList.CurrentPath() + "\" + FileNameTextBox.Text + ".flm"
+        If System.IO.File.Exists(FileList.CurrentPath() + "\" + FileNameTextBox.Text + ".flm") Then
             ' Answering No leaves DialogResult unset, so the dialog stays open for another name.
             If MsgBox(String.Format(translator.GetText("ConfirmReplace", "'{0}' exist do you want to replace it?"), FileNameTextBox.Text), MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 DialogResult = System.Windows.Forms.DialogResult.OK
@@ -72,7 +72,7 @@ Public Class frmBrowse
     Private Sub FileNameTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FileNameTextBox.KeyPress
 
         FileList.rz(FileNameTextBox.Text + ".flm")
-        _filename = FileList.ry() + "\" + FileNameTextBox.Text + ".flm"
+        _filename = FileList.CurrentPath() + "\" + FileNameTextBox.Text + ".flm"
 
     End Sub
 
@@ -84,7 +84,7 @@ Public Class frmBrowse
         If languageFile <> String.Empty And languageFile.ToLower <> "english" Then translator.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) + "\" + languageFile + ".lang") : translator.Translate(Me)
         FileList.sa(".flm")
         FileList.rz(_filename)
-        FileList.ry(_path)
+        FileList.LoadFolder(_path)
         FileList.sb(True)
 
     End Sub

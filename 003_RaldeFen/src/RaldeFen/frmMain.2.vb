@@ -236,7 +236,7 @@ Partial Public Class frmMain
     Private Sub EnableEditingItems(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Enables the editing items only when exactly one item is selected. Any other count leaves
         ' them as they are.
-        If InteractiveControl.SelectedCount() > 0 And InteractiveControl.SelectedCount() < 2 Then
+        If InteractiveControl.SelectedItems.Count() > 0 And InteractiveControl.SelectedItems.Count() < 2 Then
             PrimaryButton.Enabled = True
             MenuItemEighth.Enabled = True
             btEdit.Enabled = True
@@ -276,7 +276,7 @@ Partial Public Class frmMain
         If InteractiveControl.Visible Then
             ' Every command is disabled when nothing or more than one item is selected, so Delete
             ' is disabled for a multiple selection as well.
-            If InteractiveControl.SelectedItem() Is Nothing OrElse InteractiveControl.SelectedItemList().Count > 1 Then
+            If InteractiveControl.SelectedItem() Is Nothing OrElse InteractiveControl.SelectedItems().Count > 1 Then
                 OpenButtonItem.Enabled = False
                 PrintButtonItem.Enabled = False
                 ExitButtonItem.Enabled = False
@@ -600,7 +600,7 @@ Partial Public Class frmMain
 
 
                 If e.Data.GetDataPresent(DataFormats.FileDrop) Then
-                    TargetDir = InteractiveControl.WorkingDir() & "\"
+                    TargetDir = InteractiveControl.CurrentPath() & "\"
                     If Not TargetDir = String.Empty Then
                         FilToWrite = CType(e.Data.GetData(DataFormats.FileDrop), String())
 

@@ -15,7 +15,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub CutFilesToClipboard(ByVal e As Object, ByVal as1 As EventArgs)
         If InteractiveControl.Visible Then
-            If InteractiveControl.GetSelectetFiles Is Nothing = False Then
+            If InteractiveControl.SelectedFiles Is Nothing = False Then
                 Dim dataObj As New DataObject
                 ' The effect is written into a stream as a four-byte little-endian value, the
                 ' layout the shell uses for "Preferred DropEffect", so Explorer also sees these
@@ -25,7 +25,7 @@ Partial Public Class frmMain
                 audioData.Write(Bytes1, 0, Bytes1.Length)
 
                 Dim DropList As New Specialized.StringCollection
-                DropList.AddRange(InteractiveControl.GetSelectetFiles)
+                DropList.AddRange(InteractiveControl.SelectedFiles)
                 dataObj.SetFileDropList(DropList)
                 dataObj.SetData("Preferred DropEffect", audioData)
                 My.Computer.Clipboard.SetDataObject(dataObj)
@@ -55,7 +55,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub CopyFilesToClipboard(ByVal e As Object, ByVal as1 As EventArgs)
         If InteractiveControl.Visible Then
-            If InteractiveControl.GetSelectetFiles Is Nothing = False Then
+            If InteractiveControl.SelectedFiles Is Nothing = False Then
                 Dim dataObj As New DataObject
                 Dim Bytes1 As Byte() = {5, 0, 0, 0}
                 Dim audioData As New IO.MemoryStream()
@@ -63,7 +63,7 @@ Partial Public Class frmMain
 
                 Dim DropList As New Specialized.StringCollection
 
-                DropList.AddRange(InteractiveControl.GetSelectetFiles)
+                DropList.AddRange(InteractiveControl.SelectedFiles)
                 dataObj.SetFileDropList(DropList)
                 dataObj.SetData("Preferred DropEffect", audioData)
                 My.Computer.Clipboard.SetDataObject(dataObj)
@@ -148,7 +148,7 @@ Partial Public Class frmMain
                         InteractiveControl.RefreshFileView = False
                         ' filenames holds the last file attempted, so after a copy the view opens
                         ' at that name.
-                        InteractiveControl.OpenPath(Path.GetFileName(filenames))
+                        InteractiveControl.CurrentFile(Path.GetFileName(filenames))
                         Return
                     Case DropMode.Move
                         InteractiveControl.RefreshFileView = False
@@ -236,7 +236,7 @@ Partial Public Class frmMain
 
 
     Private Sub RefreshView(ByVal e As Object, ByVal as1 As EventArgs)
-        InteractiveControl.RefreshFiles()
+        InteractiveControl.RefreshList()
     End Sub
 
     ''' <summary>
@@ -530,7 +530,7 @@ Partial Public Class frmMain
 
         Try
 
-            Dim filterList As String() = InteractiveControl.GetSelectetFiles
+            Dim filterList As String() = InteractiveControl.SelectedFiles
             For Each item As String In filterList
 
                 If File.Exists(item) = True Then
@@ -592,7 +592,7 @@ Partial Public Class frmMain
     Private Sub ExtractSelectedFiles(ByVal e As Object, ByVal as1 As EventArgs)
 
 
-        Dim filterList As String() = InteractiveControl.GetSelectetFiles
+        Dim filterList As String() = InteractiveControl.SelectedFiles
         For Each item As String In filterList
             If File.Exists(item) = True Then
 
@@ -622,8 +622,8 @@ Partial Public Class frmMain
     ''' "D:\NC\A.m32", using its long program name.
     ''' </summary>
     Private Sub ConvertSelectedFilesToFormat(ByVal e As Object, ByVal as1 As EventArgs)
-        If InteractiveControl.GetSelectetFiles Is Nothing = False Then
-            Dim filterList As String() = InteractiveControl.GetSelectetFiles
+        If InteractiveControl.SelectedFiles Is Nothing = False Then
+            Dim filterList As String() = InteractiveControl.SelectedFiles
 
             Dim index As Integer = 0
 

@@ -203,13 +203,13 @@ Partial Public Class frmMain
 
             ' The full path is the list's folder plus the item text joined with a backslash, so
             ' the item text must be a bare file name.
-            Dim Fn As String = InteractiveControl.FolderPath & "\" & InteractiveControl.SelectedItems(0).Text
+            Dim Fn As String = InteractiveControl.CurrentPath & "\" & InteractiveControl.SelectedItems(0).Text
 
 
             '********************************************************************************************************
             '   dim filename2
             '********************************************************************************************************
-            Dim Fn2 As String = InteractiveControl.FolderPath & "\" & InteractiveControl.SelectedItems(1).Text
+            Dim Fn2 As String = InteractiveControl.CurrentPath & "\" & InteractiveControl.SelectedItems(1).Text
 
 
             '********************************************************************************************************
@@ -416,7 +416,7 @@ Partial Public Class frmMain
         ' The file comes from whichever view is visible. If neither is visible, an empty name is
         ' passed on.
         If InteractiveControl.Visible Then
-            myProg = InteractiveControl.SelectedFileName
+            myProg = InteractiveControl.CurrentFile
 
 
         ElseIf Favorite.Visible Then

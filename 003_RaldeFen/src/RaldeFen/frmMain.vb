@@ -579,7 +579,7 @@ Partial Public Class frmMain
 
 
         If (InteractiveControl.Visible) Then
-            InteractiveControl.GetSelectedFile()
+            InteractiveControl.CurrentFile()
         ElseIf (SearchView.Visible) Then
             SearchView.GetRootPath()
         End If
@@ -587,9 +587,9 @@ Partial Public Class frmMain
         ' A machine setting, False by default, decides whether the selected file is sent over the
         ' serial link or passed to the export window.
         If (_machineSettings.ReadBool(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285876058), False)) Then
-            SendToDevice(InteractiveControl.GetSelectedFile(), SelectionComboBox.Text, False)
+            SendToDevice(InteractiveControl.CurrentFile(), SelectionComboBox.Text, False)
         Else
-            ProcessFile(InteractiveControl.GetSelectedFile(), False)
+            ProcessFile(InteractiveControl.CurrentFile(), False)
         End If
 
     End Sub
