@@ -603,7 +603,7 @@ Partial Public Class frmMain
                     Dim TemP22 As String = IO.Path.GetTempFileName()
                     Dim TemP68 As String = IO.Path.GetTempFileName()
                     Dim TemPpp As String = IO.Path.ChangeExtension(item, ".P68")
-                    NullHost.P68Generator(TemP2, String.Empty, TemP68, TemP22, TemPpp)
+                    NullHost.P68Generator(item, String.Empty, TemP68, TemP22, TemPpp)
                 ElseIf Result = LocalizedText.MachineType.Model640 Then
                     Dim tempp As String = Path.GetTempFileName()
                     Dim ppp As String = Path.ChangeExtension(item, ".PP3")
@@ -676,7 +676,7 @@ Partial Public Class frmMain
                     pr = Path.GetFileNameWithoutExtension(item)
 
                     ' Both calls share temp2, temp68 and temppp, so they must run in this order.
-                    NullHost.P68genarator(item, ge, temp2, temp68, temppp)
+                    NullHost.P68Generator(item, ge, temp2, temp68, temppp)
                     NullHost.P68Generator(p, pr, temp68, temp2, temppp, pp, Result)
 
                 End If
