@@ -191,6 +191,7 @@ namespace DevComponents.DotNetBar
         public bool HideControlsWhenCollapsed { get; set; }
         public eCollapseDirection CollapseDirection { get; set; }
         public string TitleTextAlignment { get; set; }
+        public Color DisabledBackColor { get; set; }
     }
 
     public class ButtonX : Button
@@ -291,20 +292,24 @@ namespace DevComponents.DotNetBar
         public ElementStyle StyleMouseDown { get; set; } = new ElementStyle();
     }
 
-    public class SuperTabItem : TabItem { }
+    public class SuperTabItem : TabItem { public bool GlobalItem { get; set; } }
 
     public class SuperTabControlBox
     {
         public SubItemsCollection SubItems { get; } = new SubItemsCollection(null);
         public BaseItem MenuBox { get; } = new BaseItem { Visible = false };
         public BaseItem CloseBox { get; } = new BaseItem { Visible = false };
+        public string Name { get; set; }
     }
 
-    public class SuperTabControl : TabControl
+    public class SuperTabControl : TabControl, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public SuperTabControlBox ControlBox { get; } = new SuperTabControlBox();
         public Font TabFont { get; set; }
         public bool ReorderTabsEnabled { get; set; }
+        public Size FixedTabSize { get; set; }
         protected override Control Attached(BaseItem tab) => (tab as SuperTabItem)?.AttachedControl;
     }
 

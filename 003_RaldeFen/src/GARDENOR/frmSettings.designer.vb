@@ -987,7 +987,6 @@ Partial Class frmSettings
         Me.Controls.Add(Me.PanelEx1)
         Me.DoubleBuffered = True
         Me.Font = New System.Drawing.Font(Global.ac.oe(-1020368339), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmSettings"
         Me.Padding = New System.Windows.Forms.Padding(5, 3, 5, 3)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent

@@ -11,6 +11,7 @@ Public Class frmSettings
     Private HasChanged As Boolean = False
     Private OldIndex As Integer = -1
     Private Lang As New GARDENOR.cLanguage.CLanguage
+    Private AppSettings As New Global.Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
 
     Sub New()
         ' Dieser Aufruf ist erforderlich, wenn WinForms Designer verwendet wird.
@@ -58,9 +59,9 @@ Public Class frmSettings
         Next
         MySettings = New cSettings(String.Empty)
         MySettings.SetType = cSettings.SettingsType.INI
-        Dim language As String = frmMain.Settings.ReadString("System\GARDENOR", "Language", String.Empty)
+        Dim language As String = AppSettings.ReadString("Options", "Language", String.Empty)
         If language <> String.Empty And language.ToLower <> "Viewer_Settings_File" Then
-            Lang.LanguageFile = Path.GetDirectoryName(Application.ExecutablePath) & "\" & language & ".ini"
+            Lang.LanguageFile = Path.GetDirectoryName(Application.ExecutablePath) & "\" & language & ".lng"
             Lang.Translate(Me)
         End If
 
@@ -88,7 +89,7 @@ Public Class frmSettings
         cmbLanguage.Items.Clear()
         cmbLanguage.Items.Add("Viewer_Settings_File")
         Try
-            Dim files() As String = Directory.GetFiles(Path.GetDirectoryName(Application.ExecutablePath), "*.ini")
+            Dim files() As String = Directory.GetFiles(Path.GetDirectoryName(Application.ExecutablePath), "*.lng")
             For Each itm As String In files
                 cmbLanguage.Items.Add(Path.GetFileNameWithoutExtension(itm))
             Next
@@ -126,7 +127,7 @@ Public Class frmSettings
     
     Private Sub ReloadMachines()
         cmbMachines.Items.Clear()
-        For Each itm As String In Directory.GetFiles(frmMain.SettingsPath, "*.sne")
+        For Each itm As String In Directory.GetFiles(RaldeFen.frmMain.SettingsPath, "*.ini")
             cmbMachines.Items.Add(Path.GetFileNameWithoutExtension(itm))
         Next
     End Sub
@@ -142,7 +143,7 @@ Public Class frmSettings
         End If
 
 
-        Dim tmp As New cIni(mID)
+        Dim tmp As New Global.Settings.Ini(mID)
         Dim i As Integer = 1
         Do
             Dim xSect As String = tmp.GetString("list", i.ToString, String.Empty)
@@ -173,25 +174,25 @@ Public Class frmSettings
         End If
 
         If cmbMachines.Text <> String.Empty Then
-            txtCncNetIni.Text = frmMain.Settings.ReadString(Global.ac.oe(-1020363186), "UserInterface.RootPath", String.Empty)
+            txtCncNetIni.Text = AppSettings.ReadString(Global.ac.oe(-1020363186), "UserInterface.RootPath", String.Empty)
             If txtCncNetIni.Text <> String.Empty Then
                 LoadMsnFile(cmbCncNetMaskin, txtCncNetIni.Text)
             End If
 
-            MySettings.Path = frmMain.SettingsPath & "\" & cmbMachines.Text & ".sne"
-            MySettings.LoadSetting("Options.ComPort", cmbPort, Global.ac.oe(-1020394801))
-            MySettings.LoadSetting("Options.Baud", cmbBaud, Global.ac.oe(-1020358081))
-            MySettings.LoadSetting("Options.Control", cmbControl, Global.ac.oe(-1020392754))
-            MySettings.LoadSetting("Options.SendPath", txtSendPath, "...")
-            MySettings.LoadSetting("Options.RecPath", txtRecPath, "...")
-            MySettings.LoadSetting("Options.FTPRoot", txtRootPath, "...")
+            MySettings.Path = RaldeFen.frmMain.SettingsPath & "\" & cmbMachines.Text & ".ini"
+            MySettings.LoadSetting(StringResolver.Resolve(1285870046), cmbPort, StringResolver.Resolve(1285868246), Global.ac.oe(-1020394801))
+            MySettings.LoadSetting(StringResolver.Resolve(1285870068), cmbBaud, StringResolver.Resolve(1285868246), Global.ac.oe(-1020358081))
+            MySettings.LoadSetting(StringResolver.Resolve(1285870032), cmbControl, StringResolver.Resolve(1285868246), Global.ac.oe(-1020392754))
+            MySettings.LoadSetting("SendPath", txtSendPath, "Options", "...")
+            MySettings.LoadSetting("RecPath", txtRecPath, "Options", "...")
+            MySettings.LoadSetting("RootPath", txtRootPath, "Options", "...")
             MySettings.LoadSetting("Options.UseRevisions", chkUseRevisions, True)
             MySettings.LoadSetting("Options.AddLeadingZeros", chkLeadingZeros, True)
             MySettings.LoadSetting("Options.SortNumeric", chkSortNumeric, True)
-            MySettings.LoadSetting(Global.ac.oe(-1020360453), txtFileExtension, Global.ac.oe(-1020388643))
+            MySettings.LoadSetting("Extension", txtFileExtension, "Options", Global.ac.oe(-1020388643))
             MySettings.LoadSetting("Special.List.FileExtensions", txtFileExtensions, Global.ac.oe(-1020351929))
-            MySettings.LoadSetting("Options.Preview.Language", cmbPreviewLanguage, frmMain.Settings.ReadString("System\GARDENOR", "Language", "Viewer_Settings_File"))
-            MySettings.LoadSetting("Options.PrintFont", chkInch, False)
+            MySettings.LoadSetting("Preview.Language", cmbPreviewLanguage, "Settings", AppSettings.ReadString("Options", "Language", "Viewer_Settings_File"))
+            MySettings.LoadSetting("Preview.Inch", chkInch, "Settings", False)
             MySettings.LoadSetting("Options.PrintIndex", rbAdjustWidth, True)
             MySettings.LoadSetting(Global.ac.oe(-1020351609), rbUseFont)
             MySettings.LoadSetting("Options.PrintIndexFlip", chkPrintIndex, True)
@@ -224,7 +225,7 @@ Public Class frmSettings
 
         If xSet <> String.Empty Then
             'Datei anlegen
-            File.WriteAllText(frmMain.SettingsPath & "\" & xSet & ".sne", "[Options]")
+            File.WriteAllText(RaldeFen.frmMain.SettingsPath & "\" & xSet & ".ini", "[Options]")
         End If
 
         'neu laden
@@ -238,32 +239,32 @@ Public Class frmSettings
     End Sub
 
     Private Sub SaveSettings(ByVal xFile As String)
-        MySettings.Path = frmMain.SettingsPath & "\" & xFile & ".sne"
-        MySettings.SaveSetting("Options.ComPort", cmbPort, "System\GARDENOR")
-        MySettings.SaveSetting("Options.Baud", cmbBaud, "System\GARDENOR")
-        MySettings.SaveSetting("Options.Control", cmbControl, "System\GARDENOR")
-        MySettings.SaveSetting("Options.SendPath", txtSendPath, "System\GARDENOR")
-        MySettings.SaveSetting("Options.RecPath", txtRecPath, "System\GARDENOR")
-        MySettings.SaveSetting("Options.FTPRoot", txtRootPath, "System\GARDENOR")
-        MySettings.SaveSetting("Options.UseRevisions", chkUseRevisions, "System\GARDENOR")
-        MySettings.SaveSetting("Options.AddLeadingZeros", chkLeadingZeros, "System\GARDENOR")
-        MySettings.SaveSetting("Options.SortNumeric", chkSortNumeric, "System\GARDENOR")
-        MySettings.SaveSetting(Global.ac.oe(-1020360453), txtFileExtension, "System\GARDENOR")
-        MySettings.SaveSetting("Special.List.FileExtensions", txtFileExtensions, "System\GARDENOR")
-        MySettings.SaveSetting("Options.Preview.Language", cmbPreviewLanguage, "System\GARDENOR")
-        MySettings.SaveSetting("Options.PrintFont", chkInch, "System\GARDENOR")
-        MySettings.SaveSetting("Options.PrintIndex", rbAdjustWidth, "System\GARDENOR")
-        MySettings.SaveSetting(Global.ac.oe(-1020351609), rbUseFont, "System\GARDENOR")
-        MySettings.SaveSetting("Options.PrintIndexFlip", chkPrintIndex, "System\GARDENOR")
-        MySettings.SaveSetting("Options.PrintFontFamily", fdPrintFont, "System\GARDENOR")
+        MySettings.Path = RaldeFen.frmMain.SettingsPath & "\" & xFile & ".ini"
+        MySettings.SaveSetting(StringResolver.Resolve(1285870046), cmbPort, StringResolver.Resolve(1285868246))
+        MySettings.SaveSetting(StringResolver.Resolve(1285870068), cmbBaud, StringResolver.Resolve(1285868246))
+        MySettings.SaveSetting(StringResolver.Resolve(1285870032), cmbControl, StringResolver.Resolve(1285868246))
+        MySettings.SaveSetting("SendPath", txtSendPath, "Options")
+        MySettings.SaveSetting("RecPath", txtRecPath, "Options")
+        MySettings.SaveSetting("RootPath", txtRootPath, "Options")
+        MySettings.SaveSetting("Options.UseRevisions", chkUseRevisions, "General")
+        MySettings.SaveSetting("Options.AddLeadingZeros", chkLeadingZeros, "General")
+        MySettings.SaveSetting("Options.SortNumeric", chkSortNumeric, "General")
+        MySettings.SaveSetting("Extension", txtFileExtension, "Options")
+        MySettings.SaveSetting("Special.List.FileExtensions", txtFileExtensions, "General")
+        MySettings.SaveSetting("Preview.Language", cmbPreviewLanguage, "Settings")
+        MySettings.SaveSetting("Preview.Inch", chkInch, "Settings")
+        MySettings.SaveSetting("Options.PrintIndex", rbAdjustWidth, "General")
+        MySettings.SaveSetting(Global.ac.oe(-1020351609), rbUseFont, "General")
+        MySettings.SaveSetting("Options.PrintIndexFlip", chkPrintIndex, "General")
+        MySettings.SaveSetting("Options.PrintFontFamily", fdPrintFont, "General")
     End Sub
 
 #Region "Button Funktionen"
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         SaveSettings(cmbMachines.Text)
 
-        frmMain.Settings.WriteString("System\GARDENOR", "Language", cmbLanguage.Text)
-        frmMain.Settings.WriteString(Global.ac.oe(-1020363186), "UserInterface.RootPath", txtCncNetIni.Text)
+        AppSettings.WriteString("Options", "Language", cmbLanguage.Text)
+        AppSettings.WriteString(Global.ac.oe(-1020363186), "UserInterface.RootPath", txtCncNetIni.Text)
         MySettings.SaveSetting("Options.cncNetMachine", cmbCncNetMaskin, Global.ac.oe(-1020363186))
         HasChanged = False
         btnSave.Enabled = False

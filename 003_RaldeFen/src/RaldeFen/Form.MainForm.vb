@@ -183,7 +183,7 @@ Partial Public Class frmMain
     ''' Редактирование настроек
     ''' </summary>
     Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim stg As New frmSettings
+        Dim stg As New GARDENOR.frmSettings
         stg.SelectedMachine = SelectionComboBox.Text
         stg.ShowDialog()
 

@@ -80,8 +80,8 @@ Public Class frmBrowse
 
         ' Settings must be assigned before the form loads; otherwise settingsIni is Nothing and
         ' this call throws.
-        Dim languageFile As String = settingsIni.ReadString("Language", "File", String.Empty)
-        If languageFile <> String.Empty And languageFile.ToLower <> "english" Then translator.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) + "\" + languageFile + ".lang" : translator.Translate(Me)
+        Dim languageFile As String = settingsIni.ReadString("Options", "Language", String.Empty)
+        If languageFile <> String.Empty And languageFile.ToLower <> "english" Then translator.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) + "\" + languageFile + ".lng" : translator.Translate(Me)
         FileList.sa(".flm")
         FileList.rz(_filename)
         FileList.ry(_path)

@@ -24,7 +24,7 @@ Public Class frmFirstStart
     Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
         ' The language goes to the shared file, and the editor and sorting go to the per-machine
         ' file.
-        oIniSettings.WriteString("Main", "Language", languageComboBox.Text)
+        oIniSettings.WriteString("Options", "Language", languageComboBox.Text)
         oIniCurrentMachine.WriteString("Main", "Editor", extensionComboBox.Text)
         oIniCurrentMachine.WriteBool("Main", "SortFiles", currentMachineCheckBox.Checked)
         Me.Close()
@@ -73,7 +73,7 @@ Public Class frmFirstStart
         Catch
         End Try
 
-        sLanguage = oIniSettings.ReadString("Main", "Language", "German")
+        sLanguage = oIniSettings.ReadString("Options", "Language", "German")
         sEditor = oIniCurrentMachine.ReadString("Main", "Editor", "German")
         bChecked = oIniCurrentMachine.ReadBool("Main", "SortFiles", False)
 
@@ -83,7 +83,7 @@ Public Class frmFirstStart
         SetItem(extensionComboBox, sEditor)
         currentMachineCheckBox.Checked = bChecked
 
-        oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\" & sLanguage & ".lng"
+        oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & sLanguage & ".lng"
         oLanguage.Unicode = True
         oLanguage.Translate(Me, Me)
     End Sub
@@ -95,9 +95,9 @@ Public Class frmFirstStart
         If bSetEvent = False Then
             Dim sLanguage As String
             bSetEvent = True
-            sLanguage = oIniSettings.ReadString("Main", "Language", "German")
+            sLanguage = oIniSettings.ReadString("Options", "Language", "German")
             oLanguage = New Language.Language
-            oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\" & languageComboBox.Text & ".lng"
+            oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & languageComboBox.Text & ".lng"
             oLanguage.Unicode = True
             oLanguage.Translate(Me, Me)
             bSetEvent = False
@@ -109,7 +109,7 @@ Public Class frmFirstStart
         ' selected language over language.lng.
         bSetEvent = True
         oLanguage = New Language.Language
-        oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\lng\language.lng"
+        oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\language.lng"
         oLanguage.Unicode = True
         oLanguage.Translate(Me, Me)
         bSetEvent = False

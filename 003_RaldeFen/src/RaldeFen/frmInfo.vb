@@ -286,11 +286,11 @@ Public Class frmInfo
 
     Private Sub frmInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' mSettings must be set before the form loads.
-        Dim Language = mSettings.ReadString("General", "Language", String.Empty)
+        Dim Language = mSettings.ReadString("Options", "Language", String.Empty)
         ' An empty value or "english" in any case keeps the built-in texts. Otherwise the file is
-        ' "<exe folder>\<Language>.ini".
+        ' "<exe folder>\<Language>.lng".
         If Language <> String.Empty And Language.ToLower <> "english" Then
-            mLanguage.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Language & ".ini"
+            mLanguage.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Language & ".lng"
             ' The folder path is saved and restored around Translate so it is not replaced by
             ' translated text.
             Dim txt As String = DirectoryBox.Text
@@ -316,7 +316,7 @@ Public Class frmInfo
 
         Dim tFilename As String = System.IO.Path.GetTempFileName
 
-        frmView.sLang = mSettings.ReadString("General", "Language", String.Empty)
+        frmView.sLang = mSettings.ReadString("Options", "Language", String.Empty)
         If TempFileName <> String.Empty Then
             FileToOpen = TempFileName
         Else

@@ -167,7 +167,7 @@ Partial Public Class frmMain
             ElseIf SearchView.Visible Then
                 Filename = SearchView.SelectedFilename()
             End If
-            OpenViewer(Filename, _appSettings.ReadString("General", "Language", String.Empty), False)
+            OpenViewer(Filename, _appSettings.ReadString("Options", "Language", String.Empty), False)
         End If
     End Sub
 

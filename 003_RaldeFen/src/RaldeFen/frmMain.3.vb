@@ -458,8 +458,8 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Shows the first-start dialog, then reloads texts from "&lt;LANGUAGE&gt;.lng" in the program
-    ''' folder. For example, LANGUAGE=en loads "&lt;program folder&gt;\en.lng". With no language
+    ''' Shows the first-start dialog, then reloads texts from "&lt;Language&gt;.lng" in the program
+    ''' folder. For example, Options/Language=en loads "&lt;program folder&gt;\en.lng". With no language
     ''' set, only the panel title and the layout are refreshed.
     ''' </summary>
     Private Sub ApplyLanguageSettings(ByVal e As Object, ByVal as1 As EventArgs)
@@ -467,8 +467,8 @@ Partial Public Class frmMain
         Form.Settings = _appSettings
         Form.CurrentMachine = _machineSettings
         Form.ShowDialog(Me)
-        If _appSettings.ReadString("General", "LANGUAGE", String.Empty) = String.Empty = False Then
-            _language.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("General", "LANGUAGE", String.Empty) & ".lng"
+        If _appSettings.ReadString("Options", "Language", String.Empty) = String.Empty = False Then
+            _language.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("Options", "Language", String.Empty) & ".lng"
             _language.Unicode = True
             _language.Translate(Me, Me)
             _language.Translate(TreeContextMenu, Me)
@@ -477,7 +477,7 @@ Partial Public Class frmMain
 
             ' The converter loads the same language file so that its messages match the interface
             ' language.
-            Me._fileConverter.LanguageFile(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("General", "LANGUAGE", String.Empty) & ".lng")
+            Me._fileConverter.LanguageFile(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & _appSettings.ReadString("Options", "Language", String.Empty) & ".lng")
             With MainRibbon.SystemText
                 .MaximizeRibbonText = _language.GetText(13184, 13198, 13089)
                 .MinimizeRibbonText = _language.GetText(13184, 13128, 12771)

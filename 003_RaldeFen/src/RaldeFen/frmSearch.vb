@@ -137,11 +137,11 @@ Public Class frmSearch
         Dim f As String
 
         'Language
-        f = i.ReadString("Language", "File", String.Empty)
+        f = i.ReadString("Options", "Language", String.Empty)
         ' An empty setting, or English in any letter case, keeps the designer's English texts.
         If f <> String.Empty And f.ToLower <> "english" Then
-            ' For a setting of German this loads Languages\German.ini from the program's folder.
-            l.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Languages\" & f & ".ini"
+            ' For a setting of German this loads German.lng from the program's folder.
+            l.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & f & ".lng"
             l.Translate(Me)
         End If
 

@@ -38,10 +38,10 @@ Public Class frmSelectMazak
     End Function
 
     Private Sub Form_Language(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ldg As New Settings.Ini(SettingsPath() & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
+        Dim ldg As New Settings.Ini(frmMain.SettingsPath() & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
         Dim lg As New Language.Language
         ' The language file is read from the executable's folder, not the settings folder.
-        lg.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & ldg.ReadString("Language", "FileName", String.Empty) & ".ini"
+        lg.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & ldg.ReadString("Options", "Language", String.Empty) & ".lng"
         lg.Unicode = True
         lg.Translate(Me, Me)
     End Sub

@@ -14,118 +14,118 @@ Namespace RaldeFen
         Private Sub PopulateInfoList(ByVal Ver As String, ByVal x As Integer)
             ' Columns and items are both cleared first, so calling this again on a change of
             ' family or speed replaces the list instead of adding to it.
-            PortListView().Items.Clear()
-            PortListView().Columns.Clear()
+            PortListView.Items.Clear()
+            PortListView.Columns.Clear()
             Select Case Ver
                 Case StringResolver.jy(1285836518)
 
-                    PortListView().Columns.Add(StringResolver.jy(1285856009)).Width = 75
-                    PortListView().Columns.Add(StringResolver.jy(1285856025)).Width = 200
-                    PortListView().Items.Add(StringResolver.jy(1285856037)).SubItems.Add(StringResolver.jy(1285856047))
-                    PortListView().Items.Add(StringResolver.jy(1285856063)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285856200)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285856213)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Columns.Add(StringResolver.jy(1285856009)).Width = 75
+                    PortListView.Columns.Add(StringResolver.jy(1285856025)).Width = 200
+                    PortListView.Items.Add(StringResolver.jy(1285856037)).SubItems.Add(StringResolver.jy(1285856047))
+                    PortListView.Items.Add(StringResolver.jy(1285856063)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285856200)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285856213)).SubItems.Add(StringResolver.jy(1285834053))
 
-                    PortListView().Items.Add(StringResolver.jy(1285856222)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285856235)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285856222)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285856235)).SubItems.Add(StringResolver.jy(1285834053))
                     ' Only the speeds listed here have their own row values. Any other x,
                     ' including zero or negative, falls to Case Else and gets the shared default
                     ' value.
                     Select Case x
                         Case 2400
-                            PortListView().Items.Add(StringResolver.jy(1285856244)).SubItems.Add(StringResolver.jy(1285840373))
-                            PortListView().Items.Add(StringResolver.jy(1285856129)).SubItems.Add(StringResolver.jy(1285840373))
+                            PortListView.Items.Add(StringResolver.jy(1285856244)).SubItems.Add(StringResolver.jy(1285840373))
+                            PortListView.Items.Add(StringResolver.jy(1285856129)).SubItems.Add(StringResolver.jy(1285840373))
                         Case 4800
-                            PortListView().Items.Add(StringResolver.jy(1285856244)).SubItems.Add(StringResolver.jy(1285846998))
-                            PortListView().Items.Add(StringResolver.jy(1285856129)).SubItems.Add(StringResolver.jy(1285846998))
+                            PortListView.Items.Add(StringResolver.jy(1285856244)).SubItems.Add(StringResolver.jy(1285846998))
+                            PortListView.Items.Add(StringResolver.jy(1285856129)).SubItems.Add(StringResolver.jy(1285846998))
                         Case 9600
-                            PortListView().Items.Add(StringResolver.jy(1285856244)).SubItems.Add(StringResolver.jy(1285835982))
-                            PortListView().Items.Add(StringResolver.jy(1285856129)).SubItems.Add(StringResolver.jy(1285835982))
+                            PortListView.Items.Add(StringResolver.jy(1285856244)).SubItems.Add(StringResolver.jy(1285835982))
+                            PortListView.Items.Add(StringResolver.jy(1285856129)).SubItems.Add(StringResolver.jy(1285835982))
                         Case Else
-                            PortListView().Items.Add(StringResolver.jy(1285856244)).SubItems.Add(StringResolver.jy(1285833378))
-                            PortListView().Items.Add(StringResolver.jy(1285856129)).SubItems.Add(StringResolver.jy(1285833378))
+                            PortListView.Items.Add(StringResolver.jy(1285856244)).SubItems.Add(StringResolver.jy(1285833378))
+                            PortListView.Items.Add(StringResolver.jy(1285856129)).SubItems.Add(StringResolver.jy(1285833378))
                     End Select
                 ' These two Ver values share one layout, so a change here affects both families.
                 Case StringResolver.jy(1285827643), StringResolver.jy(1285845206)
-                    PortListView().Columns.Add(StringResolver.jy(1285856138)).Width = 75
-                    PortListView().Columns.Add(StringResolver.jy(1285856025)).Width = 200
+                    PortListView.Columns.Add(StringResolver.jy(1285856138)).Width = 75
+                    PortListView.Columns.Add(StringResolver.jy(1285856025)).Width = 200
                     Select Case x
                         Case 4800
-                            PortListView().Items.Add(StringResolver.jy(1285848094)).SubItems.Add(StringResolver.jy(1285835806))
+                            PortListView.Items.Add(StringResolver.jy(1285848094)).SubItems.Add(StringResolver.jy(1285835806))
                         Case Else
-                            PortListView().Items.Add(StringResolver.jy(1285848094)).SubItems.Add(StringResolver.jy(1285833378))
+                            PortListView.Items.Add(StringResolver.jy(1285848094)).SubItems.Add(StringResolver.jy(1285833378))
                     End Select
 
-                    PortListView().Items.Add(StringResolver.jy(1285823909)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285823572)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285823495)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285823542)).SubItems.Add(StringResolver.jy(1285835814))
-                    PortListView().Items.Add(StringResolver.jy(1285823721)).SubItems.Add(StringResolver.jy(1285835814))
-                    PortListView().Items.Add(StringResolver.jy(1285823630)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285824321)).SubItems.Add(StringResolver.jy(1285835830))
-                    PortListView().Items.Add(StringResolver.jy(1285823996)).SubItems.Add(StringResolver.jy(1285835814))
-                    PortListView().Items.Add(StringResolver.jy(1285823916)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285823681)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285823909)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285823572)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285823495)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285823542)).SubItems.Add(StringResolver.jy(1285835814))
+                    PortListView.Items.Add(StringResolver.jy(1285823721)).SubItems.Add(StringResolver.jy(1285835814))
+                    PortListView.Items.Add(StringResolver.jy(1285823630)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285824321)).SubItems.Add(StringResolver.jy(1285835830))
+                    PortListView.Items.Add(StringResolver.jy(1285823996)).SubItems.Add(StringResolver.jy(1285835814))
+                    PortListView.Items.Add(StringResolver.jy(1285823916)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285823681)).SubItems.Add(StringResolver.jy(1285834053))
 
-                    PortListView().Items.Add(StringResolver.jy(1285824427)).SubItems.Add(StringResolver.jy(1285835830))
-                    PortListView().Items.Add(StringResolver.jy(1285824485)).SubItems.Add(StringResolver.jy(1285856150))
+                    PortListView.Items.Add(StringResolver.jy(1285824427)).SubItems.Add(StringResolver.jy(1285835830))
+                    PortListView.Items.Add(StringResolver.jy(1285824485)).SubItems.Add(StringResolver.jy(1285856150))
                 Case StringResolver.jy(1285827665)
-                    PortListView().Columns.Add(StringResolver.jy(1285856009)).Width = 75
-                    PortListView().Columns.Add(StringResolver.jy(1285856025)).Width = 200
+                    PortListView.Columns.Add(StringResolver.jy(1285856009)).Width = 75
+                    PortListView.Columns.Add(StringResolver.jy(1285856025)).Width = 200
                     Select Case x
                         Case 4800
-                            PortListView().Items.Add(StringResolver.jy(1285856188)).SubItems.Add(StringResolver.jy(1285835806))
+                            PortListView.Items.Add(StringResolver.jy(1285856188)).SubItems.Add(StringResolver.jy(1285835806))
                         Case Else
-                            PortListView().Items.Add(StringResolver.jy(1285856188)).SubItems.Add(StringResolver.jy(1285833378))
+                            PortListView.Items.Add(StringResolver.jy(1285856188)).SubItems.Add(StringResolver.jy(1285833378))
                     End Select
 
-                    PortListView().Items.Add(StringResolver.jy(1285855814)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285855824)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285855834)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285855844)).SubItems.Add(StringResolver.jy(1285835814))
-                    PortListView().Items.Add(StringResolver.jy(1285855854)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285855864)).SubItems.Add(StringResolver.jy(1285835814))
-                    PortListView().Items.Add(StringResolver.jy(1285855746)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285855814)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285855824)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285855834)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285855844)).SubItems.Add(StringResolver.jy(1285835814))
+                    PortListView.Items.Add(StringResolver.jy(1285855854)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285855864)).SubItems.Add(StringResolver.jy(1285835814))
+                    PortListView.Items.Add(StringResolver.jy(1285855746)).SubItems.Add(StringResolver.jy(1285835798))
                 Case StringResolver.jy(1285827710)
-                    PortListView().Columns.Add(StringResolver.jy(1285855756)).Width = 75
-                    PortListView().Columns.Add(StringResolver.jy(1285856025)).Width = 200
+                    PortListView.Columns.Add(StringResolver.jy(1285855756)).Width = 75
+                    PortListView.Columns.Add(StringResolver.jy(1285856025)).Width = 200
 
                     Select Case x
                         Case 2400
-                            PortListView().Items.Add(StringResolver.jy(1285836834)).SubItems.Add(StringResolver.jy(1285835814))
+                            PortListView.Items.Add(StringResolver.jy(1285836834)).SubItems.Add(StringResolver.jy(1285835814))
                         Case 4800
-                            PortListView().Items.Add(StringResolver.jy(1285836834)).SubItems.Add(StringResolver.jy(1285835806))
+                            PortListView.Items.Add(StringResolver.jy(1285836834)).SubItems.Add(StringResolver.jy(1285835806))
                         Case Else
-                            PortListView().Items.Add(StringResolver.jy(1285836834)).SubItems.Add(StringResolver.jy(1285833378))
+                            PortListView.Items.Add(StringResolver.jy(1285836834)).SubItems.Add(StringResolver.jy(1285833378))
                     End Select
 
-                    PortListView().Items.Add(StringResolver.jy(1285836845)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285855771)).SubItems.Add(StringResolver.jy(1285845564))
-                    PortListView().Items.Add(StringResolver.jy(1285855778)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285855789)).SubItems.Add(StringResolver.jy(1285835814))
+                    PortListView.Items.Add(StringResolver.jy(1285836845)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285855771)).SubItems.Add(StringResolver.jy(1285845564))
+                    PortListView.Items.Add(StringResolver.jy(1285855778)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285855789)).SubItems.Add(StringResolver.jy(1285835814))
 
-                    PortListView().Items.Add(StringResolver.jy(1285855796)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285855807)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285855942)).SubItems.Add(StringResolver.jy(1285835814))
-                    PortListView().Items.Add(StringResolver.jy(1285855952)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285855962)).SubItems.Add(StringResolver.jy(1285834053))
-                    PortListView().Items.Add(StringResolver.jy(1285855972)).SubItems.Add(StringResolver.jy(1285855982))
-                    PortListView().Items.Add(StringResolver.jy(1285855992)).SubItems.Add(StringResolver.jy(1285855874))
+                    PortListView.Items.Add(StringResolver.jy(1285855796)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285855807)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285855942)).SubItems.Add(StringResolver.jy(1285835814))
+                    PortListView.Items.Add(StringResolver.jy(1285855952)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285855962)).SubItems.Add(StringResolver.jy(1285834053))
+                    PortListView.Items.Add(StringResolver.jy(1285855972)).SubItems.Add(StringResolver.jy(1285855982))
+                    PortListView.Items.Add(StringResolver.jy(1285855992)).SubItems.Add(StringResolver.jy(1285855874))
                 ' Four families share this layout. It is the only one that shows x itself, so an
                 ' unlisted speed is displayed unchanged rather than replaced by a default.
                 Case StringResolver.jy(1285827803), StringResolver.jy(1285827593), StringResolver.jy(1285827701), StringResolver.jy(1285827605)
-                    PortListView().Columns.Add(StringResolver.jy(1285856009)).Width = 100
-                    PortListView().Columns.Add(StringResolver.jy(1285856025)).Width = 200
-                    PortListView().Items.Add(StringResolver.jy(1285855890)).SubItems.Add(CStr(x))
-                    PortListView().Items.Add(StringResolver.jy(1285855907)).SubItems.Add(StringResolver.jy(1285835982))
-                    PortListView().Items.Add(StringResolver.jy(1285855920)).SubItems.Add(StringResolver.jy(1285855935))
-                    PortListView().Items.Add(StringResolver.jy(1285858632)).SubItems.Add(StringResolver.jy(1285835798))
-                    PortListView().Items.Add(StringResolver.jy(1285858649)).SubItems.Add(StringResolver.jy(1285858664))
-                    PortListView().Items.Add(StringResolver.jy(1285858683)).SubItems.Add(StringResolver.jy(1285858571))
-                    PortListView().Items.Add(StringResolver.jy(1285858581)).SubItems.Add(StringResolver.jy(1285858592))
-                    PortListView().Items.Add(StringResolver.jy(1285858602)).SubItems.Add(StringResolver.jy(1285858618))
+                    PortListView.Columns.Add(StringResolver.jy(1285856009)).Width = 100
+                    PortListView.Columns.Add(StringResolver.jy(1285856025)).Width = 200
+                    PortListView.Items.Add(StringResolver.jy(1285855890)).SubItems.Add(CStr(x))
+                    PortListView.Items.Add(StringResolver.jy(1285855907)).SubItems.Add(StringResolver.jy(1285835982))
+                    PortListView.Items.Add(StringResolver.jy(1285855920)).SubItems.Add(StringResolver.jy(1285855935))
+                    PortListView.Items.Add(StringResolver.jy(1285858632)).SubItems.Add(StringResolver.jy(1285835798))
+                    PortListView.Items.Add(StringResolver.jy(1285858649)).SubItems.Add(StringResolver.jy(1285858664))
+                    PortListView.Items.Add(StringResolver.jy(1285858683)).SubItems.Add(StringResolver.jy(1285858571))
+                    PortListView.Items.Add(StringResolver.jy(1285858581)).SubItems.Add(StringResolver.jy(1285858592))
+                    PortListView.Items.Add(StringResolver.jy(1285858602)).SubItems.Add(StringResolver.jy(1285858618))
 
-                    PortListView().Items.Add(StringResolver.jy(1285858758)).SubItems.Add(StringResolver.jy(1285858771))
+                    PortListView.Items.Add(StringResolver.jy(1285858758)).SubItems.Add(StringResolver.jy(1285858771))
             End Select
         End Sub
 
@@ -134,27 +134,27 @@ Namespace RaldeFen
             dialog.Description = _languageSource.GetText(StringResolver.jy(1285858797), StringResolver.jy(1285858690))
             ' The dialog opens at the folder already in the box. The text is replaced only on OK,
             ' so cancelling keeps the old path.
-            dialog.SelectedPath = GetCacheTextBox().Text
+            dialog.SelectedPath = CacheTextBox.Text
             If (dialog.ShowDialog = DialogResult.OK) Then
-                GetCacheTextBox().Text = dialog.SelectedPath
+                CacheTextBox.Text = dialog.SelectedPath
             End If
         End Sub
 
         Private Sub OnBrowseSecondPathClick(ByVal sender As Object, ByVal e As EventArgs)
             Dim dialog As New FolderBrowserDialog
             dialog.Description = _languageSource.GetText(StringResolver.jy(1285858713), StringResolver.jy(1285858735))
-            dialog.SelectedPath = GetBackupTextBox().Text
+            dialog.SelectedPath = BackupTextBox.Text
             If (dialog.ShowDialog = DialogResult.OK) Then
-                GetBackupTextBox().Text = dialog.SelectedPath
+                BackupTextBox.Text = dialog.SelectedPath
             End If
         End Sub
 
         Private Sub OnBrowseThirdPathClick(ByVal sender As Object, ByVal e As EventArgs)
             Dim dialog As New FolderBrowserDialog
             dialog.Description = _languageSource.GetText(StringResolver.jy(1285858376), StringResolver.jy(1285858401))
-            dialog.SelectedPath = GetFolderTextBox().Text
+            dialog.SelectedPath = FolderPathTextBox.Text
             If (dialog.ShowDialog = DialogResult.OK) Then
-                GetFolderTextBox().Text = dialog.SelectedPath
+                FolderPathTextBox.Text = dialog.SelectedPath
             End If
 
         End Sub
@@ -162,9 +162,16 @@ Namespace RaldeFen
         Private Sub OnOpenDialogClick(ByVal sender As Object, ByVal e As EventArgs)
             ' Every result other than None refreshes the option states, so Cancel triggers the
             ' refresh as well as OK.
-            If (GetFontPicker().ShowDialog <> DialogResult.None) Then
+            If (FontPicker.ShowDialog <> DialogResult.None) Then
                 RefreshOptionStates(Nothing, Nothing)
             End If
+        End Sub
+
+        ''' <summary>
+        ''' Marks the options as changed, as the GARDENOR screen's Changed does after its font dialog.
+        ''' </summary>
+        Private Sub RefreshOptionStates(ByVal sender As Object, ByVal e As EventArgs)
+            _isDirty = True
         End Sub
 
         Private Sub DeleteRegistryKey(ByVal Key As Microsoft.Win32.RegistryKey, ByVal keyName As String)
@@ -272,20 +279,20 @@ Namespace RaldeFen
         Private Sub OnRegisterClick(ByVal sender As Object, ByVal e As EventArgs)
             ' Registers without the prompt variant. The result messages are identical to those of
             ' the prompt handler.
-            If (EnsureRegistryEntries(GetExtensionTextBox().Text, False) = False) Then
+            If (EnsureRegistryEntries(SearchTextBox.Text, False) = False) Then
                 MessageBox.Show(_languageSource.GetText(StringResolver.jy(1285857620), StringResolver.jy(1285857640)), _languageSource.GetText(StringResolver.jy(1285857751), StringResolver.jy(1285828217)), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
-                MessageBox.Show(_languageSource.GetText(StringResolver.jy(1285857766), String.Format(StringResolver.jy(1285857786), GetExtensionTextBox().Text)), _languageSource.GetText(StringResolver.jy(1285857718), StringResolver.jy(1285857348)), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(_languageSource.GetText(StringResolver.jy(1285857766), String.Format(StringResolver.jy(1285857786), SearchTextBox.Text)), _languageSource.GetText(StringResolver.jy(1285857718), StringResolver.jy(1285857348)), MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         End Sub
 
         Private Sub OnRegisterWithPromptClick(ByVal sender As Object, ByVal e As EventArgs)
             ' Same as the register handler, except that it passes True to select the other command
             ' format.
-            If (EnsureRegistryEntries(GetExtensionTextBox().Text, True) = False) Then
+            If (EnsureRegistryEntries(SearchTextBox.Text, True) = False) Then
                 MessageBox.Show(_languageSource.GetText(StringResolver.jy(1285857620), StringResolver.jy(1285857640)), _languageSource.GetText(StringResolver.jy(1285857751), StringResolver.jy(1285828217)), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
-                MessageBox.Show(_languageSource.GetText(StringResolver.jy(1285857766), String.Format(StringResolver.jy(1285857786), GetExtensionTextBox().Text)), _languageSource.GetText(StringResolver.jy(1285857718), StringResolver.jy(1285857348)), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(_languageSource.GetText(StringResolver.jy(1285857766), String.Format(StringResolver.jy(1285857786), SearchTextBox.Text)), _languageSource.GetText(StringResolver.jy(1285857718), StringResolver.jy(1285857348)), MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         End Sub
 

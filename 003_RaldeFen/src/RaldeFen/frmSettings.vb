@@ -6,25 +6,25 @@ Partial Public Class frmSettings
     'Required by the Windows Form Designer
     Private _components As System.ComponentModel.IContainer
 
-    Private _saveButton As System.Windows.Forms.Button
+    Private SaveButton As System.Windows.Forms.Button
 
-    Private _pathLabel2 As System.Windows.Forms.Label
-    Private _folderTextBox As System.Windows.Forms.TextBox
-    Private _browseButton2 As System.Windows.Forms.Button
-    Private _folderHintLabel As System.Windows.Forms.Label
-    Private _sectionComboBox As System.Windows.Forms.ComboBox
-    Private _bottomPanel As DevComponents.DotNetBar.PanelEx
-    Private _modeLabel As System.Windows.Forms.Label
-    Private _baudComboBox As System.Windows.Forms.ComboBox
-    Private _autoConnectCheckBox As System.Windows.Forms.CheckBox
-    Private _listLabel As System.Windows.Forms.Label
-    Private _entriesListView As System.Windows.Forms.ListView
-    Private _listPanel As DevComponents.DotNetBar.ExpandablePanel
-    Private _nameLabel2 As System.Windows.Forms.Label
-    Private _infoLabel As System.Windows.Forms.Label
-    Private _refreshButton As System.Windows.Forms.Button
-    Private _hintLabel As System.Windows.Forms.Label
-    Private _cancelButton2 As System.Windows.Forms.Button
+    Private PathLabel As System.Windows.Forms.Label
+    Private FolderTextBox As System.Windows.Forms.TextBox
+    Private BrowseButton As System.Windows.Forms.Button
+    Private FolderHintLabel As System.Windows.Forms.Label
+    Private SectionComboBox As System.Windows.Forms.ComboBox
+    Private DetailsPanel As DevComponents.DotNetBar.PanelEx
+    Private SortLabel As System.Windows.Forms.Label
+    Private BaudComboBox As System.Windows.Forms.ComboBox
+    Private AutoConnectCheckBox As System.Windows.Forms.CheckBox
+    Private LogLabel As System.Windows.Forms.Label
+    Private PortListView As System.Windows.Forms.ListView
+    Private ListPanel As DevComponents.DotNetBar.ExpandablePanel
+    Private NameLabel As System.Windows.Forms.Label
+    Private ListInfoLabel As System.Windows.Forms.Label
+    Private RefreshButton As System.Windows.Forms.Button
+    Private ListHintLabel As System.Windows.Forms.Label
+    Private ListCancelButton As System.Windows.Forms.Button
 
     ''' <summary>
     ''' Starts as Nothing rather than an empty string, so a check for "no machine chosen" must test

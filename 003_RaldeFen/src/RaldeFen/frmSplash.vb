@@ -39,7 +39,7 @@ Public Class frmSplash
 		' Language
 		m_Language = New Language.Language()
 		' Language
-		Dim languageFileName As String = m_Ini.ReadString("General", "Language", String.Empty)
+		Dim languageFileName As String = m_Ini.ReadString("Options", "Language", String.Empty)
 		If languageFileName <> String.Empty And languageFileName.ToLower() <> "english" Then
 			m_Language.LanguageFile = IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & languageFileName & ".lng"
 			m_Language.Translate(Me)

@@ -110,7 +110,7 @@ Public Class frmUSB
 	''' </summary>
 	Private Sub frmUSB_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 		' Language
-		Dim languageFileName As String = m_Settings.ReadString("General", "Language", String.Empty)
+		Dim languageFileName As String = m_Settings.ReadString("Options", "Language", String.Empty)
 		' m_Settings must be assigned through Settings before the form loads. An empty name or
 		' "english" in any case keeps the built-in English texts.
 		If languageFileName <> String.Empty And languageFileName.ToLower() <> "english" Then

@@ -31,11 +31,11 @@ Public Class frmUpdate
     End Function
 
     Private Sub frmUpdate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sLang As String = oIni.ReadString("updates.rss", "language.dir", String.Empty)
+        Dim sLang As String = oIni.ReadString("Options", "Language", String.Empty)
 
         ' English is the built-in text, so no translation file is loaded for it.
         If sLang <> String.Empty And sLang.ToLower <> "en.us" Then
-            oLanguage.LanguageFile = Path.GetDirectoryName(Application.ExecutablePath) & "\" & sLang & "\translations.ini"
+            oLanguage.LanguageFile = Path.GetDirectoryName(Application.ExecutablePath) & "\" & sLang & ".lng"
             oLanguage.Translate(Me)
         End If
 

@@ -77,7 +77,7 @@ Public Class frmView2
         ' A Nothing sLang compares equal to String.Empty in Visual Basic, so no translation is
         ' loaded.
         If sLang <> String.Empty AndAlso sLang.ToLower <> "english" Then
-            Language.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Languages\" & sLang & ".stella-language"
+            Language.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & sLang & ".lng"
             Language.Translate(Me)
         End If
         PreviewPanel.PreviewLanguage = sPreviewLang
