@@ -1,13 +1,15 @@
 #!/usr/bin/env bash
-# Installs what this machine lacks (Mono, Xvfb), builds every project and runs the tests under Mono.
+# Installs what this machine lacks (Mono, Xvfb, socat, gcc), builds every project and runs the tests under Mono.
 set -euo pipefail
 cd "$(dirname "$0")"
-if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
+if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v socat >/dev/null || ! command -v gcc >/dev/null; then
   SUDO=""; [ "$(id -u)" = 0 ] || SUDO=sudo
   $SUDO apt-get update -qq
-  $SUDO apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb >/dev/null
+  $SUDO apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb socat gcc >/dev/null
 fi
 dotnet build tests/Tests.vbproj -nologo -v q -clp:ErrorsOnly
+mkdir -p stubs/cnc-machine/bin
+gcc -shared -fPIC -o stubs/cnc-machine/bin/ptyserial.so stubs/cnc-machine/ptyserial.c -ldl
 export MONO_IOMAP=all
 if [ -z "${DISPLAY:-}" ]; then
   Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &
@@ -16,4 +18,4 @@ if [ -z "${DISPLAY:-}" ]; then
   sleep 1
 fi
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
-mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/Tests.dll
+LD_PRELOAD="$PWD/stubs/cnc-machine/bin/ptyserial.so" mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/Tests.dll

@@ -9,4 +9,6 @@ if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:99
   sleep 1
 fi
+# Lets Mono's SerialPort open the machine stand-in's port (stubs/cnc-machine).
+if [ -f stubs/cnc-machine/bin/ptyserial.so ]; then export LD_PRELOAD="$PWD/stubs/cnc-machine/bin/ptyserial.so"; fi
 exec mono 003_RaldeFen/src/bin/Debug/net48/RaldeFen.exe "$@"
