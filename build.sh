@@ -1,12 +1,29 @@
 #!/usr/bin/env bash
-# Installs what this machine lacks (Mono, Xvfb), builds every project and runs the tests under Mono.
+# Installs what this machine lacks (Mono, Xvfb, CUPS), sets up a printer, builds every project and runs the tests under Mono.
 set -euo pipefail
 cd "$(dirname "$0")"
-if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
-  SUDO=""; [ "$(id -u)" = 0 ] || SUDO=sudo
+SUDO=""; [ "$(id -u)" = 0 ] || SUDO=sudo
+if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v cupsd >/dev/null || ! command -v ppdc >/dev/null; then
   $SUDO apt-get update -qq
   $SUDO apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb >/dev/null
+  $SUDO apt-get install -y -qq --no-install-recommends cups-daemon cups-client cups-ppdc >/dev/null
 fi
+# A printer for Print and Page setup: a CUPS queue "RaldeFen" for a generic PostScript printer (its PPD
+# made from CUPS' sample driver, taking PostScript as it comes) whose output goes to /dev/null. CUPS
+# keeps each printed document in its spool (/var/spool/cups/d*), where the tests read it.
+cups_running() { LC_ALL=C lpstat -r 2>/dev/null | grep -q "is running"; }
+cups_running || $SUDO cupsd
+for _ in 1 2 3 4 5 6 7 8 9 10; do cups_running && break; sleep 1; done
+if ! lpstat -v RaldeFen >/dev/null 2>&1; then
+  ppd=$(mktemp -d)
+  ppdc -d "$ppd" /usr/share/cups/drv/sample.drv
+  sed -i '/^\*PCFileName/a *cupsFilter2: "application/postscript application/postscript 0 -"' "$ppd/generic.ppd"
+  $SUDO lpadmin -p RaldeFen -E -v file:///dev/null -P "$ppd/generic.ppd" 2>/dev/null
+  $SUDO lpadmin -d RaldeFen
+  rm -rf "$ppd"
+fi
+# The registry key that frmView2's Print writes to: every Windows profile has it, Mono's registry starts empty.
+mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/explorer
 dotnet build tests/Tests.vbproj -nologo -v q -clp:ErrorsOnly
 export MONO_IOMAP=all
 if [ -z "${DISPLAY:-}" ]; then
@@ -16,4 +33,4 @@ if [ -z "${DISPLAY:-}" ]; then
   sleep 1
 fi
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
-mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/Tests.dll
+mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none

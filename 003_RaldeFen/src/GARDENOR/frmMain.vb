@@ -113,7 +113,7 @@ Partial Public Class frmMain
     Friend WithEvents ItemContainer12 As DevComponents.DotNetBar.ItemContainer
     Friend WithEvents RBtnImport As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents RibbonTabItem2 As DevComponents.DotNetBar.RibbonTabItem
-    Friend WithEvents lvMazFileList As MazFileListView
+    Friend WithEvents lvMazFileList As PreviewPanel
     Friend WithEvents popNewFolder As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents RBtnImage As DevComponents.DotNetBar.ButtonItem

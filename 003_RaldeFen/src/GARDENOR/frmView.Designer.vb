@@ -32,7 +32,7 @@ Partial Class frmView
         Me.lblPleaseWait = New System.Windows.Forms.Label()
         Me.PageSetupDialog1 = New System.Windows.Forms.PageSetupDialog()
         Me.PrintDialog1 = New System.Windows.Forms.PrintDialog()
-        Me.MazFileView = New MazakFileView()
+        Me.MazFileView = New PreviewPanel()
         Me.SuspendLayout()
         '
         'StyleManager1
@@ -130,6 +130,6 @@ Partial Class frmView
     Friend WithEvents btnPrintSetup As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents PageSetupDialog1 As System.Windows.Forms.PageSetupDialog
     Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
-    Friend WithEvents MazFileView As MazakFileView
+    Friend WithEvents MazFileView As PreviewPanel
 End Class
 End Namespace

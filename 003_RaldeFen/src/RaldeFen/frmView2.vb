@@ -50,7 +50,7 @@ Public Class frmView2
     Private Sub frmView3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sUserName = String.Empty
         sLicNum = String.Empty
-        If My.Application.MainForm Is Nothing Then
+        If Application.OpenForms.OfType(Of frmMain)().FirstOrDefault() Is Nothing Then
             Dim lice As New License.Lic
             Try
                 ' A failed delete is ignored so loading still goes on.

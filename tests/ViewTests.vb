@@ -1,0 +1,155 @@
+Imports System.Reflection
+Imports System.Text
+Imports DevComponents.DotNetBar
+Imports RaldeFen
+Imports Settings
+
+''' <summary>
+''' Viewing, printing and comparing programs through frmView2 and frmCompare, shown as the main
+''' window shows them. The program runs unlicensed here, so the viewer cuts long files short.
+''' Printing needs the printer queue build.sh sets up; CUPS keeps each printed document in its spool.
+''' </summary>
+Public Class ViewTests
+    Private Const Spool As String = "/var/spool/cups"
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "raldefen-view-" & Guid.NewGuid().ToString("N"))
+    Private Const Plate As String = "%" & vbLf & "O1000(PLATE)" & vbLf & "G21 G90 G54" & vbLf & "G00 X25.4 Y-50.8 (START)" & vbLf & "G01 Z-2. F254" & vbLf & "M30" & vbLf & "%" & vbLf
+
+    Public Sub New()
+        Directory.CreateDirectory(_dir)
+    End Sub
+
+    Private Function Make(name As String, text As String) As String
+        Dim file = Path.Combine(_dir, name)
+        IO.File.WriteAllText(file, text, Encoding.GetEncoding(1252))
+        Return file
+    End Function
+
+    Private Shared Function Friendly(owner As Object, name As String) As Object
+        Return owner.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
+    End Function
+
+    ''' <summary>
+    ''' The viewer set up as the main window's OpenViewer sets it.
+    ''' </summary>
+    Private Function Viewer(file As String, inch As Boolean, Optional binary As Boolean = False) As frmView2
+        Dim f As New frmView2 With {.OrgFilename = file, .Filename = file, .FileComment = LocalizedText.GetFileComment(file), .MazakType = LocalizedText.MachineTypeName(LocalizedText.DetectMachineType(file)), .Inch = inch, .Binary = binary}
+        GetType(frmView2).GetField("_settings", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, New Ini(Path.Combine(_dir, "machine.ini")))
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Shows the form, runs act once it is shown, closes it and passes on what act threw.
+    ''' </summary>
+    Private Shared Sub WhileShown(f As Form, act As Action)
+        Dim failure As Exception = Nothing
+        AddHandler f.Shown, Sub()
+                                Try
+                                    act()
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                f.Close()
+                            End Sub
+        f.ShowDialog()
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    Private Shared Function Grid(f As Form, Optional panel As String = "DbView") As DataGridView
+        Return f.Controls.Find(panel, True)(0).Controls.OfType(Of DataGridView)().First()
+    End Function
+
+    ''' <summary>
+    ''' A row's code, meaning, values and comment, e.g. "G00|Rapid traverse|X25.4 Y-50.8|START".
+    ''' </summary>
+    Private Shared Function Row(g As DataGridView, index As Integer) As String
+        Return String.Join("|", {"Code", "Meaning", "Values", "Comment"}.Select(Function(c) CStr(g.Rows(index).Cells(c).Value)))
+    End Function
+
+    <Fact>
+    Public Sub ViewerShowsTheLinesAndTheChosenDialect()
+        Using f = Viewer(Make("plate.nc", Plate), False)
+            WhileShown(f, Sub()
+                              Dim g = Grid(f)
+                              Assert.Equal(7, g.Rows.Count)
+                              Assert.Equal("O1000|||PLATE", Row(g, 1))
+                              Assert.Equal("G00|Rapid traverse|X25.4 Y-50.8|START", Row(g, 3))
+                              Assert.Equal("Values (mm)", g.Columns("Values").HeaderText)
+                              Assert.Equal("G21 G90 G54|Metric input; Absolute programming; Work coordinate system 1||", Row(g, 2))
+                              ' Entry 3 of the viewer's dialect list is a lathe's: G90 is its turning cycle.
+                              CType(Friendly(f, "PaperSizeCombo"), ComboBoxItem).SelectedIndex = 3
+                              Assert.Equal("G21 G90 G54|Metric input; Turning cycle; Work coordinate system 1||", Row(Grid(f), 2))
+                          End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InchViewConvertsAMillimetreProgram()
+        Using f = Viewer(Make("plate.nc", Plate), True)
+            WhileShown(f, Sub()
+                              Dim g = Grid(f)
+                              Assert.Equal("Values (inch)", g.Columns("Values").HeaderText)
+                              Assert.Equal("X1 Y-2", g.Rows(3).Cells("Values").Value)
+                              Assert.Equal("Z-0.0787 F10", g.Rows(4).Cells("Values").Value)
+                          End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnlicensedViewerCutsABinaryFileShort()
+        Dim data = Enumerable.Range(0, 400).Select(Function(i) CByte(If(i = 1, 0, 65 + i Mod 26))).ToArray()
+        Dim file = Path.Combine(_dir, "part.bin")
+        IO.File.WriteAllBytes(file, data)
+        Using f = Viewer(file, False, True)
+            WhileShown(f, Sub()
+                              Dim g = Grid(f)
+                              Assert.Equal(21, g.Rows.Count)
+                              Assert.Equal("000000||41 00 43 44 45 46 47 48 49 4A 4B 4C 4D 4E 4F 50|A.CDEFGHIJKLMNOP", Row(g, 0))
+                              Assert.Equal("Unlicensed version: only the first 20 lines are shown.", g.Rows(20).Cells("Meaning").Value)
+                          End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Page setup turns the page to landscape, then Print sends one page of PostScript, as wide as
+    ''' the page set up, to the printer.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintsOnThePageSetUp()
+        Dim before = Directory.GetFiles(Spool, "d*")
+        Using f = Viewer(Make("plate.nc", Plate), False)
+            WhileShown(f, Sub()
+                              Dim t As New Timer With {.Interval = 300}
+                              AddHandler t.Tick, Sub()
+                                                     Dim d = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(o) o.Controls.Find("radio_landscape", True).Length > 0)
+                                                     If d Is Nothing Then Return
+                                                     t.Stop()
+                                                     CType(d.Controls.Find("radio_landscape", True)(0), RadioButton).Checked = True
+                                                     CType(d.Controls.Find("button_ok", True)(0), Button).PerformClick()
+                                                 End Sub
+                              t.Start()
+                              CType(Friendly(f, "PrintButton"), ButtonItem).PerformClick()
+                              CType(Friendly(f, "ResetButton"), ButtonItem).PerformClick()
+                          End Sub)
+        End Using
+        Dim printed = IO.File.ReadAllText(Directory.GetFiles(Spool, "d*").Except(before).Single())
+        Assert.StartsWith("%!PS", printed)
+        Assert.Contains("%%Pages: 1" & vbLf, printed)
+        Dim media = Text.RegularExpressions.Regex.Match(printed, "%%DocumentMedia: \S+ (\d+) (\d+)")
+        Assert.True(CInt(media.Groups(1).Value) > CInt(media.Groups(2).Value), media.Value)
+    End Sub
+
+    <Fact>
+    Public Sub CompareShowsBothFilesAndMarksTheDifference()
+        Dim settings As New Ini(Path.Combine(_dir, "machine.ini"))
+        Using f As New frmCompare With {.OrgFilename = Make("a.nc", Plate), .OrgFilename2 = Make("b.nc", Plate.Replace("Z-2.", "Z-3.")), .Settings = settings, .MachineSettings = settings, .Chop = True}
+            f.Filename = f.OrgFilename
+            f.Filename2 = f.OrgFilename2
+            WhileShown(f, Sub()
+                              Assert.Equal("G01|Linear interpolation|Z-2. F254|", Row(Grid(f), 4))
+                              Assert.Equal("G01|Linear interpolation|Z-3. F254|", Row(Grid(f, "DbView2"), 4))
+                              Assert.Equal({4}, Grid(f).Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.DefaultCellStyle.BackColor <> Drawing.Color.Empty).Select(Function(r) r.Index))
+                              Assert.Equal("1 lines differ", f.Controls.Find("Label1", True)(0).Text)
+                          End Sub)
+        End Using
+    End Sub
+End Class
