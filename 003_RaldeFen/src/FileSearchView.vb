@@ -44,7 +44,7 @@ Public NotInheritable Class FileSearchView
 		ByVal hFindFile As IntPtr _
 	) As Boolean
 	Private Declare Auto Function FindFirstFileW Lib "kernel32" ( _
-		ByRef lpFileName As String, _
+		ByVal lpFileName As String, _
 		ByRef lpFindFileData As NativeFindData _
 	) As IntPtr
 	Private Declare Function FindNextFileW Lib "kernel32" ( _
@@ -344,7 +344,7 @@ Public NotInheritable Class FileSearchView
 						ResultList.BeginUpdate()
 					End If
 					lastItemCount = ResultList.Items.Count
-					TitleLabel.Text = String.Format(Me.Localizer.GetText("d1520.1", "\p1 ..."), fileName)
+					TitleLabel.Text = String.Format(Me.Localizer.GetText("d1520.1", "{0} ..."), fileName)
 					Me.ScanFolder(folderPath & "\" & fileName, keyword, extension, lookSubDir, lookInfoOnly, lookInfoLabel, lookInfoStream)
 				End If
 
@@ -433,7 +433,7 @@ Public NotInheritable Class FileSearchView
 		Dim _sw As Integer = System.Environment.TickCount
 		Try
 			Me.StopButton.Enabled = False
-			Me.DoneButton.Text = Me.Localizer.GetText("d1520.2", "btn_Search", "Search \p1 ...")
+			Me.DoneButton.Text = String.Format(Me.Localizer.GetText("d1520.2", "btn_Search", "Search {0} ..."), keyword)
 
 			With ResultList
 				.BeginUpdate()
@@ -481,7 +481,7 @@ Public NotInheritable Class FileSearchView
 				.Cursor = Cursors.Default
 			End With
 
-			Me.TitleLabel.Text = String.Format(Me.Localizer.GetText("d1520.4", "\p1 Search Result"), keyword)
+			Me.TitleLabel.Text = String.Format(Me.Localizer.GetText("d1520.4", "{0} Search Result"), keyword)
 
 			Me.resultTitle = Me.TitleLabel.Text
 

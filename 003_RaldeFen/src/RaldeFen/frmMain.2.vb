@@ -104,7 +104,7 @@ Partial Public Class frmMain
         If InteractiveControl.Visible Then
             selectfile = InteractiveControl.CurrentFile()
         ElseIf SearchView.Visible Then
-            selectfile = SearchView.SelectedFilename()
+            selectfile = SearchView.GetRootPath()
         End If
         If Not selectfile = String.Empty Then
             If IO.File.Exists(selectfile) Then
@@ -165,7 +165,7 @@ Partial Public Class frmMain
             If InteractiveControl.Visible Then
                 Filename = InteractiveControl.CurrentFile()
             ElseIf SearchView.Visible Then
-                Filename = SearchView.SelectedFilename()
+                Filename = SearchView.GetRootPath()
             End If
             OpenViewer(Filename, _appSettings.ReadString("General", "Language", String.Empty), False)
         End If
@@ -308,7 +308,7 @@ Partial Public Class frmMain
             End If
         Else
             ' In the workspace an empty selected filename means nothing is selected.
-            If SearchView.SelectedFilename() = String.Empty Then
+            If SearchView.GetRootPath() = String.Empty Then
                 OpenButtonItem.Enabled = False
                 PrintButtonItem.Enabled = False
                 ExitButtonItem.Enabled = False

@@ -70,11 +70,11 @@ Partial Public Class frmMain
     ''' showing. Otherwise this just switches back to the earlier results without searching again.
     ''' </summary>
     Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        SearchView.Language = _language
+        SearchView.Localizer = _language
 
-        With SearchView : .Initialize(True)
+        With SearchView : .SetStopRequested(True)
 
-            If .ResultCount = 0 OrElse .Visible Then
+            If .GetSortIndex() = 0 OrElse .Visible Then
                 Dim dlg As New frmSearch
                 dlg.Settings = _appSettings
                 dlg.FindWhat = _appSettings.ReadString("Search", "FindWhat", String.Empty)
@@ -98,7 +98,7 @@ Partial Public Class frmMain
 
                     ' A non-empty filter box is applied again after the search starts.
                     If ComboBoxMain.Text <> String.Empty Then
-                        SearchView.Filter(ComboBoxMain.Text)
+                        SearchView.FilterItems(ComboBoxMain.Text)
                     End If
 
                 End If
@@ -120,7 +120,7 @@ Partial Public Class frmMain
     Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Only enables items when a file is selected. An empty selection leaves them as they were,
         ' and UpdateMenuState runs either way.
-        If SearchView.SelectedFile <> String.Empty Then
+        If SearchView.GetRootPath() <> String.Empty Then
             PrimaryButton.Enabled = True
             MenuItemEighth.Enabled = True
             MenuItemNinth.Enabled = True
@@ -139,8 +139,8 @@ Partial Public Class frmMain
 
         ' The folder is set before the file name, which names a file inside that folder.
         SearchView.Hide()
-        ExplorerTree.SelectPath = Path.GetDirectoryName(SearchView.SelectedFile)
-        InteractiveControl.SelectedFileName = Path.GetFileName(SearchView.SelectedFile)
+        ExplorerTree.SelectPath = Path.GetDirectoryName(SearchView.GetRootPath())
+        InteractiveControl.SelectedFileName = Path.GetFileName(SearchView.GetRootPath())
         InteractiveControl.Show()
         InteractiveControl.Focus()
 
@@ -163,7 +163,7 @@ Partial Public Class frmMain
         m_Search.SearchProgramNumbers = _appSettings.ReadBool("Search", "SearchProgramNumbers", False)
 
         If m_Search.ShowDialog = Windows.Forms.DialogResult.OK Then
-            SearchView.Filter()
+            SearchView.FilterItems(String.Empty)
             SearchView.StartSearch(m_Search.Folder, m_Search.FindWhat, m_Search.Filter, m_Search.SubFolders, m_Search.SearchComments, m_Search.SearchPComments, m_Search.SearchProgramNumbers, False)
 
 
@@ -177,7 +177,7 @@ Partial Public Class frmMain
             _appSettings.WriteBool("Search", "SearchProgramNumbers", m_Search.SearchProgramNumbers)
 
             If ComboBoxMain.Text <> String.Empty Then
-                SearchView.Filter(ComboBoxMain.Text)
+                SearchView.FilterItems(ComboBoxMain.Text)
             End If
 
         End If
@@ -420,7 +420,7 @@ Partial Public Class frmMain
 
         ElseIf SearchView.Visible Then
 
-            myProg = SearchView.SelectedFile
+            myProg = SearchView.GetRootPath()
 
         End If
 

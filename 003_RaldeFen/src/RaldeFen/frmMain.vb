@@ -155,6 +155,11 @@ Partial Public Class frmMain
 #Region "Init"
     Public Sub New()
         InitializeComponent()
+        SearchView.AddItemDoubleClick(AddressOf OnFileDoubleClick)
+        SearchView.AddSelectionChanged(AddressOf OnSelectionChanged)
+        SearchView.AddSearchCompleted(AddressOf RunSearchDialog)
+        SearchView.AddCancelRequested(AddressOf ShowTreeHideList)
+        SearchView.AddPathSelected(AddressOf NotifyPath)
         ' Argument 0 is the executable path, so this needs a switch in argument 1 and a file in
         ' argument 2; the switch is compared upper-cased, making it case-insensitive.
         If 2 < System.Environment.GetCommandLineArgs().Length Then
