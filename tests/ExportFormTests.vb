@@ -11,7 +11,7 @@ Public Class ExportFormTests
     Private Function MachineIni(ByVal key As String, ByVal folder As String) As String
         Directory.CreateDirectory(folder)
         Dim ini = Path.Combine(_dir, "Mill.ini")
-        File.WriteAllLines(ini, {"[Options]", "Extension=cnc", key & "=" & folder})
+        File.WriteAllLines(ini, {"[Options]", StringResolver.Resolve(-1020360453) & "=cnc", key & "=" & folder})
         Return ini
     End Function
 

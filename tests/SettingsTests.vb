@@ -51,7 +51,7 @@ Public Class SettingsTests
         Dim m As New Ini(MachineFile)
         Assert.Equal(_dir, m.ReadString("Options", "RootPath", ""))
         Assert.Equal(_dir, m.ReadString("Options", "RecPath", ""))
-        Assert.Equal("cnc", m.ReadString("Options", "Extension", ""))
+        Assert.Equal("cnc", m.ReadString("Options", StringResolver.Resolve(-1020360453), ""))
         Assert.Equal(port, m.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870046), ""))
         Assert.Equal(CInt(baud), m.ReadInteger(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870068), 4800))
         Assert.Equal(control, m.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870032), ""))
@@ -60,6 +60,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub NewMachineGetsItsOwnSettingsFile()
         Using f As New GARDENOR.frmSettings
+            f.SelectedMachine = String.Empty
             f.Show()
             AnswerInputBox(_machine)
             Ctl(Of Button)(f, "btnNew").PerformClick()

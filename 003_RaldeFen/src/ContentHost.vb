@@ -253,9 +253,12 @@ Public Class ContentHost
         UseWaitCursor = busy
     End Sub
 
-    ''' <summary>fileFilter: the wildcard pattern of the listed files (all for an empty one).</summary>
+    ''' <summary>
+    ''' fileFilter: the wildcard pattern of the listed files. Without a wildcard ('*' or '?') it is
+    ''' no pattern, and all files are listed, as for an empty one.
+    ''' </summary>
     Public Sub rx(ByVal fileFilter As String)
-        _filter = fileFilter
+        _filter = If(fileFilter IsNot Nothing AndAlso fileFilter.IndexOfAny({"*"c, "?"c}) >= 0, fileFilter, Nothing)
         RefreshList()
     End Sub
 
@@ -308,5 +311,37 @@ Public Class ContentHost
 
     Private Sub OnListMouse(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _list.MouseClick, _list.MouseDoubleClick
         If (e.Clicks > 1) = _doubleClickActivation AndAlso _list.GetItemAt(e.X, e.Y) IsNot Nothing Then RaiseEvent FileListMouse(Me, e)
+    End Sub
+
+    ''' <summary>The list's mouse-up and drag and drop reach the host's handlers as the host's own events.</summary>
+    Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _list.MouseUp
+        OnMouseUp(e)
+    End Sub
+
+    Private Sub OnListDragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles _list.DragEnter
+        OnDragEnter(e)
+    End Sub
+
+    Private Sub OnListDragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles _list.DragOver
+        OnDragOver(e)
+    End Sub
+
+    Private Sub OnListDragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles _list.DragDrop
+        OnDragDrop(e)
+    End Sub
+
+    ''' <summary>The host's drop target and menu are the list's.</summary>
+    Public Overrides Property AllowDrop As Boolean
+        Get
+            Return _list.AllowDrop
+        End Get
+        Set(ByVal value As Boolean)
+            _list.AllowDrop = value
+        End Set
+    End Property
+
+    Protected Overrides Sub OnContextMenuStripChanged(ByVal e As EventArgs)
+        _list.ContextMenuStrip = ContextMenuStrip
+        MyBase.OnContextMenuStripChanged(e)
     End Sub
 End Class

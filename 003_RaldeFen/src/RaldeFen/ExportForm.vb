@@ -36,7 +36,7 @@ Public Class ExportForm
 		Dim machine As New Ini(iniPath)
 		m_RecPath = machine.ReadString("Options", "RecPath", String.Empty)
 		m_SendPath = machine.ReadString("Options", "SendPath", String.Empty)
-		m_Extension = machine.ReadString("Options", "Extension", String.Empty)
+		m_Extension = machine.ReadString("Options", ac.oe(-1020360453), String.Empty)
 	End Sub
 
 	''' <summary>

@@ -19,11 +19,11 @@ Partial Public Class frmMain
         Dim mnt As ExportForm
         Dim OriginalCRC As String
 
-        Dim intfc As LocalizedText.MachineType = LocalizedText.GetMachineType(_machineSettings.ReadString("Options", "Camera", "Unknown"))
+        Dim intfc As LocalizedText.MachineType = LocalizedText.GetMachineType(_machineSettings.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870032), "Unknown"))
 
         ' A known machine type and a non-empty Extension are both required before anything is
         ' received.
-        If intfc = LocalizedText.MachineType.Unknown Or _machineSettings.ReadString("Options", "Extension", String.Empty) = String.Empty Then
+        If intfc = LocalizedText.MachineType.Unknown Or _machineSettings.ReadString("Options", ac.oe(-1020360453), String.Empty) = String.Empty Then
             MsgBox(_language.GetText(68, 0), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -128,7 +128,7 @@ Partial Public Class frmMain
         mnt.Dispose()
     End Sub
 
-    Private Sub OnLaunchClick(ByVal e As Object, ByVal d As EventArgs)
+    Private Sub OnLaunchClick(ByVal e As Object, ByVal d As EventArgs) Handles DeleteMenuItem.Click, SecondaryButton.Click, NewButtonItem.Click, MenuItemNinth.Click
         ' A second start is refused while _isBusy is set.
         If _isBusy Then
             MsgBox(_language.GetText(31, 2), MsgBoxStyle.Exclamation)
@@ -182,13 +182,16 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Редактирование настроек
     ''' </summary>
-    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemSecond.Click, MenuItemSecond.Click
         Dim stg As New GARDENOR.frmSettings
         stg.SelectedMachine = SelectionComboBox.Text
         stg.ShowDialog()
 
         'Refresh the options
+        ' The screen saved through its own copies of the settings files, so they are read again.
+        _appSettings.Load()
         Me.LoadSettingsFiles()
+        LoadMachineSettings(sender, e)
     End Sub
 
     ''' <summary>
@@ -478,7 +481,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Загрузка данных для текущего аппарата
     ''' </summary>
-    Private Sub LoadMachineSettings(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LoadMachineSettings(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionComboBox.SelectedIndexChanged
         Dim s As New Stopwatch
         s.Start()
 
@@ -519,7 +522,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Update buttons for ribbon bar
     ''' </summary>
-    Private Sub UpdateButtonsState(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub UpdateButtonsState(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ItemListView.MouseUp
         If ItemListView.SelectedIndices.Count > 0 Then
             PrimaryButton.Enabled = True
             Exit Sub
@@ -532,7 +535,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Ribbon Tab "Файл"
     ''' </summary>
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         If MsgBox("Do you want to quit?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Quit") = MsgBoxResult.Yes Then Me.Close()
     End Sub
 
@@ -542,7 +545,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Правый клик по списку аппаратов 
     ''' </summary>
-    Private Sub OnViewModeClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnViewModeClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InteractiveControl.FileListMouse
         ' 0 shows properties, 1 views the file, and 2 (the default) transfers it. Other numbers do
         ' nothing, and non-numeric text throws.
         Select Case System.Convert.ToInt32(_appSettings.ReadString("Options", "OnClickDb", "2"))
@@ -557,7 +560,7 @@ Partial Public Class frmMain
 
 #Region "View menu"
 
-    Private Sub OnTogglePanelClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnTogglePanelClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSixth.Click, CheckBoxSecond.Click
         MenuItemSixth.Checked = Not MenuItemSixth.Checked
         _appSettings.SaveSetting("MainForm.SaveBrowser", MenuItemSixth)
 
@@ -568,13 +571,13 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub OnToggleOptionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnToggleOptionClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFifth.Click, CheckBoxFirst.Click
         MenuItemFifth.Checked = Not Me.MenuItemFifth.Checked
         _appSettings.SaveSetting("MainForm.ViewBrowser", MenuItemFifth)
         InteractiveControl.SetShowPath(MenuItemFifth.Checked)
     End Sub
 
-    Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItemThird.Click, MenuItemFourteenth.Click
         My.Forms.frmAbout.ShowDialog()
     End Sub
 

@@ -100,7 +100,7 @@ Public Class frmEIAComm
 	''' </summary>
 	Public Function ShowForm(ByVal owner As IWin32Window, ByVal mode As CommMode) As DialogResult
 		m_Mode = mode
-		Dim languageFileName As String = m_Settings.ReadString("General", "Language", String.Empty)
+		Dim languageFileName As String = m_Settings.ReadString("Options", "Language", String.Empty)
 		If languageFileName <> String.Empty And languageFileName.ToLower() <> "english" Then
 			m_Language.LanguageFile = IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & languageFileName & ".lng"
 			m_Language.Translate(Me)

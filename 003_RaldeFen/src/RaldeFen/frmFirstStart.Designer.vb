@@ -103,6 +103,7 @@ Partial Class frmFirstStart
         '
         'logoPictureBox
         '
+        Me.logoPictureBox.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
         Me.logoPictureBox.Location = New System.Drawing.Point(12, 12)
         Me.logoPictureBox.Name = "PictureBox1"
         Me.logoPictureBox.Size = New System.Drawing.Size(41, 40)
@@ -111,6 +112,7 @@ Partial Class frmFirstStart
         '
         'languageFlagButton
         '
+        Me.languageFlagButton.Image = CType(resources.GetObject("cmdTranslateTheProgram.Image"), System.Drawing.Image)
         Me.languageFlagButton.Location = New System.Drawing.Point(445, 5)
         Me.languageFlagButton.Name = "cmdTranslateTheProgram"
         Me.languageFlagButton.Size = New System.Drawing.Size(42, 27)

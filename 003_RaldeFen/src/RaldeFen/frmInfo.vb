@@ -350,9 +350,9 @@ Public Class frmInfo
         frmView.FileComment = LocalizedText.GetFileComment(FileToOpen, LocalizedText.MachineType.Unknown)
 
         'Get language
-        frmView.sPreviewLang = mCurrentMachine.Setting("Language", String.Empty)
+        frmView.sPreviewLang = mCurrentMachine.Setting("Preview.Language", String.Empty)
         'Is machine inch
-        frmView.Inch = mCurrentMachine.Setting("Inch", False)
+        frmView.Inch = mCurrentMachine.Setting("Preview.Inch", False)
 
 
         frmView.Show()

@@ -3,7 +3,7 @@ Partial Public Class frmMain
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
 
 
-    Private Sub RestartApplication(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RestartApplication(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemNinth.Click
         Dim sFilename As String = IO.Path.GetDirectoryName(Application.ExecutablePath)
         sFilename &= StringResolver.GetString(1285878070)
         Dim pProcess As Process = Nothing
@@ -47,7 +47,7 @@ Partial Public Class frmMain
         If pProcess IsNot Nothing Then pProcess.Dispose()
 
     End Sub
-    Private Sub ExportCurrentView(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ExportCurrentView(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemFourteenth.Click
         ' With the workspace shown nothing happens. Otherwise the tab is closed unless a process
         ' is running.
         If InteractiveControl.Visible Then
@@ -63,7 +63,7 @@ Partial Public Class frmMain
             InteractiveControl.CloseTab()
         End If
     End Sub
-    Private Sub DeleteSelectedFiles(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSelectedFiles(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshMenuItem.Click, ExitButtonItem.Click
         If _isBusy Then
             MsgBox(_language.GetText("PROCESS", "progress.run"), MsgBoxStyle.Exclamation)
             Exit Sub
@@ -92,14 +92,14 @@ Partial Public Class frmMain
             End If
         End If
     End Sub
-    Private Sub OpenFileExternally(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenFileExternally(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextMenuItemThird.Click
         Try
             ' A failure to start the associated program is ignored and no message is shown.
             Process.Start(InteractiveControl.CurrentFile())
         Catch
         End Try
     End Sub
-    Private Sub ShowFileProperties(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowFileProperties(ByVal sender As Object, ByVal e As System.EventArgs) Handles PropertiesMenuItem.Click, AboutButtonItem.Click
         Dim selectfile As String = String.Empty
         If InteractiveControl.Visible Then
             selectfile = InteractiveControl.CurrentFile()
@@ -144,12 +144,12 @@ Partial Public Class frmMain
         End If
 
     End Sub
-    Private Sub HandleFileListClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub HandleFileListClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ItemListView.MouseDoubleClick
         ' ViewSelectedFile does not use its event argument, so Nothing is passed.
         ViewSelectedFile(sender, Nothing)
     End Sub
 
-    Private Sub ViewSelectedFile(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ViewSelectedFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyMenuItem.Click, PrintButtonItem.Click
         Dim Filename As String
         ' Holding Shift starts an external program with the current file instead of the viewer.
         If My.Computer.Keyboard.ShiftKeyDown Then
@@ -232,7 +232,7 @@ Partial Public Class frmMain
         Program.OpenForms.Add(Temp)
     End Sub
 
-    Private Sub EnableEditingItems(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EnableEditingItems(ByVal sender As Object, ByVal e As System.EventArgs) Handles InteractiveControl.Enter
         ' Enables the editing items only when exactly one item is selected. Any other count leaves
         ' them as they are.
         If InteractiveControl.SelectedItems.Count() > 0 And InteractiveControl.SelectedItems.Count() < 2 Then
@@ -246,7 +246,7 @@ Partial Public Class frmMain
         End If
 
     End Sub
-    Private Sub UpdateToolbarState(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateToolbarState(ByVal sender As Object, ByVal e As System.EventArgs) Handles InteractiveControl.Leave
         ' btEdit and DeleteMenuItem stay enabled; only the other editing items are disabled.
         If Not PrimaryButton.Focused Then
 
@@ -262,7 +262,7 @@ Partial Public Class frmMain
     Private Sub OnPopupOpen(ByVal sender As Object, ByVal e As PopupEventArgs)
 
     End Sub
-    Private Sub ShowHelpTips(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpTips(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemTenth.Click, MenuItemTwelfth.Click
         MainToolTip.Show(StringResolver.GetString(1285877940), ExplorerTree)
         HintToolTip.Show(StringResolver.GetString(1285878589), InteractiveControl)
         ToolTipThird.Show(StringResolver.GetString(1285878441), ItemListView)
@@ -342,11 +342,11 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ClearSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemThirteenth.Click
         InteractiveControl.RefreshList(False)
     End Sub
 
-    Private Sub CloseWindow(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CloseWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemThird.Click
         Me.Close()
     End Sub
 
@@ -358,20 +358,20 @@ Partial Public Class frmMain
         ' Tabs are closed before the layout is written. Without settings nothing is saved.
         InteractiveControl.CloseAllTabs()
         If Not _appSettings Is Nothing Then
-            _appSettings.WriteInteger("GUI", "Left", Me.Left)
-            _appSettings.WriteInteger("GUI", "Top", Me.Top)
-            _appSettings.WriteInteger("GUI", "Width", Me.Width)
-            _appSettings.WriteInteger("GUI", "Height", Me.Height)
+            _appSettings.WriteInteger("WindowState", "Left", Me.Left)
+            _appSettings.WriteInteger("WindowState", "Top", Me.Top)
+            _appSettings.WriteInteger("WindowState", "DivWidth", Me.Width)
+            _appSettings.WriteInteger("WindowState", "DivHeight", Me.Height)
             ' When maximized, the bounds written above are the maximized bounds.
-            _appSettings.WriteBool("GUI", "Max", Me.WindowState = FormWindowState.Maximized)
+            _appSettings.WriteBool("WindowState", "Zoomed", Me.WindowState = FormWindowState.Maximized)
         End If
     End Sub
 
-    Private Sub OpenWebsite(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenWebsite(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemEleventh.Click, MenuItemThirteenth.Click
         Process.Start(StringResolver.GetString(1285881255))
     End Sub
 
-    Private Sub ShowTreeContextMenu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ShowTreeContextMenu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ExplorerTree.MouseUp
         If e.Button = MouseButtons.Right Then
             Dim p As New Point(e.X, e.Y)
             ExplorerTree.TreeView.PointToClient(p)
@@ -389,7 +389,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub CreateFolder(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CreateFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewFolderMenuItem.Click
         Dim NewName As String = InputBox(_language.GetText("FILESYSTEM", "InputFoldername"),
                                         _language.GetText("FILESYSTEM", "CreateNewFolder"))
         ' InputBox returns an empty string on Cancel, so Cancel and an empty name both do nothing.
@@ -435,9 +435,9 @@ Partial Public Class frmMain
     ''' </summary>
     ''' <param name="sender">Der Sender</param>
     ''' <param name="e">Die Argumente des Ereignisses</param>
-    Private Sub OnShowToolbarChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowToolbarChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxThird.Click
         ' The setting is saved before the file info panel is shown or hidden.
-        _appSettings.WriteBool("General", "FileInfo", CheckBoxThird.Checked)
+        _appSettings.WriteBool("Options", "Visible", CheckBoxThird.Checked)
         InteractiveControl.ShowFileInfo(CheckBoxThird.Checked)
 
     End Sub
@@ -446,7 +446,7 @@ Partial Public Class frmMain
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub HandleTreeDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub HandleTreeDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ExplorerTree.DragDrop
 
 
         Dim FilToWrite() As String
@@ -527,7 +527,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub AllowDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub AllowDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ExplorerTree.DragEnter, InteractiveControl.DragEnter
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
 
             ' Display the Copy cursor.
@@ -536,16 +536,16 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub SetDropModeCopy(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetDropModeCopy(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSixteenth.Click
         _dropMode = DropMode.Copy
     End Sub
-    Private Sub SetDropModeMove(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetDropModeMove(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSeventeenth.Click
         _dropMode = DropMode.Move
     End Sub
-    Private Sub SetDropModeCancel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetDropModeCancel(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemEighteenth.Click
         _dropMode = DropMode.Cancel
     End Sub
-    Private Sub OnDropDownClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs)
+    Private Sub OnDropDownClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs) Handles ContextMenuSecond.Closing
         ' Only a closing without a chosen item becomes Cancel, and a mode set by a menu item is
         ' kept.
         If _dropMode = DropMode.AskMe Then _dropMode = DropMode.Cancel
@@ -556,7 +556,7 @@ Partial Public Class frmMain
     ''' Enable popup menubutton Paste from clipboard.
     ''' </summary>
     ''' <param name="sender">Das Quellobjekt</param>
-    Private Sub UpdatePasteState(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub UpdatePasteState(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TreeContextMenu.Opening
 
 
         If InteractiveControl.Visible Then
@@ -571,7 +571,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub AllowDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub AllowDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ExplorerTree.DragOver, InteractiveControl.DragOver
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
 
             ' Display the Copy cursor.
@@ -579,7 +579,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub HandleFileListDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub HandleFileListDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles InteractiveControl.DragDrop
         Dim FilToWrite() As String
         Dim TargetDir As String
         Dim pt As New Point(e.X, e.Y)

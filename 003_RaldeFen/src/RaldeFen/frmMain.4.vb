@@ -13,7 +13,7 @@ Partial Public Class frmMain
 
 
 #Region "Ereignisse"
-    Private Sub OnViewModeSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnViewModeSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemFifteenth.Click
 
 
         ' Reads a numeric view mode with "0" as the default when the key is absent. 0 shows
@@ -32,7 +32,7 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub CheckLicenseOnLoad(sender As Object, e As System.EventArgs)
+    Private Sub CheckLicenseOnLoad(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         ' When ShowSplash is False, the revoke form opens and this window closes before the rest
         ' of loading.
@@ -69,7 +69,7 @@ Partial Public Class frmMain
     ''' A new search dialog opens only when there are no results yet or the result list is already
     ''' showing. Otherwise this just switches back to the earlier results without searching again.
     ''' </summary>
-    Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemFifth.Click
         SearchView.Localizer = _language
 
         With SearchView : .SetStopRequested(True)
@@ -193,7 +193,7 @@ Partial Public Class frmMain
     ''' compare window gets either the original path or that temp copy. Both temp paths are always
     ''' queued for deletion on close, even when the originals are used.
     ''' </summary>
-    Private Sub CompareSelectedFiles(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CompareSelectedFiles(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemNineteenth.Click
         '********************************************************************************************************
         'easy compare of 2 files
         Dim m_Compare As New frmCompare
@@ -300,8 +300,8 @@ Partial Public Class frmMain
             m_Compare.FileComment = LocalizedText.GetFileComment(Fn, LocalizedText.MachineType.Unknown)
             m_Compare.FileComment2 = LocalizedText.GetFileComment(Fn2, LocalizedText.MachineType.Unknown)
 
-            m_Compare.PreviewLanguage = _machineSettings.Setting("Language", String.Empty)
-            m_Compare.Inch = _machineSettings.Setting("Inch", False)
+            m_Compare.PreviewLanguage = _machineSettings.Setting("Preview.Language", String.Empty)
+            m_Compare.Inch = _machineSettings.Setting("Preview.Inch", False)
 
             ' In the modal case, DoEvents keeps the UI responding until the compare window is
             ' hidden or closed. Only then are the temp files registered. Without modal, Show
@@ -329,7 +329,7 @@ Partial Public Class frmMain
     ''' Compare is enabled only for exactly two selected items, and a Nothing collection disables
     ''' it.
     ''' </summary>
-    Private Sub UpdateCompareItemsState(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateCompareItemsState(ByVal sender As Object, ByVal e As System.EventArgs) Handles InteractiveControl.MouseUp
         '********************************************************************************************************
         'enable compare button if 2 and only 2 files are selected
         '********************************************************************************************************
@@ -350,7 +350,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub DeleteSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemTwentySixth.Click
         Dim myProg As String = ExplorerTree.SelectPath
 
         ' Only Yes deletes; No and Cancel both do nothing.
@@ -369,7 +369,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub RenameSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RenameSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemTwentyFifth.Click
 
         Dim myProg As String = ExplorerTree.SelectPath
         Dim myDir As String = Path.GetFileName(myProg)
@@ -397,7 +397,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub CopyFolderToUsb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CopyFolderToUsb(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemFifteenth.Click
         Dim myFolder As String = ExplorerTree.SelectPath
         Dim myDir As String = Path.GetFileName(myFolder)
 
@@ -409,7 +409,7 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Sub CopyFileToUsb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CopyFileToUsb(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemTwentyThird.Click
         Dim myProg As String = String.Empty
 
         ' The file comes from whichever view is visible. If neither is visible, an empty name is
@@ -432,7 +432,7 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Sub ShowUpdateForm(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowUpdateForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemFourth.Click
         ' The update file is looked up in the Update folder next to the running executable.
         Dim m_FileUpdate As String = Path.GetDirectoryName(Application.ExecutablePath) & "\Update\GoMAD.xml"
 
@@ -444,7 +444,7 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Sub ExitApplication(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ExitApplication(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainTimer.Tick
         ' Exits only when ShowSplash is False and VerifyLicense(104) fails. In every other case
         ' this does nothing.
         If Not Program.ShowSplash AndAlso Not VerifyLicense(104) Then

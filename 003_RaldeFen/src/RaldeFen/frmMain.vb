@@ -300,7 +300,7 @@ Partial Public Class frmMain
 
 
     Private Sub OpenPath(ByVal sFilename As String, _
-                         ByVal sDirectory As ExpTreeLib.CShItem)
+                         ByVal sDirectory As ExpTreeLib.CShItem) Handles ExplorerTree.ExpTreeNodeSelected
 
         ' This holds Cursors.Default, not the cursor in use, so the cursor is always reset to the
         ' default at the end.
@@ -370,7 +370,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub LoadFileInfo(ByVal sFilename As String)
+    Private Sub LoadFileInfo(ByVal sFilename As String) Handles InteractiveControl.Activation
 
         Dim iPluginType As LocalizedText.MachineType = LocalizedText.MachineType.Unknown
         Dim iDevice As Integer
@@ -579,7 +579,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnTransferClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTransferClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenameMenuItem.Click, PrimaryButton.Click, OpenButtonItem.Click, MenuItemEighth.Click
 
 
         If (InteractiveControl.Visible) Then

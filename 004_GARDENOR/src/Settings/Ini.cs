@@ -349,6 +349,11 @@ namespace Settings
                 if (_default == string.Empty) _default = "0";
                 c.Checked = ReadBool(section, setting, Convert.ToBoolean(Convert.ToInt32(_default)));
             }
+            else if (control is ToolStripMenuItem)
+            {
+                ToolStripMenuItem c = control as ToolStripMenuItem;
+                c.Checked = ReadBool(section, setting, c.Checked);
+            }
             else if (control is FontDialog)
             {
                 FontDialog c = control as FontDialog;
@@ -392,6 +397,11 @@ namespace Settings
             else if (control is RadioButton)
             {
                 RadioButton c = control as RadioButton;
+                WriteBool(section, setting, c.Checked);
+            }
+            else if (control is ToolStripMenuItem)
+            {
+                ToolStripMenuItem c = control as ToolStripMenuItem;
                 WriteBool(section, setting, c.Checked);
             }
             else if (control is FontDialog)
