@@ -35,9 +35,10 @@ export MONO_IOMAP=all
 # Lets Mono's SerialPort open the machine stand-in's port (stubs/cnc-machine).
 export LD_PRELOAD="$PWD/stubs/cnc-machine/bin/ptyserial.so"
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  n=97; while [ -e /tmp/.X$n-lock ]; do n=$((n + 1)); done
+  Xvfb :$n -screen 0 1280x1024x24 >/dev/null 2>&1 &
   trap 'kill $!' EXIT
-  export DISPLAY=:97
+  export DISPLAY=:$n
   sleep 1
 fi
 if [ "${1:-}" = start ]; then

@@ -7,6 +7,9 @@ Imports RaldeFen
 ''' result list.
 ''' </summary>
 Public Class SearchTests
+    Implements IDisposable
+
+    Private ReadOnly _hosts As New List(Of Form)
     Private ReadOnly _root As String = Path.Combine(Path.GetTempPath(), "raldefen-search-" & Guid.NewGuid().ToString("N"))
 
     Private Sub Plant(ParamArray names() As String)
@@ -20,10 +23,11 @@ Public Class SearchTests
     ''' <summary>
     ''' The view on a shown form, with the language the main window hands it.
     ''' </summary>
-    Private Shared Function ShowView() As FileSearchView
+    Private Function ShowView() As FileSearchView
         Dim view As New FileSearchView With {.Dock = DockStyle.Fill}
         view.Localizer = New Language.Language()
         Dim host As New Form()
+        _hosts.Add(host)
         host.Controls.Add(view)
         host.Show()
         Return view
@@ -127,5 +131,9 @@ Public Class SearchTests
         Assert.Empty(Names(view))
         view.StartSearch(_root, "", "", True, False, False, False, False)
         Assert.Equal(3, Names(view).Length)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _hosts.ForEach(Sub(h) h.Dispose())
     End Sub
 End Class

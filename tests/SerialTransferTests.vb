@@ -78,15 +78,10 @@ Public Class SerialTransferTests
     <Fact>
     Public Sub APortThatDoesNotExistEndsInTheDialogsErrorMessage()
         Dim shown As String = Nothing
-        Using closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms
-                                            shown = f.Text
-                                            f.Close()
-                                            Exit For
-                                        Next
-                                    End Sub
-            closer.Start()
+        Using closer As New Dialogs(Sub(f)
+                                        shown = f.Text
+                                        f.Close()
+                                    End Sub)
             Using dlg = Dialog()
                 dlg.Comport = Path.Combine(_dir, "no-such-port")
                 Assert.Equal(DialogResult.Abort, dlg.ShowForm(Nothing, frmEIAComm.CommMode.Read))
