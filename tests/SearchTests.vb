@@ -2,9 +2,8 @@ Imports System.Reflection
 Imports RaldeFen
 
 ''' <summary>
-''' The search jobs through FileSearchView and the kernel32 stand-in: files planted in a folder tree
-''' are found by name, filter and sub-folders, then sorted, filtered, opened and stopped in the
-''' result list.
+''' The rules of FileSearchView's result list (the search jobs themselves run from the main window in
+''' SearchSettingsTests): numeric names sort as numbers, and the filter matches names or folders.
 ''' </summary>
 Public Class SearchTests
     Private ReadOnly _root As String = Path.Combine(Path.GetTempPath(), "raldefen-search-" & Guid.NewGuid().ToString("N"))
@@ -42,47 +41,6 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub DialogSearchFindsThePlantedFilesByNameFilterAndSubFolders()
-        Plant("A100.nc", "B200.nc", "A150.txt", "sub/A300.nc", "sub/deeper/A400.NC", "sub/B500.nc")
-        Dim dlg As New frmSearch With {.Settings = New Settings.Ini(Path.Combine(_root, "app.ini")), .Folder = _root}
-        AddHandler dlg.Shown, Sub()
-                                  dlg.Controls.Find("txtFindWhat", True)(0).Text = "a"
-                                  dlg.Controls.Find("txtFolder", True)(0).Text = "*.nc"
-                                  CType(dlg.Controls.Find("chkSubfolders", True)(0), CheckBox).Checked = True
-                                  CType(dlg.Controls.Find("btnOK", True)(0), Button).PerformClick()
-                              End Sub
-        Assert.Equal(DialogResult.OK, dlg.ShowDialog())
-        Dim view = ShowView()
-        view.StartSearch(dlg.Folder, dlg.FindWhat, dlg.Filter, dlg.SubFolders, dlg.SearchComments, dlg.SearchPComments, dlg.SearchProgramNumbers, False)
-        Assert.Equal({"A100.nc", "A300.nc", "A400.NC"}, Names(view))
-        Assert.Equal(3, view.GetSortIndex())
-        Dim found = List(view).Items(1)
-        Assert.Equal({"7", _root & "\sub"}, {found.SubItems(1).Text, found.SubItems(2).Text})
-
-        view.StartSearch(_root, "a", "*.nc", False, False, False, False, False)
-        Assert.Equal({"A100.nc"}, Names(view))
-        view.StartSearch(_root, "", "txt", True, False, False, False, False)
-        Assert.Equal({"A150.txt"}, Names(view))
-        view.StartSearch(Path.Combine(_root, "missing"), "", "", True, False, False, False, False)
-        Assert.Empty(Names(view))
-    End Sub
-
-    <Fact>
-    Public Sub SelectingAndDoubleClickingAFoundFileHandsItsPathToTheHost()
-        Plant("sub/O1234.nc")
-        Dim view = ShowView()
-        Dim reported As String = Nothing, opened As Boolean
-        view.AddPathSelected(Sub(p) reported = p)
-        view.AddItemDoubleClick(Sub(s, e) opened = True)
-        view.StartSearch(_root, "1234", "", True, False, False, False, False)
-        List(view).Items(0).Selected = True
-        Raise(List(view), "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
-        Assert.Equal(_root & "\sub\O1234.nc", view.GetRootPath())
-        Assert.Equal(view.GetRootPath(), reported)
-        Assert.True(opened)
-    End Sub
-
-    <Fact>
     Public Sub ColumnClickSortsNamesAsNumbersAndFlipsOnTheSecondClick()
         Plant("9.nc", "10.nc", "100.nc", "sub/20.nc")
         Dim view = ShowView()
@@ -93,6 +51,7 @@ Public Class SearchTests
         Assert.Equal({"100.nc", "20.nc", "10.nc", "9.nc"}, Names(view))
         Raise(List(view), "OnColumnClick", New ColumnClickEventArgs(1))
         Assert.Equal({"4", "5", "5", "6"}, List(view).Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+        Assert.Equal({"Filename", "↑Size"}, {List(view).Columns(0).Text, List(view).Columns(1).Text})
     End Sub
 
     ''' <summary>
@@ -109,23 +68,5 @@ Public Class SearchTests
         Assert.Equal({"Q1.nc"}, Names(view))
         view.FilterItems(String.Empty)
         Assert.Equal({"P1.nc", "P2.nc", "Q1.nc"}, Names(view).OrderBy(Function(n) n).ToArray())
-    End Sub
-
-    <Fact>
-    Public Sub TheButtonStopsARunningSearchAndTheNextSearchRunsInFull()
-        Plant("d1/A.nc", "d2/B.nc", "d3/C.nc")
-        Dim view = ShowView()
-        Dim button = CType(view.Controls.Find("btn_Open", True)(0), Button)
-        Dim title = view.Controls.Find("lbl (タイトル)", True)(0)
-        Dim stopOnce As EventHandler = Sub(s, e)
-                                           RemoveHandler title.TextChanged, stopOnce
-                                           button.PerformClick()
-                                       End Sub
-        ' The title changes as the walk enters its first folder, before any file there is listed.
-        AddHandler title.TextChanged, stopOnce
-        view.StartSearch(_root, "", "", True, False, False, False, False)
-        Assert.Empty(Names(view))
-        view.StartSearch(_root, "", "", True, False, False, False, False)
-        Assert.Equal(3, Names(view).Length)
     End Sub
 End Class

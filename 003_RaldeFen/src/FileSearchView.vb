@@ -635,7 +635,7 @@ Public NotInheritable Class FileSearchView
 				sor = SortOrder.Ascending
 			End If
 			'クリックされた列から矢印を削除する
-			Me.lastColumn.Text = Me.lastColumn.Text.Substring(2)
+			Me.lastColumn.Text = Me.lastColumn.Text.Substring(1)
 		End If
 		Me.lastColumn = clmHead
 

@@ -35,7 +35,7 @@ namespace DevComponents.DotNetBar
         {
             if (item is ItemContainer)
             {
-                foreach (var s in item.SubItems) Add(s);
+                if (item.Visible) foreach (var s in item.SubItems) Add(s);
                 return;
             }
             var m = item.CreateMirror();

@@ -42,7 +42,7 @@ namespace DevComponents.DotNetBar
         public BaseItem Parent { get; internal set; }
         public string Name { get => _name; set => _name = value; }
         public virtual string Text { get => _text; set { _text = value; if (Mirror != null && !(Mirror is ToolStripControlHost)) Mirror.Text = value; } }
-        public bool Visible { get => _visible; set { _visible = value; if (Mirror != null) Mirror.Visible = value; } }
+        public bool Visible { get => _visible; set { _visible = value; if (Mirror != null) Mirror.Visible = value; else if (IsContainer) Refresh(); } }
         public bool Enabled { get => _enabled; set { _enabled = value; if (Mirror != null) Mirror.Enabled = value; } }
         public string Tooltip { get; set; }
         public Cursor Cursor { get; set; }
@@ -202,6 +202,8 @@ namespace DevComponents.DotNetBar
     {
         public ComboBoxItem()
         {
+            // The library's default style: a list to pick from, whose text is only ever one of its items.
+            Inner.DropDownStyle = ComboBoxStyle.DropDownList;
             Inner.SelectedIndexChanged += (s, e) => SelectedIndexChanged?.Invoke(this, e);
             Inner.TextChanged += (s, e) => OnTextChanged();
             Inner.KeyDown += (s, e) => KeyDown?.Invoke(this, e);
@@ -229,6 +231,7 @@ namespace DevComponents.DotNetBar
             Inner.KeyPress += (s, e) => KeyPress?.Invoke(this, e);
             Inner.TextChanged += (s, e) => { OnTextChanged(); InputTextChanged?.Invoke(this); };
         }
+        internal override ToolStripItem CreateMirror() => new ToolStripControlHost(Inner) { AutoSize = false, Size = Inner.Size };
         public System.Windows.Forms.TextBox TextBox => Inner;
         public int TextBoxWidth { get => Inner.Width; set => Inner.Width = value; }
         public string WatermarkText { get; set; }
