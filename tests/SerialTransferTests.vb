@@ -2,9 +2,9 @@ Imports RaldeFen
 Imports System.Linq
 
 ''' <summary>
-''' The serial transfer dialog frmEIAComm against the machine stand-in (stubs/cnc-machine): a file
-''' sent arrives unchanged, a program the machine sends ends up in RxData, and a port that does
-''' not exist ends in the dialog's own error message.
+''' The serial transfer dialog frmEIAComm against the machine stand-in (stubs/cnc-machine): where a
+''' received program ends. Sending, receiving and a missing port are run from the main window in
+''' TransferTests.
 ''' </summary>
 Public Class SerialTransferTests
     Implements IDisposable
@@ -31,24 +31,6 @@ Public Class SerialTransferTests
         Return New frmEIAComm With {.Comport = Path.Combine(_dir, "port"), .Baudrate = 9600, .Settings = New Settings.Ini(Path.Combine(_dir, "app.ini"))}
     End Function
 
-    <Fact>
-    Public Sub SendDeliversTheFileUnchanged()
-        Dim program = Path.Combine(_dir, "O1234.nc")
-        Dim bytes = Text.Encoding.ASCII.GetBytes("%" & vbCrLf & "O1234" & vbLf & "G0 X1" & vbCr & "M30" & vbCrLf & "%").Concat(Enumerable.Range(0, 256).Select(Function(i) CByte(i))).ToArray()
-        File.WriteAllBytes(program, bytes)
-        Using dlg = Dialog()
-            dlg.Filename = program
-            dlg.To = "Machine 1"
-            Assert.Equal(DialogResult.OK, dlg.ShowForm(Nothing, frmEIAComm.CommMode.Write))
-        End Using
-        Dim received = Path.Combine(_dir, "received")
-        For i = 1 To 50
-            If New FileInfo(received).Length >= bytes.Length Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal(bytes, File.ReadAllBytes(received))
-    End Sub
-
     ''' <summary>
     ''' A tape program ends at its closing '%' (the trailer after it is dropped); data without that
     ''' mark, here every byte value, ends when the line goes quiet and comes back byte for byte.
@@ -73,25 +55,5 @@ Public Class SerialTransferTests
                 End If
             End Using
         Next
-    End Sub
-
-    <Fact>
-    Public Sub APortThatDoesNotExistEndsInTheDialogsErrorMessage()
-        Dim shown As String = Nothing
-        Using closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms
-                                            shown = f.Text
-                                            f.Close()
-                                            Exit For
-                                        Next
-                                    End Sub
-            closer.Start()
-            Using dlg = Dialog()
-                dlg.Comport = Path.Combine(_dir, "no-such-port")
-                Assert.Equal(DialogResult.Abort, dlg.ShowForm(Nothing, frmEIAComm.CommMode.Read))
-            End Using
-        End Using
-        Assert.Equal("Error", shown)
     End Sub
 End Class

@@ -544,11 +544,7 @@ Partial Public Class frmMain
            (MsgBox(_language.GetText(StringResolver.Resolve(1285877442), StringResolver.Resolve(1285877473)), _
                    MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.No) Then
 
-            Dim Report As New ExportForm(SettingsPath() & _
-                                         StringResolver.Resolve(1285824644) & _
-                                         SelectionComboBox.Text & _
-                                         StringResolver.Resolve(1285876049), _
-                                         _appSettings)
+            Dim Report As New ExportForm(_machineSettings.Path, _appSettings)
             Report.LoadSettings(_appSettings)
             ' Nothing here has shown the form yet, so an Abort result can only come from its
             ' constructor or LoadSettings, and then the export is skipped.
