@@ -31,6 +31,13 @@ Friend NotInheritable Class Dialogs
         b.PerformClick()
     End Sub
 
+    ''' <summary>What the form says: a message box's text (Mono's MessageBoxForm keeps it in a field), else its controls' texts.</summary>
+    Public Shared Function Says(ByVal f As Form) As String
+        Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If message IsNot Nothing Then Return CStr(message.GetValue(f))
+        Return String.Join("|", All(f).Select(Function(c) c.Text))
+    End Function
+
     Private Shared Iterator Function All(ByVal c As Control) As IEnumerable(Of Control)
         For Each child As Control In c.Controls
             Yield child

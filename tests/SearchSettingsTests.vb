@@ -174,6 +174,11 @@ Public Class SearchSettingsTests
         ' The machine takes programs over the serial line (the transfer option the send command reads).
         machine.WriteBool(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285876058), True)
         Dim line As String = Nothing, used As New List(Of String)
+        ' A serial port the system lists (Mono lists /dev/ttyUSB*): it leads nowhere, so the transfer ends in
+        ' its error message, which names the port the settings gave it.
+        Const port As String = "/dev/ttyUSB97"
+        Diagnostics.Process.Start("ln", "-sf /dev/null " & port).WaitForExit()
+        Try
         MainWindowTests.WithMainWindow(
             Sub(main, d)
                 main.ButtonItemSecond.RaiseClick()
@@ -181,13 +186,13 @@ Public Class SearchSettingsTests
                 main.InteractiveControl.CurrentFile("PLATE.cnc")
                 main.OpenButtonItem.RaiseClick()
                 Dialogs.WaitFor(Function() used.Count > 0)
-                Assert.Equal({line}, used)
+                Assert.Contains(port, used.Single())
             End Sub,
             Sub(f)
                 If TypeOf f Is GARDENOR.frmSettings Then
                     InSettings(f, Sub()
                                       Ctl(Of TextBox)(f, "txtRootPath").Text = newRoot
-                                      Ctl(Of ComboBox)(f, "cmbPort").SelectedIndex = 0
+                                      Ctl(Of ComboBox)(f, "cmbPort").SelectedItem = port
                                       Ctl(Of ComboBox)(f, "cmbBaud").SelectedIndex = 2
                                       line = Ctl(Of ComboBox)(f, "cmbPort").Text & " " & Ctl(Of ComboBox)(f, "cmbBaud").Text
                                   End Sub)
@@ -195,10 +200,13 @@ Public Class SearchSettingsTests
                     used.Add(CType(f, frmEIAComm).Comport & " " & CType(f, frmEIAComm).Baudrate)
                     f.Close()
                 ElseIf Not TypeOf f Is frmMain Then
-                    used.Add(String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                    used.Add(Dialogs.Says(f))
                     Dialogs.Click(f, "OK")
                 End If
             End Sub)
+        Finally
+            IO.File.Delete(port)
+        End Try
     End Sub
 
     ''' <summary>
