@@ -80,11 +80,11 @@ Public Class SerialTransferTests
         Dim shown As String = Nothing
         Using closer As New Timer With {.Interval = 200}
             AddHandler closer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms
-                                            shown = f.Text
-                                            f.Close()
-                                            Exit For
-                                        Next
+                                        ' The newest form is the dialog's (other tests' forms may still be open).
+                                        Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault()
+                                        If f Is Nothing Then Return
+                                        shown = f.Text
+                                        f.Close()
                                     End Sub
             closer.Start()
             Using dlg = Dialog()

@@ -5,8 +5,9 @@ Imports RaldeFen
 Imports Settings
 
 ''' <summary>
-''' Viewing, printing and comparing programs through frmView2 and frmCompare, shown as the main
-''' window shows them. The program runs unlicensed here, so the viewer cuts long files short.
+''' Viewing and printing programs through frmView2, set up as the main window's OpenViewer sets it
+''' (the view and compare jobs themselves are in ViewConvertTests). The program runs unlicensed
+''' here, so the viewer cuts long files short.
 ''' Printing needs the printer queue build.sh sets up; CUPS keeps each printed document in its spool.
 ''' </summary>
 Public Class ViewTests
@@ -83,18 +84,6 @@ Public Class ViewTests
     End Sub
 
     <Fact>
-    Public Sub InchViewConvertsAMillimetreProgram()
-        Using f = Viewer(Make("plate.nc", Plate), True)
-            WhileShown(f, Sub()
-                              Dim g = Grid(f)
-                              Assert.Equal("Values (inch)", g.Columns("Values").HeaderText)
-                              Assert.Equal("X1 Y-2", g.Rows(3).Cells("Values").Value)
-                              Assert.Equal("Z-0.0787 F10", g.Rows(4).Cells("Values").Value)
-                          End Sub)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub UnlicensedViewerCutsABinaryFileShort()
         Dim data = Enumerable.Range(0, 400).Select(Function(i) CByte(If(i = 1, 0, 65 + i Mod 26))).ToArray()
         Dim file = Path.Combine(_dir, "part.bin")
@@ -136,20 +125,5 @@ Public Class ViewTests
         Assert.Contains("%%Pages: 1" & vbLf, printed)
         Dim media = Text.RegularExpressions.Regex.Match(printed, "%%DocumentMedia: \S+ (\d+) (\d+)")
         Assert.True(CInt(media.Groups(1).Value) > CInt(media.Groups(2).Value), media.Value)
-    End Sub
-
-    <Fact>
-    Public Sub CompareShowsBothFilesAndMarksTheDifference()
-        Dim settings As New Ini(Path.Combine(_dir, "machine.ini"))
-        Using f As New frmCompare With {.OrgFilename = Make("a.nc", Plate), .OrgFilename2 = Make("b.nc", Plate.Replace("Z-2.", "Z-3.")), .Settings = settings, .MachineSettings = settings, .Chop = True}
-            f.Filename = f.OrgFilename
-            f.Filename2 = f.OrgFilename2
-            WhileShown(f, Sub()
-                              Assert.Equal("G01|Linear interpolation|Z-2. F254|", Row(Grid(f), 4))
-                              Assert.Equal("G01|Linear interpolation|Z-3. F254|", Row(Grid(f, "DbView2"), 4))
-                              Assert.Equal({4}, Grid(f).Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.DefaultCellStyle.BackColor <> Drawing.Color.Empty).Select(Function(r) r.Index))
-                              Assert.Equal("1 lines differ", f.Controls.Find("Label1", True)(0).Text)
-                          End Sub)
-        End Using
     End Sub
 End Class

@@ -129,8 +129,10 @@ namespace DevComponents.DotNetBar
             ToolStripItem m;
             if (SubItems.Count > 0)
             {
-                var dd = new ToolStripDropDownButton(Text);
+                // As DotNetBar's button with sub-items (AutoExpandOnClick off): its body clicks, its arrow opens them.
+                var dd = new SplitButton(Text);
                 foreach (var s in SubItems) dd.DropDownItems.Add(s.CreateMenuMirror());
+                dd.ButtonClick += (s, e) => OnClick(EventArgs.Empty);
                 dd.DropDownOpening += (s, e) => OnPopupOpen();
                 dd.DropDownClosed += (s, e) => OnPopupClose();
                 m = dd;
@@ -149,6 +151,17 @@ namespace DevComponents.DotNetBar
             mi.Image = Image;
             return mi;
         }
+    }
+
+    /// <summary>
+    /// Mono's split button places its arrow at the top of the strip (Y 0) but gets the mouse in strip
+    /// coordinates; the mouse is handed on counted from the item's top, so the arrow opens on any row.
+    /// </summary>
+    internal class SplitButton : ToolStripSplitButton
+    {
+        public SplitButton(string text) : base(text) { }
+        protected override void OnMouseDown(MouseEventArgs e) => base.OnMouseDown(new MouseEventArgs(e.Button, e.Clicks, e.X, e.Y - Bounds.Y, e.Delta));
+        protected override void OnMouseUp(MouseEventArgs e) => base.OnMouseUp(new MouseEventArgs(e.Button, e.Clicks, e.X, e.Y - Bounds.Y, e.Delta));
     }
 
     public class Office2007StartButton : ButtonItem { }

@@ -413,6 +413,8 @@ Partial Public Class frmMain
     End Sub
     'LizenzoptionenPrüfen....
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' Mono raises Shown even for the viewer command line's form, which its Load has closed.
+        If _exitRequested Then Exit Sub
         If Program.ShowSplash Then
             ' Any result other than OK from the trial form ends the application. Application.Exit
             ' returns, so the rest of this handler still runs.
