@@ -177,6 +177,7 @@ Public Class ViewConvertTests
                                            main.ButtonItemSeventeenth.RaiseClick()
                                            main.ButtonItemSixteenth.RaiseClick()
                                            [Select](main, "A.VM32", "B.TH2")
+                                           Assert.True(main.ButtonItemEighteenth.Enabled)
                                            main.ButtonItemEighteenth.RaiseClick()
                                            Assert.Subset(New HashSet(Of String)(List(main).Items.Cast(Of ListViewItem)().Select(Function(i) i.Text)), New HashSet(Of String)({"A.PP3", "B.P68", "A.m32", "B.m32"}))
                                            [Select](main, "PLATE.cnc")

@@ -380,9 +380,9 @@ Partial Public Class frmMain
         ' filled below, so the delete at the end is needed on both paths.
         sTempFile = System.IO.Path.GetTempFileName()
         If System.IO.Path.GetExtension(sFilename.ToUpper()) = StringResolver.Resolve(1285827263) Then
-            Me.ButtonItemEighteenth.Enabled = True
+            Me.ButtonItemFifteenth.Enabled = True
         Else
-            Me.ButtonItemEighteenth.Enabled = False
+            Me.ButtonItemFifteenth.Enabled = False
         End If
 
         ItemListView.Items.Clear()
