@@ -39,7 +39,7 @@ Public Class ContentHost
     End Class
 
     Private WithEvents _tabs As New TabControl With {.Dock = DockStyle.Top, .Height = 24}
-    Private WithEvents _list As New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .HideSelection = False}
+    Private WithEvents _list As New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .HideSelection = False, .AllowDrop = True}
     Private ReadOnly _pathLabel As New Label With {.Dock = DockStyle.Top, .Height = 20, .Visible = False}
     Private ReadOnly _sorter As New ItemSorter
     Private _shown As FolderTab
@@ -103,15 +103,15 @@ Public Class ContentHost
 
     ''' <summary>
     ''' Lists the selected tab's folder: files that match the pattern, the extension and the search
-    ''' text, hidden and system files only when shown. Then selects the tab's saved file, or else
-    ''' the file the mask names.
+    ''' text, hidden and system files only when shown (none for a folder that is not there). Then
+    ''' selects the tab's saved file, or else the file the mask names.
     ''' </summary>
     Private Sub ShowTab()
         _shown = CType(_tabs.SelectedTab, FolderTab)
         _pathLabel.Text = CurrentPath()
         _list.BeginUpdate()
         _list.Items.Clear()
-        If _shown IsNot Nothing Then
+        If _shown IsNot Nothing AndAlso Directory.Exists(_shown.Folder) Then
             Dim items As New List(Of ListViewItem)
             For Each fi As FileInfo In New DirectoryInfo(_shown.Folder).GetFiles(If(String.IsNullOrEmpty(_filter), "*", _filter))
                 If (_showHidden OrElse (fi.Attributes And FileAttributes.Hidden) = 0) AndAlso
@@ -340,8 +340,17 @@ Public Class ContentHost
         End Set
     End Property
 
+    ''' <summary>
+    ''' The menu's items are added to it again, so that their shortcut keys act while the list has the
+    ''' focus: Mono takes up a menu item's shortcut only when the item is added with it.
+    ''' </summary>
     Protected Overrides Sub OnContextMenuStripChanged(ByVal e As EventArgs)
         _list.ContextMenuStrip = ContextMenuStrip
+        If ContextMenuStrip IsNot Nothing Then
+            Dim items As ToolStripItem() = ContextMenuStrip.Items.Cast(Of ToolStripItem)().ToArray()
+            ContextMenuStrip.Items.Clear()
+            ContextMenuStrip.Items.AddRange(items)
+        End If
         MyBase.OnContextMenuStripChanged(e)
     End Sub
 End Class

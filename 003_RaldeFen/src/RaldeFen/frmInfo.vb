@@ -142,6 +142,7 @@ Public Class frmInfo
 
 
                 System.IO.File.Move(OrgFileName, NewFilename)
+                OrgFileName = NewFilename
 
                 HasChanged = True
             End If
@@ -156,6 +157,7 @@ Public Class frmInfo
                     Dim ext As String = System.IO.Path.GetExtension(OrgFileName)
                     System.IO.File.Move(OrgFileName, mNewFolder & "\" & FileNameBox.Text & ext)
                 End If
+                OrgFileName = mNewFolder & "\" & FileNameBox.Text & System.IO.Path.GetExtension(OrgFileName)
 
             End If
 
@@ -206,7 +208,7 @@ Public Class frmInfo
 
     End Sub
 
-    Private Sub Info_Closed(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Info_Closed(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
     End Sub
 
@@ -362,7 +364,7 @@ Public Class frmInfo
 
     Dim mChangePath As Boolean = False
 
-    Private Sub cmdBrowseRaldeFenName_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowseRaldeFenName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PlaceholderButton.Click
         mChangePath = True
 
     End Sub

@@ -403,7 +403,7 @@ Partial Public Class frmMain
                 ExplorerTree.RefreshTree(Nothing)
                 ExplorerTree.SelectPath = SelPath & "\" & NewName
             Catch ex As Exception
-                MsgBox(ex, MsgBoxStyle.Exclamation)
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub

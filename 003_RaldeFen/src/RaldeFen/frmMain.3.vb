@@ -98,9 +98,9 @@ Partial Public Class frmMain
             Dim filenames As String = String.Empty
 
             If formatobj.GetDataPresent(DataFormats.FileDrop) Then
-                ' The target folder always ends with a backslash, so a file name can be appended
+                ' The target folder always ends with a separator, so a file name can be appended
                 ' directly.
-                Dim Brendl As String = InteractiveControl.CurrentPath + "\"
+                Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
                 Dim buffer(0 To 3) As Byte

@@ -379,7 +379,7 @@ Partial Public Class frmMain
         ' rename.
         If Not String.IsNullOrEmpty(Filename) Then
 
-            If Directory.Exists(Filename) Then
+            If Directory.Exists(Path.GetDirectoryName(myProg) & "\" & Filename) Then
                 MessageBox.Show(String.Format(_language.GetText("LNG_MessageBoxRename2", "Message"), myDir), _language.GetText("LNG_ProgNoChange", "Change ProgNo"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
 
