@@ -129,7 +129,9 @@ namespace DevComponents.DotNetBar
             ToolStripItem m;
             if (SubItems.Count > 0)
             {
-                var dd = new ToolStripDropDownButton(Text);
+                // A button with sub-items is a split button: its button part clicks, its arrow opens the sub-items.
+                var dd = new ToolStripSplitButton(Text);
+                dd.ButtonClick += (s, e) => OnClick(e);
                 foreach (var s in SubItems) dd.DropDownItems.Add(s.CreateMenuMirror());
                 dd.DropDownOpening += (s, e) => OnPopupOpen();
                 dd.DropDownClosed += (s, e) => OnPopupClose();

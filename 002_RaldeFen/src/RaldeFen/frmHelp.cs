@@ -224,7 +224,8 @@ namespace RaldeFen {
         private HelpTypes helptype = HelpTypes.Online;
         private string sLeader = "";
         private string sDocPath = "";
-        private string sDocComPath = "http://support.raldefen.example/";
+        // The help wiki's address; the setting DWHELP_URL (an environment variable) points it elsewhere.
+        private string sDocComPath = Environment.GetEnvironmentVariable("DWHELP_URL") ?? "http://support.raldefen.example/";
         private string sRootHelp = "Hjälp";
 
         private void frmHelp_Load(object sender, EventArgs e) {

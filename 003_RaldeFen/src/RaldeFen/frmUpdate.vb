@@ -42,7 +42,7 @@ Public Class frmUpdate
         ' The caller must set Settings before the form loads, because the language is read from
         ' that file first. After loading, the "don't show again" flag goes to the per-program
         ' ".update.ini" instead.
-        Settings = New Settings.Ini(SettingsPath() & "\" & Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".update.ini")
+        Settings = New Settings.Ini(frmMain.SettingsPath() & "\" & Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".update.ini")
     End Sub
 
     ' Load HTML file 
