@@ -46,5 +46,8 @@ if [ "${1:-}" = start ]; then
   mono 003_RaldeFen/src/bin/Debug/net48/RaldeFen.exe "$@"
   exit
 fi
+# The runner runs from a copy in this checkout, since the tests put files "beside the program" (its folder).
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
-mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none
+mkdir -p tests/bin/runner
+cp -r "$packages/xunit.runner.console/2.9.3/tools/net48/." tests/bin/runner/
+mono tests/bin/runner/xunit.console.exe tests/bin/Debug/net48/Tests.dll -noshadow -parallel none
