@@ -18,4 +18,15 @@ Partial Friend NotInheritable Class DocumentEditor
     Private components As System.ComponentModel.IContainer
     Private rt As RichTextBox
     Private prd As Printing.PrintDocument
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.rt = New RichTextBox()
+        Me.prd = New Printing.PrintDocument()
+        Me.rt.Dock = DockStyle.Fill
+        Me.rt.Name = "rt"
+        Me.Controls.Add(Me.rt)
+        Me.Name = "DocumentEditor"
+    End Sub
 End Class

@@ -207,6 +207,15 @@ Public Class PreviewPanel
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The document Print prints, for a host's own print and page setup dialogs.
+    ''' </summary>
+    Public ReadOnly Property GetPriDoc As PrintDocument
+        Get
+            Return _document
+        End Get
+    End Property
+
     Private Sub Document_BeginPrint(sender As Object, e As PrintEventArgs) Handles _document.BeginPrint
         _printRow = 0
         _page = 0

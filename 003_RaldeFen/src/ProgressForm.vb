@@ -35,4 +35,26 @@ Public NotInheritable Partial Class ProgressForm
 
 
     End Sub
+
+    ''' <summary>
+    ''' Asks the update server for its current version, as the main window's update check does. The
+    ''' server cannot be reached here: as there, the message goes to the console, and the answer is empty.
+    ''' </summary>
+    Private Function GetVersion(ByVal iniFile As String, ByVal password As String) As String
+        Try
+            Using w As New Net.WebClient With {.Encoding = System.Text.Encoding.UTF8}
+                Return Trim(w.DownloadString(RaldeFen.frmMain.UpdateAddress))
+            End Using
+        Catch ex As Exception
+            Console.WriteLine(ex.Message)
+            Return String.Empty
+        End Try
+    End Function
+End Class
+
+''' <summary>
+''' The update download that ProgressForm shows; nothing starts one (its timer and buttons have no
+''' handlers).
+''' </summary>
+Public NotInheritable Class DownloadTask
 End Class

@@ -230,12 +230,13 @@ namespace DevComponents.DotNetBar
     public delegate void TabStripTabChangedEventHandler(object sender, TabStripTabChangedEventArgs e);
 
     /// <summary>A tab strip above the panel of the selected tab.</summary>
-    public class TabControl : Control, IItemHost
+    public class TabControl : Control, IItemHost, ISupportInitialize
     {
         private readonly ItemStrip _strip;
         private int _selected = -1;
         public TabControl()
         {
+            SetStyle(ControlStyles.SupportsTransparentBackColor, true);
             Tabs = new SubItemsCollection(this);
             _strip = new ItemStrip(Tabs) { Dock = DockStyle.Top, LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow };
             Controls.Add(_strip);
@@ -282,6 +283,9 @@ namespace DevComponents.DotNetBar
         public eTabLayoutType TabLayoutType { get; set; }
         public eDotNetBarStyle ColorScheme { get; set; }
         public string Text2 { get; set; }
+        public bool ThemeAware { get; set; }
+        public void BeginInit() { }
+        public void EndInit() { }
     }
 
     public class TabControlPanel : Panel
@@ -290,6 +294,7 @@ namespace DevComponents.DotNetBar
         public ElementStyle Style { get; set; } = new ElementStyle();
         public ElementStyle StyleMouseOver { get; set; } = new ElementStyle();
         public ElementStyle StyleMouseDown { get; set; } = new ElementStyle();
+        public bool ThemeAware { get; set; }
     }
 
     public class SuperTabItem : TabItem { public bool GlobalItem { get; set; } }
@@ -302,10 +307,8 @@ namespace DevComponents.DotNetBar
         public string Name { get; set; }
     }
 
-    public class SuperTabControl : TabControl, ISupportInitialize
+    public class SuperTabControl : TabControl
     {
-        public void BeginInit() { }
-        public void EndInit() { }
         public SuperTabControlBox ControlBox { get; } = new SuperTabControlBox();
         public Font TabFont { get; set; }
         public bool ReorderTabsEnabled { get; set; }

@@ -52,7 +52,7 @@ Public Class frmBrowse
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         If System.IO.File.Exists(mazFileList.CurrentPath & "\" & txtFilename.Text & ".xml") Then
-            If MsgBox(String.Format(lang.GetText("MSG_OVERWRITE_EXISTING_ENTRY", "The entry '{0}' already exists. Overwrite it?"), txtFilename.Text), MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+            If MsgBox(String.Format(lang.GetText("MSG_OVERWRITE_EXISTING_ENTRY", "The entry '{0}' already exists. Overwrite it?"), txtFilename.Text), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 DialogResult = Windows.Forms.DialogResult.OK
             Else
                 ' DialogResult stays unset here, so the dialog stays open for another name.
@@ -70,10 +70,10 @@ Public Class frmBrowse
     End Sub
 
     Private Sub frmBrowse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim GARDENORLanguage As String = NexusApplication.Instance.Settings.ReadString("GARDENORLanguage", "Language", String.Empty)
+        Dim GARDENORLanguage As String = New Global.Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini").ReadString("Options", "Language", String.Empty)
         ' An empty or English setting keeps the built-in texts.
         If GARDENORLanguage <> String.Empty And GARDENORLanguage.ToLower <> "english" Then
-            lang.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & GARDENORLanguage & ".language"
+            lang.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & GARDENORLanguage & ".lng"
             lang.Translate(Me)
         End If
 

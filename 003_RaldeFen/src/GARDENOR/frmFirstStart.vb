@@ -2,11 +2,13 @@ Imports System.IO
 
 Namespace GARDENOR
 Public Class frmFirstStart
+    Private AppSettings As New Global.Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
+    Private CurrentMachine As New Global.Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & AppSettings.ReadString("Settings", "MainForm", String.Empty) & ".ini")
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
-        My.Forms.MainForm.Settings.WriteString("options", "language", cmbLanguage.Text)
-        My.Forms.MainForm.CurrentMachine.WriteString("options", "PreviewLanguage", cmbPreviewLanguage.Text)
-        My.Forms.MainForm.CurrentMachine.WriteBool("options", "isInch", chkInch.Checked)
+        AppSettings.WriteString("options", "language", cmbLanguage.Text)
+        CurrentMachine.WriteString("Settings", "Preview.Language", cmbPreviewLanguage.Text)
+        CurrentMachine.WriteBool("Settings", "Preview.Inch", chkInch.Checked)
         Me.Close()
 
     End Sub
@@ -30,23 +32,23 @@ Public Class frmFirstStart
         Dim isInch As Boolean
         ' A listing error is swallowed and the list stays empty.
         Try
-            For Each file As String In Directory.GetFiles(Path.GetDirectoryName(Application.ExecutablePath), "LANGUAGE_FILE_PATTERN")
+            For Each file As String In Directory.GetFiles(Path.GetDirectoryName(Application.ExecutablePath), "*.lng")
                 cmbLanguage.Items.Add(Path.GetFileNameWithoutExtension(file))
             Next
         Catch ex As Exception
         End Try
         cmbPreviewLanguage.Items.Clear()
         Try
-            For Each file As String In Directory.GetFiles(Path.GetDirectoryName(Application.ExecutablePath), "PREVIEW_LANGUAGE_FILE_PATTERN")
+            For Each file As String In Directory.GetFiles(Path.GetDirectoryName(Application.ExecutablePath), "*.lng")
                 ' The extension keeps its leading dot, so Mid starts at 2 and capitalises the next
                 ' letter: ".rus" becomes "Rus".
                 cmbPreviewLanguage.Items.Add(Mid(Path.GetExtension(file), 2, 1).ToUpper() & Mid(Path.GetExtension(file), 3))
             Next
         Catch ex As Exception
         End Try
-        language = My.Forms.MainForm.Settings.ReadString("options", "language", "DEFAULT_LANGUAGE")
-        previewLanguage = My.Forms.MainForm.CurrentMachine.ReadString("options", "PreviewLanguage", "DEFAULT_LANGUAGE")
-        isInch = My.Forms.MainForm.CurrentMachine.ReadBool("options", "isInch", False)
+        language = AppSettings.ReadString("options", "language", "DEFAULT_LANGUAGE")
+        previewLanguage = CurrentMachine.ReadString("Settings", "Preview.Language", "DEFAULT_LANGUAGE")
+        isInch = CurrentMachine.ReadBool("Settings", "Preview.Inch", False)
         ' This must run after both lists are filled, or there are no items to match.
         SelectComboItem(cmbLanguage, language)
         SelectComboItem(cmbPreviewLanguage, previewLanguage)

@@ -24,8 +24,10 @@ Public Class frmInfo
     Public OrgFileName As String = String.Empty
 
     Private MovedFrom As String = String.Empty
-    Private Exporter As New ClassExport(String.Empty)
-    Private oLeng As New cLanguage.CLanguage
+    Private Exporter As New LocalizedText(String.Empty)
+    Private oLeng As New Global.Language.Language
+    Private AppSettings As New Global.Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
+    Private CurrentMachine As New Global.Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & AppSettings.ReadString("Settings", "MainForm", String.Empty) & ".ini")
 
     Public Property HasChanged() As Boolean
         Get
@@ -61,10 +63,10 @@ Public Class frmInfo
         OrgFile = txtFileName.Text
 
         If TempFileName = String.Empty Then
-            Select Case ClassExport.GetFileType(OrgFileName)
-                Case ClassExport.FileType.XmlFile, ClassExport.FileType.LogFile, ClassExport.FileType.MazatrolFile, ClassExport.FileType.ZipFile
+            Select Case LocalizedText.GetFileKind(OrgFileName)
+                Case LocalizedText.FileKind.M32BIN, LocalizedText.FileKind.M32Standard, LocalizedText.FileKind.Funuc400, LocalizedText.FileKind.FANUC20
                     txtFileComment.Enabled = True
-                Case ClassExport.FileType.Conversational
+                Case LocalizedText.FileKind.Heidenhain
                     txtFileComment.Enabled = True
                 Case Else
                     txtFileComment.Enabled = False
@@ -72,8 +74,8 @@ Public Class frmInfo
 
             ' The whole file is read only to count machinings; splitting is offered only for more
             ' than one.
-            Dim _mcf As New ClassExport.ClassMCFile(File.ReadAllText(OrgFileName))
-            If _mcf.MachiningCount > 1 Then
+            Dim _mcf As New LocalizedText.LineList(File.ReadAllText(OrgFileName))
+            If _mcf.axu() > 1 Then
                 btnSplitSave.Enabled = True
             Else
                 btnSplitSave.Enabled = False
@@ -83,9 +85,9 @@ Public Class frmInfo
             txtFileComment.Enabled = True
             txtFileName.SelectAll()
             txtFileName.Focus()
-            Dim _mc As New ClassExport.ClassMCFile(IO.File.ReadAllText(TempFileName))
+            Dim _mc As New LocalizedText.LineList(IO.File.ReadAllText(TempFileName))
 
-            If _mc.MachiningCount > 1 Then
+            If _mc.axu() > 1 Then
                 btnSplitSave.Enabled = True
             Else
                 btnSplitSave.Enabled = False
@@ -140,14 +142,14 @@ Public Class frmInfo
             End If
 
             If Not NewFile = txtFileComment.Text Then
-                Select Case ClassExport.GetFileType(OrgFileName)
-                    Case ClassExport.FileType.LogFile, ClassExport.FileType.MazatrolFile, ClassExport.FileType.ZipFile, ClassExport.FileType.Conversational
+                Select Case LocalizedText.GetFileKind(OrgFileName)
+                    Case LocalizedText.FileKind.M32Standard, LocalizedText.FileKind.Funuc400, LocalizedText.FileKind.FANUC20, LocalizedText.FileKind.Heidenhain
                         ' An Information box offers only OK, so the back-up and in-place export
                         ' run whenever this branch is reached.
                         If MsgBox(oLeng.GetText("TemplateRenamed", "Template changed, back-up existing and save with new name?"), MsgBoxStyle.Information) = MsgBoxResult.Ok Then
                             ' The back-up overwrites any earlier ".bak" of the same file.
                             File.Copy(OrgFileName, OrgFileName & ".bak", True)
-                            If Not ClassExport.ExportFile(OrgFileName, OrgFileName) Then
+                            If Not LocalizedText.CreateUtf8File(OrgFileName, OrgFileName) Then
                                 MsgBox(oLeng.GetText("TemplateCantbBus", "Template can not be exported to standard format, back-up {0} for now"))
                             End If
 
@@ -158,7 +160,7 @@ Public Class frmInfo
 
                 ' This runs for every file type once the comment text differs from the snapshot,
                 ' whether or not the export above succeeded.
-                Call ClassExport.ExportFileToStandardOfficeFormat(OrgFileName, txtFileComment.Text)
+                Call LocalizedText.SetFileDateModify(OrgFileName, txtFileComment.Text)
             End If
 
         Else
@@ -196,16 +198,16 @@ Public Class frmInfo
             sFile = TempFileName
         End If
 
-        txtFileComment.Text = ClassExport.GetFileComment(sFile, ClassExport.Format.NotDetermined)
+        txtFileComment.Text = LocalizedText.GetFileComment(sFile, LocalizedText.MachineType.Unknown)
         Dim tFile As String = System.IO.Path.GetTempFileName
-        ClassExport.ExportFile(sFile, tFile)
-        Dim _format As ClassExport.Format = ClassExport.GetCustomerFormat(tFile)
+        LocalizedText.CreateUtf8File(sFile, tFile)
+        Dim _format As LocalizedText.MachineType = LocalizedText.DetectMachineType(tFile)
         Dim Items(0) As String
         Dim ValueTexts(0) As String
         Dim Values(0) As String
         Dim TableNos(0) As String
         Dim IsDifficult(0) As String
-        Exporter.GetMCinfoFromXML(tFile, _format, Items, ValueTexts, Values, TableNos, IsDifficult)
+        Exporter.LoadData(tFile, _format, Items, ValueTexts, Values, TableNos, IsDifficult)
 
         Me.lvDetails.Items.Clear()
 
@@ -231,15 +233,15 @@ Public Class frmInfo
     End Sub
 
     Private Sub frmInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim language As String = MainFrm.Settings.ReadString("Language", "Language", String.Empty)
+        Dim language As String = AppSettings.ReadString("Options", "Language", String.Empty)
 
         ' English and an empty setting keep the designer texts. Exporter gets the same language
         ' file so its messages match the form.
         If Not language = String.Empty And Not language.ToLower() = "english" Then
-            oLeng.LanguageFile = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & language & ".language"
+            oLeng.LanguageFile = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & language & ".lng"
             oLeng.Translate(Me)
 
-            Exporter.SetLanguage(oLeng.GetLanguageFile())
+            Exporter.LanguageFile(oLeng.GetLanguageFile())
         End If
     End Sub
 
@@ -263,30 +265,30 @@ Public Class frmInfo
             sFile = OrgFileName
         End If
 
-        If MainFrm.Demo Then
+        If Program.ShowSplash Then
             Frm.Chop = True
         End If
 
-        ClassExport.ExportFile(sFile, tFile)
-        Dim iNewFileType As ClassExport.Format = ClassExport.GetCustomerFormat(tFile)
+        LocalizedText.CreateUtf8File(sFile, tFile)
+        Dim iNewFileType As LocalizedText.MachineType = LocalizedText.DetectMachineType(tFile)
 
-        ClassExport.GetFileComment(tFile, ClassExport.Format.NotDetermined)
+        LocalizedText.GetFileComment(tFile, LocalizedText.MachineType.Unknown)
 
-        If iNewFileType = ClassExport.Format.TurnTwentyOne Or iNewFileType = ClassExport.Format.TurnTwo Or iNewFileType = ClassExport.Format.TurnTwentyFive Then
+        If iNewFileType = LocalizedText.MachineType.MATRIXMILL Or iNewFileType = LocalizedText.MachineType.SMART Or iNewFileType = LocalizedText.MachineType.Model32Bin Then
             Frm.Filename = sFile
         Else
             Frm.Filename = tFile
         End If
 
         Frm.OrgFilename = txtLocation.Text & "\" & txtFileName.Text & ".xml"
-        Frm.MazakType = ClassExport.TypeIntoString(iNewFileType)
-        Frm.FileComment = ClassExport.GetFileComment(sFile, ClassExport.Format.NotDetermined)
-        Frm.PreviewLanguage = MainFrm.CurrentMachine.Setting("PreviewLanguage", String.Empty)
-        Frm.Inch = MainFrm.CurrentMachine.Setting("InchCheckForLog", False)
+        Frm.MazakType = LocalizedText.MachineTypeName(iNewFileType)
+        Frm.FileComment = LocalizedText.GetFileComment(sFile, LocalizedText.MachineType.Unknown)
+        Frm.PreviewLanguage = CurrentMachine.Setting("Preview.Language", String.Empty)
+        Frm.Inch = CurrentMachine.Setting("Preview.Inch", False)
         Frm.Show()
         ' The temp file is queued for cleanup, not deleted, because the preview window stays open
         ' after Show returns.
-        MainFrm.CleanupList.Add(tFile)
+        Program.OpenForms.Add(tFile)
     End Sub
 
     Private Sub btnMove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMove.Click
@@ -319,7 +321,7 @@ Public Class frmInfo
     ''' </summary>
     Private Sub btnSplitSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSplitSave.Click
         If Not TempFileName = String.Empty Then
-            Dim listOfFiles As List(Of String) = ClassExport.SplitMazatrolFile(File.ReadAllText(TempFileName), ClassExport.Format.NotDetermined, oLeng)
+            Dim listOfFiles As List(Of String) = LocalizedText.pk(File.ReadAllText(TempFileName), LocalizedText.MachineType.Unknown, oLeng)
 
             ' Nothing means the split failed; the dialog stays open.
             If listOfFiles Is Nothing Then
@@ -328,14 +330,14 @@ Public Class frmInfo
             End If
 
             For Each strItem As String In listOfFiles
-                Dim mcs As New ClassExport.ClassMCFile(strItem)
-                Call mcs.GetMCName(oLeng)
+                Dim mcs As New LocalizedText.LineList(strItem)
+                Call mcs.qd(oLeng)
                 ' OrElse means the overwrite prompt appears only when the target file already
                 ' exists, and a No skips just that piece.
-                If Not File.Exists(txtLocation.Text & "\" & mcs.GetMCName(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), mcs.GetMCName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If Not File.Exists(txtLocation.Text & "\" & mcs.qd(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), mcs.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     ' Each piece is named after its first machining name, so two pieces with the
                     ' same name ask again for the same file.
-                    File.WriteAllText(txtLocation.Text & "\" & mcs.GetMCName(0) & ".xml", strItem)
+                    File.WriteAllText(txtLocation.Text & "\" & mcs.qd(0) & ".xml", strItem)
                     HasChanged = True
                 End If
             Next

@@ -101,7 +101,7 @@ Partial Public Class frmPreview2
     ''' overload that stores the line. A BinaryType forwards to the escaping overload with a black
     ''' back colour.
     ''' </summary>
-    Private Sub addText(ByVal sMsg As String, ByVal sColor As Color, ByVal lbSize As Integer, ByVal myFormat As BinaryType)
+    Private Sub addText(ByVal sMsg As String, ByVal sColor As Color, ByVal lbSize As Integer, ByVal myFormat As LocalizedText.MachineType)
         addText(sMsg, sColor, Drawing.Color.Black, lbSize, myFormat)
     End Sub
 
@@ -110,7 +110,7 @@ Partial Public Class frmPreview2
     ''' themselves. An empty message skips all replacing. A lone CR or LF stays as it is; only the
     ''' CR LF pair becomes a line break.
     ''' </summary>
-    Private Sub addText(ByVal sMsg As String, ByVal sColor As Color, ByVal sBackColor As Color, ByVal lbSize As Integer, ByVal myFormat As BinaryType)
+    Private Sub addText(ByVal sMsg As String, ByVal sColor As Color, ByVal sBackColor As Color, ByVal lbSize As Integer, ByVal myFormat As LocalizedText.MachineType)
         If sMsg.Length <> 0 Then
             sMsg = Replace(sMsg, "<", "&lt")
             sMsg = Replace(sMsg, ">", "&gt")

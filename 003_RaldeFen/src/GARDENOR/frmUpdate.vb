@@ -11,7 +11,7 @@ Public Class frmUpdate
         If chkDontShow.Checked = True Then
 
             'Aktuelle Version unterdrücken
-            Settings.WriteBool(cUpdateSettings.IniSection.Updates, cUpdateSettings.IniKey.DontShowThisVersionAgain, False)
+            Settings.WriteBool("updates.rss", "update1", False)
         End If
 
         Me.Close()

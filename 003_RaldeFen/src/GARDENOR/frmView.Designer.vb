@@ -92,18 +92,15 @@ Partial Class frmView
         '
         'MazFileView
         '
-        Me.MazFileView.IsBinary = False
-        Me.MazFileView.ChopTape = False
-        Me.MazFileView.TabWidth = 3
+        Me.MazFileView.Binary = False
+        Me.MazFileView.Chop = False
         Me.MazFileView.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MazFileView.Filename = Nothing
-        Me.MazFileView.InchStyle = False
+        Me.MazFileView.ShownFilename = Nothing
+        Me.MazFileView.Inch = False
         Me.MazFileView.Location = New System.Drawing.Point(10, 54)
-        Me.MazFileView.MazakTypeDef = Nothing
+        Me.MazFileView.MazakType = Nothing
         Me.MazFileView.Name = "MazFileView"
-        Me.MazFileView.ShowLineNumbers = True
-        Me.MazFileView.SelectionFont = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
-        Me.MazFileView.CommentLine = False
+        Me.MazFileView.CellFont = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
         Me.MazFileView.Size = New System.Drawing.Size(740, 381)
         Me.MazFileView.TabIndex = 3
         '

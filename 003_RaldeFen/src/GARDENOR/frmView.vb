@@ -8,25 +8,27 @@ Public Class frmView
     Public PreviewLanguage As String
     Public Inch As Boolean = False
     Private myLang As New cLanguage.CLanguage
+    Private AppSettings As New Global.Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
+    Private CurrentMachine As New Global.Settings.Ini(RaldeFen.frmMain.SettingsPath() & "\" & AppSettings.ReadString("Settings", "MainForm", String.Empty) & ".ini")
     Public Binary As Boolean = False
     Public Chop As Boolean = False
 
     Private Sub frmView_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim L As String = MainForm.Settings.ReadString("Startup", "LANGUAGE", String.Empty)
+        Dim L As String = AppSettings.ReadString("Options", "Language", String.Empty)
         ' Translation is skipped when no language is set or it is "none". The language file is
         ' passed on to the view either way.
         If (L <> String.Empty) And (L.ToLower <> "none") Then
-            myLang.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Languages\" & L & ".mlan"
+            myLang.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & L & ".lng"
             myLang.Translate(Me)
-            L = MainForm.Settings.ReadString("Startup", "LANGUAGE_GCODEPRINTHELPER", String.Empty)
+            L = AppSettings.ReadString("Startup", "LANGUAGE_GCODEPRINTHELPER", String.Empty)
         End If
         ' Only view options are set here. The file itself is handed over in Shown, once the wait
         ' label can be painted.
         MazFileView.PreviewLanguage = PreviewLanguage
         MazFileView.LanguageFile = myLang.LanguageFile
-        MazFileView.InchStyle = Inch
-        MazFileView.ChopTape = Chop
-        MazFileView.IsBinary = Binary
+        MazFileView.Inch = Inch
+        MazFileView.Chop = Chop
+        MazFileView.Binary = Binary
 
     End Sub
 
@@ -36,21 +38,18 @@ Public Class frmView
         lblPleaseWait.Show()
         lblPleaseWait.Update()
         Me.Text = String.Format(myLang.GetText("VIEWTITLE_STR", "View file %0"), OrgFilename)
-        MazFileView.Filename = Filename
+        MazFileView.ShownFilename = Filename
         MazFileView.FileComment = FileComment
-        MazFileView.OrginalFilename = OrgFilename
-        MazFileView.MazakTypeDef = MazakType
-        MazFileView.ShowLineNumbers = MainForm.CurrentMachine.ReadBool("Startup", "LineNumbers", True)
-        MazFileView.CommentLine = MainForm.CurrentMachine.ReadBool("Startup", "CommentLine", True)
-        ' Without UseProgFont, the designer font (Microsoft Sans Serif, 10) stays in use.
-        ' ProgFontSize is in points.
-        If MainForm.CurrentMachine.ReadBool("Startup", "UseProgFont", False) Then
-            MazFileView.SelectionFont = New Font(MainForm.CurrentMachine.ReadString("Startup", "ProgFont", "Courier New"),
-                                                 MainForm.CurrentMachine.ReadInteger("Startup", "ProgFontSize", 8))
+        MazFileView.OrgFilename = OrgFilename
+        MazFileView.MazakType = MazakType
+        ' Without UseFont, the designer font (Microsoft Sans Serif, 10) stays in use.
+        ' CellFontSize is in points.
+        If CurrentMachine.ReadBool("Preview", "UseFont", False) Then
+            MazFileView.CellFont = New Font(CurrentMachine.ReadString("Preview", "CellFontName", "Courier New"),
+                                            CurrentMachine.ReadInteger("Preview", "CellFontSize", 8))
         End If
         ' This runs only after every view option above is set.
-        MazFileView.ReColour()
-        MazFileView.Editor.SelectionStart = 0
+        MazFileView.FillDb()
         lblPleaseWait.Hide()
     End Sub
 
@@ -59,7 +58,7 @@ Public Class frmView
         ' prints.
         PrintDialog1.Document = MazFileView.GetPriDoc
         If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            MazFileView.PrintDocument()
+            MazFileView.Print()
         End If
     End Sub
 

@@ -415,12 +415,17 @@ Partial Public Class frmMain
         CheckForUpdates()
     End Sub
 
+    ''' <summary>
+    ''' The update server's current version text, which the update check and ProgressForm ask.
+    ''' </summary>
+    Friend Const UpdateAddress As String = "https://updates.example/cm.txt"
+
     Private Sub CheckForUpdates()
         Try
             'Update version string
             System.Net.ServicePointManager.Expect100Continue = True
             Dim w As New System.Net.WebClient
-            Dim url As String = "https://updates.example/cm.txt"
+            Dim url As String = UpdateAddress
 
             w.Encoding = Encoding.UTF8
             Dim data As String = w.DownloadString(url)
