@@ -117,6 +117,11 @@ namespace DevComponents.DotNetBar
         public int SubItemsExpandWidth { get; set; }
         public int ImagePaddingHorizontal { get; set; }
         public Size ImageFixedSize { get; set; }
+        public int ImagePaddingVertical { get; set; }
+        public eHotTrackingStyle HotTrackingStyle { get; set; }
+        public bool AutoExpandOnClick { get; set; }
+        public bool CanCustomize { get; set; } = true;
+        public bool BeginGroup { get; set; }
         public void RecalcSize() => Refresh();
         public bool Checked
         {
@@ -165,6 +170,8 @@ namespace DevComponents.DotNetBar
         public eVerticalItemsAlignment VerticalItemAlignment { get; set; }
         public int ItemSpacing { get; set; }
         public ElementStyle BackgroundStyle { get; set; }
+        public bool MultiLine { get; set; }
+        public Size MinimumSize { get; set; }
         public ElementStyle TitleStyle { get; set; } = new ElementStyle();
     }
 

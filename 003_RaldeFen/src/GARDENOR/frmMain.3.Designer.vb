@@ -23,7 +23,7 @@ Partial Class frmMain
     Friend WithEvents ButtonItem7 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ItemContainer7 As DevComponents.DotNetBar.ItemContainer
     Friend WithEvents ButtonItem8 As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents ViewerControl1 As ViewerControl
+    Friend WithEvents ViewerControl1 As PreviewPanel
     Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripMenuItem
 End Class
 End Namespace

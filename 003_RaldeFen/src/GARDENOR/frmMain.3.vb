@@ -5,25 +5,6 @@ Namespace GARDENOR
 Partial Public Class frmMain
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
 
-    ''' <summary>
-    ''' Holds the mode of the last paste, taken from the clipboard drop effect.
-    ''' </summary>
-    Private ti As opcode
-    Private tj As cLanguage.CLanguage
-    Private tk As Boolean
-    Private tm As cSaveMenu
-    Private [to] As IContainer
-
-    '-----------------------License commands-----------------------
-    Private Declare Function CheckLicIsOk Lib "license.dll" (ByVal k As Integer) As Integer
-
-    ''' <summary>
-    ''' A ByVal String in a Declare is passed as an ANSI buffer the DLL can write into. The string
-    ''' must already be at least BufferLength characters long.
-    ''' </summary>
-    Private Declare Function GetLicenseNumber Lib "license.dll" (ByVal Number As String, ByVal BufferLength As Integer) As Integer
-    '-----------------------License commands-----------------------
-
     '----------------------------------------------------- File Manager-------------------------------------------------
 #Region "File Manager"
 
@@ -35,7 +16,7 @@ Partial Public Class frmMain
             Dim gPoint As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
 
             'Convert it to client location
-            FileManagerView.PointToClient(gPoint)
+            wb.PointToClient(gPoint)
 
             Dim filePath As String = String.Empty
 
@@ -43,10 +24,10 @@ Partial Public Class frmMain
                 Dim i As Integer
                 ' The trailing backslash lets each file name be appended directly, e.g. "D:\Prog"
                 ' becomes "D:\Prog\P1.prg".
-                Dim DropPath As String = FileManagerView.FullFolder() & "\"
+                Dim DropPath As String = wb.CurrentPath() & "\"
 
                 ' Copy is the default until the clipboard drop effect is read.
-                ti = opcode.Copied
+                ScanType = DropMode.Copy
 
                 'retrieve the mode of drop
                 Dim bt(3) As Byte
@@ -58,10 +39,10 @@ Partial Public Class frmMain
                 Select Case bt(0)
                     'Move=2
                     Case 2
-                        ti = opcode.Moved
+                        ScanType = DropMode.Move
                         'Copy=5
                     Case 5
-                        ti = opcode.Copied
+                        ScanType = DropMode.Copy
                     Case Else
                         ' Any other drop effect ends the paste and no file is touched.
                         Exit Sub
@@ -77,14 +58,14 @@ Partial Public Class frmMain
                             ' case-insensitively. Pasting into the folder they came from would
                             ' otherwise copy a file onto itself.
                             If Not filesPasted(i).ToLower = (DropPath & Path.GetFileName(filesPasted(i))).ToLower Then
-                                Select Case ti
-                                    Case opcode.Moved
+                                Select Case ScanType
+                                    Case DropMode.Move
                                         ' AllDialogs shows the shell progress and overwrite
                                         ' prompts. DoNothing means a user cancel returns quietly
                                         ' instead of throwing.
                                         My.Computer.FileSystem.MoveFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
 
-                                    Case opcode.Copied
+                                    Case DropMode.Copy
                                         My.Computer.FileSystem.CopyFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
 
                                 End Select
@@ -98,14 +79,14 @@ Partial Public Class frmMain
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
 
-                Select Case ti
-                    Case opcode.Copied
-                        FileManagerView.RefreshView(False)
+                Select Case ScanType
+                    Case DropMode.Copy
+                        wb.RefreshList(False)
                         ' filePath holds the last path in the clipboard list, so only that file is
                         ' selected. It stays empty if the list was empty.
-                        FileManagerView.SelFolderSelect(Path.GetFileName(filePath))
-                    Case opcode.Moved
-                        FileManagerView.RefreshView(False)
+                        wb.CurrentFile(Path.GetFileName(filePath))
+                    Case DropMode.Move
+                        wb.RefreshList(False)
                 End Select
 
             End If
@@ -118,9 +99,9 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub FileManager_Popup(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
         If My.Computer.Clipboard.ContainsFileDropList Then
-            ButtonItemPasteEx.Enabled = True
+            popPaste.Enabled = True
         Else
-            ButtonItemPasteEx.Enabled = False
+            popPaste.Enabled = False
         End If
     End Sub
 
@@ -136,13 +117,13 @@ Partial Public Class frmMain
             Dim gPoint As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
 
             'Convert it to client location
-            FileManagerView.PointToClient(gPoint)
+            wb.PointToClient(gPoint)
 
             If dao.GetDataPresent(DataFormats.FileDrop) Then
                 Dim i As Integer
-                Dim DropPath As String = FileManagerView.FullFolder() & "\"
+                Dim DropPath As String = wb.CurrentPath() & "\"
 
-                ti = opcode.Copied
+                ScanType = DropMode.Copy
 
                 'retrieve the mode of drop
                 Dim bt(3) As Byte
@@ -152,10 +133,10 @@ Partial Public Class frmMain
                 Select Case bt(0)
                     'Move=2
                     Case 2
-                        ti = opcode.Moved
+                        ScanType = DropMode.Move
                         'Copy=5
                     Case 5
-                        ti = opcode.Copied
+                        ScanType = DropMode.Copy
                     Case Else
                         Exit Sub
                 End Select
@@ -164,29 +145,29 @@ Partial Public Class frmMain
 
                     Dim filesPasted() As String = CType(dao.GetData(DataFormats.FileDrop), String())
                     For i = 0 To filesPasted.Length - 1
-                        Select Case ti
-                            Case opcode.Moved
+                        Select Case ScanType
+                            Case DropMode.Move
                                 My.Computer.FileSystem.MoveFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
 
-                            Case opcode.Copied
+                            Case DropMode.Copy
                                 My.Computer.FileSystem.CopyFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
 
                         End Select
                     Next
                 End If
 
-                Select Case ti
-                    Case opcode.Copied
-                        FileManagerView.RefreshView(False)
-                    Case opcode.Moved
-                        FileManagerView.RefreshView(False)
+                Select Case ScanType
+                    Case DropMode.Copy
+                        wb.RefreshList(False)
+                    Case DropMode.Move
+                        wb.RefreshList(False)
                 End Select
             End If
         End If
     End Sub
 
     Private Sub FileManager_EnablePasteScript(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        FileManagerView.EnableScriptPaste()
+        wb.RefreshList()
     End Sub
 
     Private Sub FileManager_EditEx(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -217,7 +198,7 @@ Partial Public Class frmMain
         Try
             proc = Process.Start(start_info)
         Catch ex As Exception
-            MessageBox.Show(tj.GetText("CreateError", "Unable to start the program!"), tj.GetText("Creating", "Creating"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(MainLanguage.GetText("CreateError", "Unable to start the program!"), MainLanguage.GetText("Creating", "Creating"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If Not proc Is Nothing Then
                 ' WaitForExit blocks the UI thread until the connection tool closes, so the window
@@ -231,7 +212,7 @@ Partial Public Class frmMain
             ' to cleanup.
             If proc.ExitCode = 1 Then
                 Dim OutDataFileName As New SaveFileDialog
-                OutDataFileName.InitialDirectory = Main_Document.SelectPath
+                OutDataFileName.InitialDirectory = expTree.SelectPath
 
                 OutDataFileName.FileName = "Pugin_List"
                 OutDataFileName.Filter = "OutDataFile" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
@@ -239,14 +220,14 @@ Partial Public Class frmMain
                 ' not set.
                 OutDataFileName.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
                 If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    Dim DF As cDatafile = New cDatafile("DB")
+                    Dim DF As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
                     Me.Cursor = Cursors.WaitCursor
-                    DF.SetP1(DataFileName)
-                    DF.SetP2(OutDataFileName.FileName)
-                    DF.SetP3(IRetValue)
-                    DF.SetP4(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
+                    DF.AddParameter(DataFileName)
+                    DF.SetTargetFile(OutDataFileName.FileName)
+                    DF.AddParameter(IRetValue)
+                    DF.SetExtension(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
                     ' DoWork runs on the UI thread, so the wait cursor stays until it returns.
-                    DF.DoWork()
+                    DF.Show()
                     Me.Cursor = Cursors.Default
                 End If
             End If
@@ -281,7 +262,7 @@ Partial Public Class frmMain
         Try
             proc = Process.Start(start_info)
         Catch ex As Exception
-            MessageBox.Show(tj.GetText("CreateError", "Unable to start the program!"), tj.GetText("Creating", "Creating"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(MainLanguage.GetText("CreateError", "Unable to start the program!"), MainLanguage.GetText("Creating", "Creating"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If Not proc Is Nothing Then
                 proc.WaitForExit()
@@ -332,19 +313,19 @@ Partial Public Class frmMain
 
         If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Dim OutDataFileName2 As New SaveFileDialog
-            OutDataFileName2.InitialDirectory = Main_Document.SelectPath
+            OutDataFileName2.InitialDirectory = expTree.SelectPath
             ' The suggested output name keeps the input base name, e.g. "P1.pin" gives "P1".
             OutDataFileName2.FileName = System.IO.Path.GetFileNameWithoutExtension(OutDataFileName.FileName)
             OutDataFileName2.Filter = "OutDataFile" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
             OutDataFileName2.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
             If OutDataFileName2.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim DF As cDatafile = New cDatafile("DB")
+                Dim DF As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
                 Me.Cursor = Cursors.WaitCursor
-                DF.SetP1(OutDataFileName.FileName)
-                DF.SetP2(OutDataFileName2.FileName)
-                DF.SetP3(IRetValue)
-                DF.SetP4(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
-                DF.DoWork()
+                DF.AddParameter(OutDataFileName.FileName)
+                DF.SetTargetFile(OutDataFileName2.FileName)
+                DF.AddParameter(IRetValue)
+                DF.SetExtension(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
+                DF.Show()
                 Me.Cursor = Cursors.Default
             End If
         End If
@@ -360,19 +341,19 @@ Partial Public Class frmMain
     Private Sub Main_Ribbon_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
     End Sub
 
-    Private Sub Main_Ribbon_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    Private Sub Main_Ribbon_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
     End Sub
 
     Private Sub ButtonItemShowManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim helpmanual As String = "MazView"
         Dim language As String
         ' With no language loaded, the Hungarian manual is used.
-        If tj.Language Is Nothing Then
+        If MainLanguage.Language Is Nothing Then
             language = "hungarian"
         Else
             ' The language is the file name without extension, lower-cased, e.g.
             ' "C:\App\English.lng" gives "english".
-            language = Path.GetFileNameWithoutExtension(tj.Language.ToLower)
+            language = Path.GetFileNameWithoutExtension(MainLanguage.Language.ToLower)
         End If
         If language = "hungarian" Then
             helpmanual = "MazView"
@@ -394,132 +375,132 @@ Partial Public Class frmMain
 
     Private Sub ComboBoxExFilterList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Each key updates the pending text, and only Enter applies it.
-        FileManagerView.ActionToWillDoText(TextBoxX1.Text)
+        wb.SearchText = ti.Text
         If e.KeyCode = Keys.Enter Then
-            FileManagerView.WillWorkChanged(TextBoxX1.Text)
+            wb.SearchFiles(ti.Text)
         End If
     End Sub
 
     Private Sub ButtonItemChangeLanguage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        frmConfig.ShowDialog(Me)
+        frmFirstStart.ShowDialog(Me)
 
         ' An empty Language setting leaves all texts as they are. The manual caption and the
         ' layout recalculation below still run.
         If Settings.ReadString("CONFIG", "Language", "") <> String.Empty Then
             ' The language file sits next to the executable, e.g. "english" gives "<exe
             ' folder>\english.lng".
-            tj.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Settings.ReadString("CONFIG", "Language", "") & ".lng"
-            tj.Unicode = True
+            MainLanguage.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Settings.ReadString("CONFIG", "Language", "") & ".lng"
+            MainLanguage.Unicode = True
             ' The form, the menu bar and the dock are translated one by one. Items in each are not
             ' reached through the others.
-            tj.Translate(Me, Me)
-            tj.Translate(NewMainMenuBar, Me)
-            tj.Translate(DotNetBarDock1, Me)
-            tm.LoadLanguage(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Settings.ReadString("CONFIG", "Language", "") & ".lng")
+            MainLanguage.Translate(Me, Me)
+            MainLanguage.Translate(MenuStrip1, Me)
+            MainLanguage.Translate(ribbon, Me)
+            m_VCR.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Settings.ReadString("CONFIG", "Language", "") & ".lng")
 
-            btnPEN_TITLE.Text = tj.GetText("SELECT_TOOLS", "PEN", "Pen")
-            Main_Ribbon.SystemText.MaximizeRibbonText = tj.GetText("SELECT_TOOLS", "MaximizeRibbon", "Maximize the Ribbon")
-            Main_Ribbon.SystemText.MinimizeRibbonText = tj.GetText("SELECT_TOOLS", "MinimizeRibbon", "Minimize the Ribbon")
-            Main_Ribbon.SystemText.QatAddItemText = tj.GetText("SELECT_TOOLS", "QatAddItem", "Add to Quick Access Toolbar")
-            Main_Ribbon.SystemText.QatCustomizeMenuLabel = tj.GetText("SELECT_TOOLS", "QatCustomizeMenu", "Customize Quick Access Toolbar")
-            Main_Ribbon.SystemText.QatCustomizeText = tj.GetText("SELECT_TOOLS", "QatCustomize", "Customize Quick Access Toolbar")
-            Main_Ribbon.SystemText.QatDialogAddButton = tj.GetText("SELECT_TOOLS", "QatDialogAdd", "Add >>")
-            Main_Ribbon.SystemText.QatDialogCancelButton = tj.GetText("SELECT_TOOLS", "QatDialogCancel", "Cancel")
-            Main_Ribbon.SystemText.QatDialogCaption = tj.GetText("SELECT_TOOLS", "QatDialogCaption", "Customize Quick Access Toolbar")
-            Main_Ribbon.SystemText.QatDialogCategoriesLabel = tj.GetText("SELECT_TOOLS", "QatDialogCategories", "Choose commands from:")
-            Main_Ribbon.SystemText.QatDialogOkButton = tj.GetText("SELECT_TOOLS", "QatDialogOk", "OK")
+            icFetch.Text = MainLanguage.GetText("SELECT_TOOLS", "PEN", "Pen")
+            ribbon.SystemText.MaximizeRibbonText = MainLanguage.GetText("SELECT_TOOLS", "MaximizeRibbon", "Maximize the Ribbon")
+            ribbon.SystemText.MinimizeRibbonText = MainLanguage.GetText("SELECT_TOOLS", "MinimizeRibbon", "Minimize the Ribbon")
+            ribbon.SystemText.QatAddItemText = MainLanguage.GetText("SELECT_TOOLS", "QatAddItem", "Add to Quick Access Toolbar")
+            ribbon.SystemText.QatCustomizeMenuLabel = MainLanguage.GetText("SELECT_TOOLS", "QatCustomizeMenu", "Customize Quick Access Toolbar")
+            ribbon.SystemText.QatCustomizeText = MainLanguage.GetText("SELECT_TOOLS", "QatCustomize", "Customize Quick Access Toolbar")
+            ribbon.SystemText.QatDialogAddButton = MainLanguage.GetText("SELECT_TOOLS", "QatDialogAdd", "Add >>")
+            ribbon.SystemText.QatDialogCancelButton = MainLanguage.GetText("SELECT_TOOLS", "QatDialogCancel", "Cancel")
+            ribbon.SystemText.QatDialogCaption = MainLanguage.GetText("SELECT_TOOLS", "QatDialogCaption", "Customize Quick Access Toolbar")
+            ribbon.SystemText.QatDialogCategoriesLabel = MainLanguage.GetText("SELECT_TOOLS", "QatDialogCategories", "Choose commands from:")
+            ribbon.SystemText.QatDialogOkButton = MainLanguage.GetText("SELECT_TOOLS", "QatDialogOk", "OK")
             ' The placement checkbox text has an empty default when the language file has no
             ' entry.
-            Main_Ribbon.SystemText.QatDialogPlacementCheckbox = tj.GetText("SELECT_TOOLS", "QatDialogPlacement", String.Empty)
-            Main_Ribbon.SystemText.QatDialogRemoveButton = tj.GetText("SELECT_TOOLS", "QatDialogRemove", "<< Remove")
-            Main_Ribbon.SystemText.QatPlaceAboveRibbonText = tj.GetText("SELECT_TOOLS", "QatPlaceAbove", "Place Quick Access Toolbar above the Ribbon")
-            Main_Ribbon.SystemText.QatPlaceBelowRibbonText = tj.GetText("SELECT_TOOLS", "QatPlaceBelow", "Place Quick Access Toolbar below the Ribbon")
-            Main_Ribbon.SystemText.QatRemoveItemText = tj.GetText("SELECT_TOOLS", "QatRemoveItem", "Remove from Quick Access Toolbar")
+            ribbon.SystemText.QatDialogPlacementCheckbox = MainLanguage.GetText("SELECT_TOOLS", "QatDialogPlacement", String.Empty)
+            ribbon.SystemText.QatDialogRemoveButton = MainLanguage.GetText("SELECT_TOOLS", "QatDialogRemove", "<< Remove")
+            ribbon.SystemText.QatPlaceAboveRibbonText = MainLanguage.GetText("SELECT_TOOLS", "QatPlaceAbove", "Place Quick Access Toolbar above the Ribbon")
+            ribbon.SystemText.QatPlaceBelowRibbonText = MainLanguage.GetText("SELECT_TOOLS", "QatPlaceBelow", "Place Quick Access Toolbar below the Ribbon")
+            ribbon.SystemText.QatRemoveItemText = MainLanguage.GetText("SELECT_TOOLS", "QatRemoveItem", "Remove from Quick Access Toolbar")
         End If
 
-        ButtonItemShowManual.Text = tj.GetText("SHOWMANUAL", "Manual")
+        IC_Help.Text = MainLanguage.GetText("SHOWMANUAL", "Manual")
 
         ' Texts change length after translation, so the tabs and bars are measured again.
-        superTabControl1.RecalcLayout()
-        ButtonsMachineMaker.RecalcLayout()
+        RibbonBar6.RecalcLayout()
+        RibbonBar5.RecalcLayout()
 
-        ButtonsMachineSetting.RecalcSize()
+        IC_Right2.RecalcSize()
 
-        bar2.RecalcLayout()
-        superTabControl2.RecalcLayout()
-        ButtonsMachines.RecalcLayout()
+        brGardenor.RecalcLayout()
+        rbHistory.RecalcLayout()
+        brSingle.RecalcLayout()
 
     End Sub
 
     Private Sub ButtonItemConvertFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' While tk is True, no selected file is converted.
-        If tk Then
-            MsgBox(tj.GetText("ConvertLocked", "The conversion is not allowed now!"), MsgBoxStyle.Exclamation)
+        ' While bIsUnzipped is True, no selected file is converted.
+        If bIsUnzipped Then
+            MsgBox(MainLanguage.GetText("ConvertLocked", "The conversion is not allowed now!"), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         Dim bConvert As Boolean = False
         Try
-            For Each fileName As String In FileManagerView.GetSelectedFiles()
+            For Each fileName As String In wb.SelectedFiles()
                 ' Selected paths that no longer exist are skipped without a message.
                 If File.Exists(fileName) Then
-                    Select Case cSaveMenu.GetFileState(fileName)
-                        Case cSaveMenu.FileState.Normal
+                    Select Case LocalizedText.GetFileKind(fileName)
+                        Case LocalizedText.FileKind.NC_TYP_WINDOWS
                             bConvert = True
-                        Case cSaveMenu.FileState.Locked
+                        Case LocalizedText.FileKind.NC_MAZATROL_TYP_NICHT_ERKANNT
                     End Select
-                    Dim fileFormat As cSaveMenu.FileFormat = cSaveMenu.GetFileFormat(fileName)
+                    Dim fileFormat As LocalizedText.MachineType = LocalizedText.DetectMachineType(fileName)
                     If bConvert Then
                         Select Case fileFormat
-                            Case cSaveMenu.FileFormat.Text
+                            Case LocalizedText.MachineType.Model640
                                 ' The output sits beside the source and differs only in extension,
                                 ' e.g. "D:\P1.dat" gives "D:\P1.txt". An existing file of that
                                 ' name is the converter's concern.
                                 Dim textFile As String = Path.ChangeExtension(fileName, ".txt")
-                                cConvert.ConvertText(fileName, textFile)
-                            Case cSaveMenu.FileFormat.Compressed
+                                Writer.M640convert(fileName, textFile)
+                            Case LocalizedText.MachineType.MillTurn640
                                 Dim compressedFile As String = Path.ChangeExtension(fileName, ".cmp")
-                                cConvert.ConvertCompressed(fileName, compressedFile)
-                            Case cSaveMenu.FileFormat.Extended
+                                Writer.t640convert(fileName, compressedFile)
+                            Case LocalizedText.MachineType.MillTurn640Pro
                                 Dim extendedFile As String = Path.ChangeExtension(fileName, ".ext")
-                                cConvert.ConvertExtended(fileName, extendedFile)
+                                Writer.ProConvert(fileName, extendedFile)
                         End Select
                     End If
                 End If
             Next
             ' The view and filter list are rebuilt only after the whole loop. An exception shows a
             ' message and skips the refresh.
-            FileManagerView.RefreshView(False)
-            ComboBoxExFilterList.Items.Clear()
-            Me.RefreshFileList()
+            wb.RefreshList(False)
+            lst.Items.Clear()
+            Me.UpdateUI()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
     Private Sub ButtonItemWillWork_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        FileManagerView.WillWorkChanged(TextBoxX1.Text)
+        wb.SearchFiles(ti.Text)
     End Sub
 
     Private Sub btnEncodeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        For Each fileName As String In FileManagerView.GetSelectedFiles()
+        For Each fileName As String In wb.SelectedFiles()
             If File.Exists(fileName) Then
                 Dim baseName As String = Path.GetFileNameWithoutExtension(fileName)
                 Dim folder As String = Path.GetDirectoryName(fileName) & "\"
                 ' All paths are built from the selected file's folder and base name. For
                 ' "D:\P1.prg" they are "D:\_P1.dat", "D:\P1.hdr", "D:\P1.prg" and "D:\P1.tbl".
-                cConvert.EncodeFiles(folder & "_" & baseName & ".dat", folder & baseName & ".hdr", folder & baseName & ".prg", folder & baseName & ".tbl", cSaveMenu.FileFormat.Compressed)
+                cConvert.EncodeFiles(folder & "_" & baseName & ".dat", folder & baseName & ".hdr", folder & baseName & ".prg", folder & baseName & ".tbl", LocalizedText.MachineType.MillTurn640)
             End If
         Next
     End Sub
 
     Private Sub btnDecodeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        For Each fileName As String In FileManagerView.GetSelectedFiles()
+        For Each fileName As String In wb.SelectedFiles()
             If File.Exists(fileName) Then
-                Dim fileFormat As cSaveMenu.FileFormat = cSaveMenu.GetFileFormat(fileName)
+                Dim fileFormat As LocalizedText.MachineType = LocalizedText.DetectMachineType(fileName)
                 ' Packed and Compressed files are split into data, program and table parts before
                 ' decoding. Text files have only a data part, and other formats are skipped.
-                If fileFormat = cSaveMenu.FileFormat.Packed Or fileFormat = cSaveMenu.FileFormat.Compressed Then
+                If fileFormat = LocalizedText.MachineType.Tool640 Or fileFormat = LocalizedText.MachineType.MillTurn640 Then
                     Dim tempData As String = Path.GetTempFileName()
                     Dim tempTable As String = Path.GetTempFileName()
                     Dim tempProgram As String = Path.GetTempFileName()
@@ -530,15 +511,15 @@ Partial Public Class frmMain
                     Dim archiveName As String = String.Empty
                     cDecode.ReadArchive(fileName, archiveName, header, tempData, tempProgram, tempTable)
                     cDecode.Decode(tempData, header, tempProgram, tempTable, outFile)
-                ElseIf fileFormat = cSaveMenu.FileFormat.Text Then
+                ElseIf fileFormat = LocalizedText.MachineType.Model640 Then
                     Dim tempData As String = Path.GetTempFileName()
                     ' Text files decode to ".dec", so they do not collide with ".unp" output of
                     ' the same base name.
                     Dim outFile As String = Path.ChangeExtension(fileName, ".dec")
                     Dim header As String = String.Empty
                     Dim archiveName As String = String.Empty
-                    cDecode.ReadArchive(fileName, archiveName, header, tempData)
-                    cDecode.Decode(tempData, header, outFile)
+                    NullHost.TextFilesExtractor(fileName, archiveName, header, tempData)
+                    NullHost.TextFilesKombinator(tempData, header, outFile)
                 End If
             End If
         Next
@@ -552,8 +533,8 @@ Partial Public Class frmMain
         Try
             ' Components are released only on an explicit Dispose. The base class always runs
             ' through Finally, even if that throws.
-            If disposing AndAlso [to] IsNot Nothing Then
-                [to].Dispose()
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
             End If
         Finally
             MyBase.Dispose(disposing)

@@ -91,10 +91,10 @@ Partial Class frmMain
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
         Me.expTree = New ExpTreeLib.ExpTree
         Me.pnlBrowser = New System.Windows.Forms.Panel
-        Me.cboSearchIn = New System.Windows.Forms.ComboBox
+        Me.cmbMachines = New System.Windows.Forms.ComboBox
         Me.lblClearSearch = New System.Windows.Forms.Label
         Me.SplitContainer2 = New System.Windows.Forms.SplitContainer
-        Me.wb = New cwb
+        Me.wb = New ContentHost
         Me.lst = New System.Windows.Forms.ListView
         Me.colType = New System.Windows.Forms.ColumnHeader
         Me.colName = New System.Windows.Forms.ColumnHeader
@@ -550,7 +550,7 @@ Partial Class frmMain
         '
         'pnlBrowser
         '
-        Me.pnlBrowser.Controls.Add(Me.cboSearchIn)
+        Me.pnlBrowser.Controls.Add(Me.cmbMachines)
         Me.pnlBrowser.Controls.Add(Me.lblClearSearch)
         Me.pnlBrowser.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlBrowser.Location = New System.Drawing.Point(5, 5)
@@ -559,16 +559,16 @@ Partial Class frmMain
         Me.pnlBrowser.TabIndex = 4
         Me.pnlBrowser.UseWaitCursor = True
         '
-        'cboSearchIn
+        'cmbMachines
         '
-        Me.cboSearchIn.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.cboSearchIn.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboSearchIn.FormattingEnabled = True
-        Me.cboSearchIn.Location = New System.Drawing.Point(71, 0)
-        Me.cboSearchIn.Name = "cboSearchIn"
-        Me.cboSearchIn.Size = New System.Drawing.Size(321, 21)
-        Me.cboSearchIn.TabIndex = 0
-        Me.cboSearchIn.UseWaitCursor = True
+        Me.cmbMachines.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cmbMachines.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbMachines.FormattingEnabled = True
+        Me.cmbMachines.Location = New System.Drawing.Point(71, 0)
+        Me.cmbMachines.Name = "cmbMachines"
+        Me.cmbMachines.Size = New System.Drawing.Size(321, 21)
+        Me.cmbMachines.TabIndex = 0
+        Me.cmbMachines.UseWaitCursor = True
         '
         'lblClearSearch
         '
@@ -605,20 +605,20 @@ Partial Class frmMain
         'wb
         '
         Me.wb.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.wb.DocumentText = Nothing
-        Me.wb.FileExtension = "MicroWorld"
-        Me.wb.FileName = ""
-        Me.wb.HomePage = Nothing
-        Me.wb.IsLoading = False
-        Me.wb.IsReadOnly = True
+        Me.wb.sa(CType(Nothing, String))
+        Me.wb.rx("MicroWorld")
+        Me.wb.rz("")
+        Me.wb.CurrentFile(CType(Nothing, String))
+        Me.wb.rx(False)
+        Me.wb.ry(True)
         Me.wb.Location = New System.Drawing.Point(0, 0)
-        Me.wb.LockNavigation = False
+        Me.wb.rw(False)
         Me.wb.Name = "wb"
-        Me.wb.PageCaption = ""
-        Me.wb.PageFont = New System.Drawing.Font("Arial", 10.0!)
-        Me.wb.SelectedItem = Nothing
-        Me.wb.ShowLinks = True
-        Me.wb.ShowToolbar = False
+        Me.wb.LoadFolder("")
+        Me.wb.rw(New System.Drawing.Font("Arial", 10.0!))
+        Me.wb.SelectedItem(CType(Nothing, System.Windows.Forms.ListViewItem))
+        Me.wb.SetShowHidden(True)
+        Me.wb.sa(False)
         Me.wb.Size = New System.Drawing.Size(796, 217)
         Me.wb.TabIndex = 0
         Me.wb.UseWaitCursor = True
@@ -1684,5 +1684,108 @@ Partial Class frmMain
         Me.PerformLayout()
 
     End Sub
+
+    Friend WithEvents expTree As ExpTreeLib.ExpTree
+    Friend WithEvents pnlBrowser As System.Windows.Forms.Panel
+    Friend WithEvents lblClearSearch As System.Windows.Forms.Label
+    Friend WithEvents wb As ContentHost
+    Friend WithEvents lst As System.Windows.Forms.ListView
+    Friend WithEvents colType As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colName As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colSize As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colModified As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colComment As System.Windows.Forms.ColumnHeader
+    Friend WithEvents mnuLst As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFetch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRename As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTrash As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOther As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProperties As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlCapture As System.Windows.Forms.Panel
+    Friend WithEvents pnlR As System.Windows.Forms.Panel
+    Friend WithEvents btnSwitch As System.Windows.Forms.Button
+    Friend WithEvents pnlCapturePic_Toolbar As System.Windows.Forms.Panel
+    Friend WithEvents btnAddSave As System.Windows.Forms.Button
+    Friend WithEvents pnlHdr As System.Windows.Forms.Panel
+    Friend WithEvents btnCloseCapture As System.Windows.Forms.Button
+    Friend WithEvents saveFile As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents toIcons As System.Windows.Forms.ToolTip
+    Friend WithEvents toClose As System.Windows.Forms.ToolTip
+    Friend WithEvents toRename As System.Windows.Forms.ToolTip
+    Friend WithEvents toMakeFolder As System.Windows.Forms.ToolTip
+    Friend WithEvents ribbon As DevComponents.DotNetBar.RibbonControl
+    Friend WithEvents brSingle As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents icExpand As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents IC_Left2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents IC_Right2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents IC_Help As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents IC_Home As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents brGardenor As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents icGeneral As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents IC_Home2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonBar5 As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents IC_Grid As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents icR_Out As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents icIconSize As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer33 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents chbSmallImages As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents chbLargeImages As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents chbDetails As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents icFav As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents LabelItem3 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ti As DevComponents.DotNetBar.TextBoxItem
+    Friend WithEvents rbHistory As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents icFetch As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer87 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents btnWB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ci As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents ButtonItem10 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem11 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem16 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem26 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem30 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem31 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem32 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem34 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonBar6 As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents IC_Empty2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents icDoOpen As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents icFile As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents IC_File As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents IC_Clear_EF As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents im_naveMain As DevComponents.DotNetBar.Office2007StartButton
+    Friend WithEvents RibbonTabContextMenu As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents icBottom As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents icBottom2 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents sm As DevComponents.DotNetBar.StyleManager
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpecialToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents IconSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents InformationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlMain As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents im_ctxPreview As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents im_mnuRemoveFromList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents im_mnuRename As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents im_ctxSelectSafetyHelp As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents im_mnuShow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents im_mnuHide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents im_mnuCancel As System.Windows.Forms.ToolStripMenuItem
 End Class
 End Namespace

@@ -9,17 +9,18 @@ Partial Public Class frmMain
 #Region "Variables"
 
     ''' <summary>
-    ''' Default scan mode until something changes it. Other methods of the class may read it.
+    ''' Holds the mode of the last paste, taken from the clipboard drop effect.
     ''' </summary>
-    Private ScanType As ScanCriteria = ScanCriteria.GardenorFileExt
+    Private ScanType As DropMode = DropMode.DataGet
     Public Demo As Boolean = False
+    Public DemoWeb As Boolean = False
     Public Settings As cSettings
     Public CurrentMachine As cSettings
     Public CleanupList As ArrayList = New ArrayList
     Private MainLanguage As cLanguage.CLanguage = New cLanguage.CLanguage
     Dim bIsUnzipped As Boolean = False
     Dim bIsDisker As Boolean = False
-    Dim m_VCR As VCRAnimation = New VCRAnimation(String.Empty)
+    Dim m_VCR As LocalizedText = New LocalizedText(String.Empty)
     Dim m_bIsFilterSet As Boolean = False
 
 #End Region
@@ -154,15 +155,6 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Builds the per-machine settings folder from the executable's name, so renaming the exe
-    ''' changes the folder. For example, GARDENOR.exe gives the common application data folder plus
-    ''' "\GARDENOR".
-    ''' </summary>
-    Public Shared Function SettingsPath() As String
-        Return Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\" + System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath)
-    End Function
-
-    ''' <summary>
     ''' Matches by prefix, not by equality. The first item that begins with DefaultMachine is
     ''' selected, so "Lathe" picks "Lathe2" if that is listed before "Lathe". An empty
     ''' DefaultMachine matches the first item.
@@ -191,7 +183,7 @@ Partial Public Class frmMain
             ' Every .xml file in the settings folder is one machine, and its name without the
             ' extension is the entry shown. A missing folder throws here and leaves the list
             ' empty.
-            For Each Item As String In Directory.GetFiles(SettingsPath, "*.xml")
+            For Each Item As String In Directory.GetFiles(RaldeFen.frmMain.SettingsPath, "*.xml")
                 cmbMachines.Items.Add(Path.GetFileNameWithoutExtension(Item))
                 Found = True
             Next
@@ -257,17 +249,17 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Shows Folder in the tree. A .zip path is first extracted and the extracted copy is shown
+    ''' Shows Folder in the file list. A .zip path is first extracted and the extracted copy is shown
     ''' instead.
     ''' </summary>
     Private Sub ChangeFolder(ByVal Folder As String, ByVal shitem As ExpTreeLib.CShItem)
         ' The cursor is put back to Default at the end, not to whatever it was before.
         Dim c As Cursor = Cursors.Default
         Cursor.Current = Cursors.WaitCursor
-        tvFolder.ClearImageCache()
+        wb.ClearItems()
         ' Forces a repaint before the possibly slow extraction below. Otherwise stale content
         ' stays on screen.
-        tvFolder.Update()
+        wb.Update()
 
         lvDetails.Items.Clear()
         lvDetails.Update()
@@ -301,9 +293,9 @@ Partial Public Class frmMain
             bIsUnzipped = False
         End If
 
-        ' The tree is a designer field and is expected to exist once InitializeComponent has run.
+        ' The list is a designer field and is expected to exist once InitializeComponent has run.
         ' The guard only skips the refresh if it is still unset.
-        If tvFolder IsNot Nothing Then tvFolder.DirectoryFilesOnly(Folder)
+        If wb IsNot Nothing Then wb.LoadFolder(Folder)
 
         ' Send and receive exist as form buttons, ribbon buttons and popup items. All three must
         ' be set the same way: send off until something enables it again, receive on.
@@ -323,10 +315,16 @@ Partial Public Class frmMain
         Cursor.Current = c
 
         ' Runs last so the info section reflects the final enabled state and folder.
-        UpdateInfoSectionNiceText()
+        UpdateUI()
     End Sub
 
     Private Sub StatusMessage(ByVal Text As String)
+    End Sub
+
+    ''' <summary>
+    ''' Brings the buttons and menus up to date after the folder or the list changed.
+    ''' </summary>
+    Private Sub UpdateUI()
     End Sub
 #End Region
 
