@@ -116,8 +116,8 @@ Public Class ViewTests
                                                      CType(d.Controls.Find("button_ok", True)(0), Button).PerformClick()
                                                  End Sub
                               t.Start()
-                              CType(Friendly(f, "PrintButton"), ButtonItem).PerformClick()
-                              CType(Friendly(f, "ResetButton"), ButtonItem).PerformClick()
+                              CType(Friendly(f, "PrintButton"), ButtonItem).RaiseClick()
+                              CType(Friendly(f, "ResetButton"), ButtonItem).RaiseClick()
                           End Sub)
         End Using
         Dim printed = IO.File.ReadAllText(Directory.GetFiles(Spool, "d*").Except(before).Single())

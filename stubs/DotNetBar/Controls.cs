@@ -180,17 +180,12 @@ namespace DevComponents.DotNetBar
         private readonly Label _title = new Label { Dock = DockStyle.Top, Height = 22, TextAlign = ContentAlignment.MiddleLeft, BackColor = SystemColors.ActiveCaption, ForeColor = SystemColors.ActiveCaptionText };
         public ExpandablePanel() { Controls.Add(_title); }
         public string TitleText { get => _title.Text; set => _title.Text = value; }
-        public int TitleHeight { get => _title.Height; set => _title.Height = value; }
         public ElementStyle Style { get; set; } = new ElementStyle();
         public ElementStyle TitleStyle { get; set; } = new ElementStyle();
         public ElementStyle TitleStyleMouseOver { get; set; } = new ElementStyle();
         public eDotNetBarStyle ColorSchemeStyle { get; set; }
         public Color CanvasColor { get; set; }
-        public bool Expanded { get; set; } = true;
-        public bool ExpandButtonVisible { get; set; }
         public bool HideControlsWhenCollapsed { get; set; }
-        public eCollapseDirection CollapseDirection { get; set; }
-        public string TitleTextAlignment { get; set; }
         public Color DisabledBackColor { get; set; }
     }
 
@@ -223,8 +218,7 @@ namespace DevComponents.DotNetBar
 
     public class TabStripTabChangedEventArgs : EventArgs
     {
-        public TabStripTabChangedEventArgs(BaseItem oldTab, BaseItem newTab) { OldTab = oldTab; NewTab = newTab; }
-        public BaseItem OldTab { get; }
+        public TabStripTabChangedEventArgs(BaseItem oldTab, BaseItem newTab) { NewTab = newTab; }
         public BaseItem NewTab { get; }
     }
     public delegate void TabStripTabChangedEventHandler(object sender, TabStripTabChangedEventArgs e);
@@ -276,13 +270,10 @@ namespace DevComponents.DotNetBar
         }
         protected virtual Control Attached(BaseItem tab) => (tab as TabItem)?.AttachedControl;
         public event TabStripTabChangedEventHandler SelectedTabChanged;
-        public eTabStripStyle Style { get; set; }
         public eTabStripAlignment TabAlignment { get; set; }
         public bool CanReorderTabs { get; set; }
         public Font SelectedTabFont { get; set; }
         public eTabLayoutType TabLayoutType { get; set; }
-        public eDotNetBarStyle ColorScheme { get; set; }
-        public string Text2 { get; set; }
         public bool ThemeAware { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
@@ -326,7 +317,7 @@ namespace DevComponents.DotNetBar
         public eCornerType CornerType { get; set; }
         public string Class { get; set; }
         public int GradientAngle { get; set; }
-        public eStyleBorderType Border { get; set; }
+        public eBorderType Border { get; set; }
         public eBorderSide BorderSide { get; set; }
         public StringAlignment Alignment { get; set; }
         public ColorEx BackColor1 { get; } = new ColorEx();
@@ -346,19 +337,16 @@ namespace DevComponents.DotNetBar
     public enum eColorSchemePart { None, PanelBackground, PanelBackground2, PanelText, PanelBorder, ItemText, BarDockedBorder, BarBackground }
     public enum eImagePosition { Left, Right, Top, Bottom }
     public enum eButtonStyle { Default, TextOnlyAlways, ImageAndText }
-    public enum eStyleBorderType { None, SingleLine, RaisedInner }
     public enum eBorderType { None, SingleLine, RaisedInner }
     public enum eHorizontalItemsAlignment { Left, Center, Right }
     public enum eVerticalItemsAlignment { Top, Middle, Bottom }
     public enum eOrientation { Horizontal, Vertical }
     public enum eButtonColor { Orange, BlueWithBackground, OrangeWithBackground }
     public enum eTabStripAlignment { Top, Bottom, Left, Right }
-    public enum eTabStripStyle { Flat, Office2007Document }
     public enum eTabLayoutType { FitContainer, FixedWithNavigationBox }
     public enum eStyle { Office2007Blue, Windows7Blue, Office2010Black, Office2013, Office2016 }
     [Flags] public enum eBorderSide { None = 0, Left = 1, Right = 2, Top = 4, Bottom = 8, All = 15 }
     public enum eHotTrackingStyle { Default, Image }
-    public enum eCollapseDirection { TopToBottom, LeftToRight }
 }
 
 namespace DevComponents.DotNetBar.Metro.ColorTables

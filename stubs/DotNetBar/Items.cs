@@ -57,7 +57,6 @@ namespace DevComponents.DotNetBar
         public event EventHandler ExpandChange;
         public event EventHandler TextChanged;
         public void RaiseClick() => OnClick(EventArgs.Empty);
-        public void PerformClick() => OnClick(EventArgs.Empty);
         protected virtual void OnClick(EventArgs e) => Click?.Invoke(this, e);
         internal void OnMirrorMouse(MouseEventArgs e, bool down) { if (down) MouseDown?.Invoke(this, e); else MouseUp?.Invoke(this, e); }
         internal void OnMirrorDoubleClick() => DoubleClick?.Invoke(this, EventArgs.Empty);
@@ -228,7 +227,6 @@ namespace DevComponents.DotNetBar
             Inner.TextChanged += (s, e) => OnTextChanged();
             Inner.KeyDown += (s, e) => KeyDown?.Invoke(this, e);
         }
-        public System.Windows.Forms.ComboBox ComboBoxEx => Inner;
         public ComboBox.ObjectCollection Items => Inner.Items;
         public int SelectedIndex { get => Inner.SelectedIndex; set => Inner.SelectedIndex = value; }
         public object SelectedItem { get => Inner.SelectedItem; set => Inner.SelectedItem = value; }
@@ -253,8 +251,6 @@ namespace DevComponents.DotNetBar
         }
         internal override ToolStripItem CreateMirror() => new ToolStripControlHost(Inner) { AutoSize = false, Size = Inner.Size };
         public System.Windows.Forms.TextBox TextBox => Inner;
-        public int TextBoxWidth { get => Inner.Width; set => Inner.Width = value; }
-        public string WatermarkText { get; set; }
         public Color WatermarkColor { get; set; }
         public event KeyEventHandler KeyDown;
         public event KeyEventHandler KeyUp;
@@ -280,7 +276,6 @@ namespace DevComponents.DotNetBar
         public SuperTooltipInfo() { }
         public string HeaderText { get; set; }
         public string BodyText { get; set; }
-        public string FooterText { get; set; }
     }
 
     public class SuperTooltip : Component

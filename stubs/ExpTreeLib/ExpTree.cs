@@ -13,7 +13,6 @@ namespace ExpTreeLib
         public CShItem(string path) { Path = ExpTree.Normalize(path); }
         public string Path { get; }
         public string DisplayName => System.IO.Path.GetFileName(Path.TrimEnd('/')) is var n && n != "" ? n : Path;
-        public bool IsFolder => Directory.Exists(Path);
         public override string ToString() => Path;
     }
 
