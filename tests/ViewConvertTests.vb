@@ -128,7 +128,7 @@ Public Class ViewConvertTests
         Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../003_RaldeFen/src/bin/Debug/net48/RaldeFen.exe"))
         Using program = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}""", exe, StringResolver.Resolve(1285877179), file)) With {.UseShellExecute = False})
             Try
-                Using search = Process.Start(New ProcessStartInfo("timeout", "60 xdotool search --sync --onlyvisible --name "" - MillTurn640$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Using search = Process.Start(New ProcessStartInfo("timeout", "60 xdotool search --sync --onlyvisible --pid " & program.Id & " --name "" - MillTurn640$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
                     CloseWindow(New IntPtr(Long.Parse(search.StandardOutput.ReadLine())))
                 End Using
                 Assert.True(program.WaitForExit(30000))

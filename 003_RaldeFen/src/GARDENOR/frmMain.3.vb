@@ -489,7 +489,7 @@ Partial Public Class frmMain
                 Dim folder As String = Path.GetDirectoryName(fileName) & "\"
                 ' All paths are built from the selected file's folder and base name. For
                 ' "D:\P1.prg" they are "D:\_P1.dat", "D:\P1.hdr", "D:\P1.prg" and "D:\P1.tbl".
-                cConvert.EncodeFiles(folder & "_" & baseName & ".dat", folder & baseName & ".hdr", folder & baseName & ".prg", folder & baseName & ".tbl", LocalizedText.MachineType.MillTurn640)
+                NullHost.P68Generator(folder & "_" & baseName & ".dat", baseName, folder & baseName & ".tbl", folder & baseName & ".hdr", folder & baseName & ".prg", String.Empty, LocalizedText.MachineType.MillTurn640)
             End If
         Next
     End Sub
@@ -509,8 +509,7 @@ Partial Public Class frmMain
                     Dim outFile As String = Path.ChangeExtension(fileName, ".unp")
                     Dim header As String = String.Empty
                     Dim archiveName As String = String.Empty
-                    cDecode.ReadArchive(fileName, archiveName, header, tempData, tempProgram, tempTable)
-                    cDecode.Decode(tempData, header, tempProgram, tempTable, outFile)
+                    NullHost.P68Generator(fileName, archiveName, tempData, tempTable, outFile)
                 ElseIf fileFormat = LocalizedText.MachineType.Model640 Then
                     Dim tempData As String = Path.GetTempFileName()
                     ' Text files decode to ".dec", so they do not collide with ".unp" output of

@@ -28,25 +28,4 @@ Public Class frmOfflineView
     End Function
 End Class
 
-''' <summary>
-''' The packed-file decoder's members that the program has under no other name (its text-file
-''' members are NullHost's TextFilesExtractor and TextFilesKombinator). Written from
-''' GARDENOR.frmMain's btnDecodeDir_Click only, which nothing in the program reaches.
-''' </summary>
-Public NotInheritable Class cDecode
-    Public Shared Sub ReadArchive(ByVal source As String, ByRef archiveName As String, ByRef header As String, ByVal dataFile As String, ByVal programFile As String, ByVal tableFile As String)
-    End Sub
-
-    Public Shared Sub Decode(ByVal dataFile As String, ByVal header As String, ByVal programFile As String, ByVal tableFile As String, ByVal target As String)
-    End Sub
-End Class
-
-''' <summary>
-''' The encoder's member that the program has under no other name (its converters are Writer's).
-''' Written from GARDENOR.frmMain's btnEncodeDir_Click only, which nothing in the program reaches.
-''' </summary>
-Public NotInheritable Class cConvert
-    Public Shared Sub EncodeFiles(ByVal dataFile As String, ByVal headerFile As String, ByVal programFile As String, ByVal tableFile As String, ByVal machine As LocalizedText.MachineType)
-    End Sub
-End Class
 End Namespace
