@@ -65,10 +65,7 @@ Public Class ExportFormTests
         WhenShown(f, Sub(d)
                      End Sub)
         f.Show()
-        Dim clock = Stopwatch.StartNew()
-        Do While f.Visible AndAlso clock.ElapsedMilliseconds < 10000
-            Application.DoEvents()
-        Loop
+        Dialogs.WaitFor(Function() Not f.Visible)
         Assert.Equal("O0007" & vbCrLf & "M30", File.ReadAllText(Path.Combine(send, "PART1.cnc")))
     End Sub
 End Class

@@ -45,9 +45,8 @@ Public Class TransferTests
 
     ''' <summary>Notes a message box's text and answers it with OK, or else with the choice; False for any other form.</summary>
     Private Function Answer(f As Form, Optional choice As String = "No") As Boolean
-        Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        If text Is Nothing Then Return False
-        _messages.Add(CStr(text.GetValue(f)))
+        If f.GetType().Name <> "MessageBoxForm" Then Return False
+        _messages.Add(Dialogs.Says(f))
         Dialogs.Click(f, If(f.Controls.OfType(Of Button)().Any(Function(b) b.Text = "OK"), "OK", choice))
         Return True
     End Function

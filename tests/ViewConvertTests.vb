@@ -140,11 +140,6 @@ Public Class ViewConvertTests
         IO.File.Delete(file)
     End Sub
 
-    ''' <summary>The text of a message box (Mono's message box form keeps it in msgbox_text).</summary>
-    Private Shared Function Message(ByVal f As Form) As String
-        Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-    End Function
-
     ''' <summary>
     ''' Answers the jobs' dialogs: the machine family in frmSelectMazak, the next file name in a file
     ''' dialog (typed into its name box, then Save or Open), and OK to a message, whose text is kept.
@@ -158,7 +153,7 @@ Public Class ViewConvertTests
                        f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = names.Dequeue()
                        Dialogs.Click(f, If(f.Text = "Open", "Open", "Save"))
                    ElseIf f.GetType().Name = "MessageBoxForm" Then
-                       messages.Add(Message(f))
+                       messages.Add(Dialogs.Says(f))
                        Dialogs.Click(f, "OK")
                    End If
                End Sub

@@ -28,7 +28,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        mnt = New ExportForm(SettingsPath() & "\" & SelectionComboBox.Text & ".ini", _appSettings)
+        mnt = New ExportForm(_machineSettings.Path, _appSettings)
         mnt.LoadSettings(_appSettings)
         If Program.ShowSplash Then MsgBox("У меня нет настроек для подключения к серверу, до следующего обновления просмотр образов не работает, как скачаю новую версию, сделаю", MsgBoxStyle.Information)
 
