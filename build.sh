@@ -1,12 +1,12 @@
 #!/usr/bin/env bash
-# Installs what this machine lacks (Mono, Xvfb, socat, gcc, CUPS, python3, e2fsprogs), sets up a printer, builds every project
+# Installs what this machine lacks (Mono, Xvfb, socat, gcc, CUPS, python3, e2fsprogs, xdotool, a fixed-pitch font), sets up a printer, builds every project
 # and runs the tests under Mono. `bash build.sh start [args]` (what run.sh does) starts the program instead.
 set -euo pipefail
 cd "$(dirname "$0")"
 SUDO=""; [ "$(id -u)" = 0 ] || SUDO=sudo
-if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v socat >/dev/null || ! command -v gcc >/dev/null || ! command -v cupsd >/dev/null || ! command -v ppdc >/dev/null || ! command -v python3 >/dev/null || ! command -v mke2fs >/dev/null; then
+if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v socat >/dev/null || ! command -v gcc >/dev/null || ! command -v cupsd >/dev/null || ! command -v ppdc >/dev/null || ! command -v python3 >/dev/null || ! command -v mke2fs >/dev/null || ! command -v xdotool >/dev/null || ! [ -d /usr/share/fonts/truetype/liberation ]; then
   $SUDO apt-get update -qq
-  $SUDO apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb socat gcc python3 e2fsprogs >/dev/null
+  $SUDO apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb socat gcc python3 e2fsprogs xdotool fonts-liberation >/dev/null
   $SUDO apt-get install -y -qq --no-install-recommends cups-daemon cups-client cups-ppdc >/dev/null
 fi
 # A printer for Print and Page setup: a CUPS queue "RaldeFen" for a generic PostScript printer (its PPD

@@ -235,13 +235,14 @@ Public Class SearchSettingsTests
 
     ''' <summary>
     ''' The language picked at first start translates the window's captions from its .lng file beside
-    ''' the program; the one picked later in the settings screen translates the next start.
+    ''' the program; the one picked later in the settings screen, the shipped German without texts of
+    ''' its own, is kept and leaves the next start's captions the program's own.
     ''' </summary>
     <Fact>
     Public Sub TheLanguagePickedAtFirstStartAndLaterTranslatesTheWindow()
         MainWindowTests.MakeMachine({})
         IO.File.Delete(MainWindowTests.AppIni())
-        Dim first = "sl" & Guid.NewGuid().ToString("N").Substring(0, 8), later = first & "b"
+        Dim first = "sl" & Guid.NewGuid().ToString("N").Substring(0, 8), later = "German", own As String
         Dim lng = Function(name As String) Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), name & ".lng")
         Try
             Using d As New Dialogs(Sub(f)
@@ -255,9 +256,9 @@ Public Class SearchSettingsTests
                                        End If
                                    End Sub)
                 Dim main As New frmMain
-                For Each name In {first, later}
-                    IO.File.WriteAllLines(lng(name), {"[" & main.Name & "]", main.ButtonItemFifth.Name & "=Find " & name})
-                Next
+                own = main.ButtonItemFifth.Text
+                IO.File.WriteAllLines(lng(first), {"[" & main.Name & "]", main.ButtonItemFifth.Name & "=Find " & first})
+                IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, later & ".lng"), lng(later), True)
                 main.Show()
                 Dialogs.WaitFor(Function() Not main.UseWaitCursor)
                 Assert.Equal("Find " & first, main.ButtonItemFifth.Text)
@@ -265,7 +266,8 @@ Public Class SearchSettingsTests
                 main.Close()
                 Application.DoEvents()
             End Using
-            MainWindowTests.WithMainWindow(Sub(main, d) Assert.Equal("Find " & later, main.ButtonItemFifth.Text))
+            Assert.Equal(later, New Settings.Ini(MainWindowTests.AppIni()).ReadString("Options", "Language", ""))
+            MainWindowTests.WithMainWindow(Sub(main, d) Assert.Equal(own, main.ButtonItemFifth.Text))
         Finally
             IO.File.Delete(lng(first))
             IO.File.Delete(lng(later))
