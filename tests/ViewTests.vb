@@ -100,7 +100,7 @@ Public Class ViewTests
 
     ''' <summary>
     ''' Page setup turns the page to landscape, then Print sends one page of PostScript, as wide as
-    ''' the page set up, to the printer.
+    ''' the page set up, with the program's rows on it, to the printer.
     ''' </summary>
     <Fact>
     Public Sub PrintsOnThePageSetUp()
@@ -125,5 +125,8 @@ Public Class ViewTests
         Assert.Contains("%%Pages: 1" & vbLf, printed)
         Dim media = Text.RegularExpressions.Regex.Match(printed, "%%DocumentMedia: \S+ (\d+) (\d+)")
         Assert.True(CInt(media.Groups(1).Value) > CInt(media.Groups(2).Value), media.Value)
+        ' The page's text is kept in pieces, "(G0)12(0)", between kerning numbers.
+        Dim page = String.Concat(Text.RegularExpressions.Regex.Matches(printed, "\(([^)]*)\)").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value))
+        Assert.Contains("G00Rapid traverseX25.4 Y-50.8START", page)
     End Sub
 End Class

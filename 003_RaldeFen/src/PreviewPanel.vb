@@ -226,10 +226,12 @@ Public Class PreviewPanel
     ''' the shown columns as wide on paper as on screen, scaled to the margins.
     ''' </summary>
     Private Sub Document_PrintPage(sender As Object, e As PrintPageEventArgs) Handles _document.PrintPage
+        ' Mono's printer page counts in points, where the page's bounds are in hundredths of an inch.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.ScaleTransform(0.72F, 0.72F)
         Dim font As Font = If(Grid.DefaultCellStyle.Font, Grid.Font)
         Dim height As Single = font.GetHeight(e.Graphics)
         Dim shown As List(Of DataGridViewColumn) = Grid.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).ToList()
-        Dim oneLine As New StringFormat(StringFormatFlags.NoWrap)
+        Dim oneLine As New StringFormat(StringFormatFlags.NoWrap Or StringFormatFlags.NoClip)
         Dim scale As Single = CSng(e.MarginBounds.Width / Math.Max(1, shown.Sum(Function(c) c.Width)))
         _page += 1
         Dim y As Single = e.MarginBounds.Top
