@@ -48,6 +48,7 @@ Public Class LibraryTests
             Assert.Equal("Sortieren", sort.Text)
             Assert.Equal("Untouched", other.Text)
             Assert.Equal("Hallo", lang.GetText("greeting", "Hello"))
+            ' GetText wrote the text back quoted; read again, it comes without the quotes.
             Assert.Equal("Hallo", lang.GetText("greeting", "Hello"))
             Assert.Equal("Bye", lang.GetText("farewell", "Bye"))
         End Using

@@ -2,8 +2,8 @@ Imports RaldeFen
 
 ''' <summary>
 ''' The start of the main window: the machine list from the settings folder, the chosen machine's
-''' root folder in the tree and its files in the list, the window's place kept from one start to the
-''' next. The unlicensed start's trial screen is answered as a user would.
+''' root folder in the tree and its files in the list (sorted, hidden files left out, as its settings
+''' say), the window's place kept from one start to the next. The unlicensed start's trial screen is answered as a user would.
 ''' </summary>
 Public Class MainWindowTests
     ''' <summary>The name under which the settings folder's machine file is listed (the code's hidden pattern).</summary>
@@ -49,13 +49,15 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub StartShowsTheMachineAndKeepsTheWindowPlace()
-        Dim root = MakeMachine({})
+        Dim root = MakeMachine({"SortColumn=Size"})
+        File.WriteAllText(Path.Combine(root, ".HIDDEN.cnc"), "O9")
         If File.Exists(AppIni()) Then File.Delete(AppIni())
         WithMainWindow(Sub(main, d)
                            Assert.Contains(MachineName, main.SelectionComboBox.Items.Cast(Of String))
                            Assert.Equal(MachineName, main.SelectionComboBox.Text)
                            Assert.Equal(root, main.ExplorerTree.RootItem.Path)
                            Assert.Equal(root, main.InteractiveControl.CurrentPath())
+                           Assert.Equal({"SHAFT.cnc", "PLATE.cnc"}, main.InteractiveControl.Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
                            Assert.Contains("trial", String.Join("|", d.Shown), StringComparison.OrdinalIgnoreCase)
                            main.WindowState = FormWindowState.Normal
                            main.SetBounds(40, 30, 900, 600)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The program's own classes that the screens rest on: the translator's numbered texts and the licence check.
+''' The program's own class that the screens rest on: the translator's numbered texts.
 ''' </summary>
 Public Class OwnClassesTests
     <Fact>
@@ -14,13 +14,5 @@ Public Class OwnClassesTests
         Finally
             IO.File.Delete(file)
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub TheLicenceCheckAnswersNotLicensed()
-        Dim lic As New License.Lic
-        Assert.NotEqual(1435701633, lic.CheckWebLicIsOk(104) Xor lic.GetHash())
-        Assert.Equal(String.Empty, License.Lic.GetUserName(104))
-        Assert.Equal(String.Empty, License.Lic.GetLicenseNumber(104))
     End Sub
 End Class

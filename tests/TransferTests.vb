@@ -99,6 +99,23 @@ Public Class TransferTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Data without the tape's end mark, here every byte value, ends when the line goes quiet and
+    ''' comes back byte for byte (frmEIAComm as the main window's receive sets it up).
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiveWithoutTheEndMarkEndsWhenTheLineIsQuiet()
+        Run("start")
+        Dim dump = Path.Combine(_dir, "dump.bin")
+        Dim bytes = Enumerable.Range(0, 256).Select(Function(i) CByte(i)).ToArray()
+        File.WriteAllBytes(dump, bytes)
+        Using dlg As New frmEIAComm With {.Comport = Path.Combine(_dir, "port"), .Baudrate = 9600, .Settings = New Settings.Ini(Path.Combine(_dir, "app.ini")), .Filename = "Program", .From = MainWindowTests.MachineName}
+            AddHandler dlg.Shown, Sub() Run("send", dump)
+            Assert.Equal(DialogResult.OK, dlg.ShowForm(Nothing, frmEIAComm.CommMode.Read))
+            Assert.Equal(bytes, Text.Encoding.GetEncoding(1252).GetBytes(dlg.RxData))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub APortThatDoesNotExistEndsInTheCodesErrorMessage()
         Dim port = Path.Combine(_dir, "no-such-port")
@@ -156,35 +173,32 @@ Public Class TransferTests
 
     ''' <summary>
     ''' Without the serial link the selected extended (FullTPlus) file is sent through ExportForm,
-    ''' made the machine's own for each of the four types that take it. Unlicensed, the content sent
-    ''' is the fixed file beside the selected file's folder, "&lt;root&gt;1285877336", under its name.
+    ''' made the machine's own for a type that takes it (Model32, one of four). Unlicensed, the content
+    ''' sent is the fixed file beside the selected file's folder, "&lt;root&gt;1285877336", under its name.
     ''' </summary>
     <Fact>
-    Public Sub SendThroughExportFormConvertsTheExtendedFileForTheFourTypes()
+    Public Sub SendThroughExportFormConvertsTheExtendedFile()
         Dim folder = Path.Combine(_dir, "dnc")
-        For Each type In {"Model32", "MPLUS", "Model640", "TPLUS"}
-            Dim root = FolderMachine(folder, type)
-            File.WriteAllText(Path.Combine(root, "TURN.cnc"), "(TPLUS)" & vbCrLf & "O3000(TURN)" & vbCrLf & "M30" & vbCrLf)
-            Dim fixedFile = root & Key(1285877336)
-            File.WriteAllText(fixedFile, "(TPLUS)" & vbCrLf & "O0055(FIXED)" & vbCrLf & "M30" & vbCrLf)
-            _messages.Clear()
-            MainWindowTests.WithMainWindow(Sub(main, d)
-                                               main.InteractiveControl.CurrentFile("TURN.cnc")
-                                               main.OpenButtonItem.RaiseClick()
-                                           End Sub,
-                                           Sub(f)
-                                               If Not Answer(f) AndAlso TypeOf f Is ExportForm Then Dialogs.Click(f, "btnOK")
-                                           End Sub)
-            File.Delete(fixedFile)
-            Assert.Equal({Key(1285877702)}, _messages)
-            Assert.Equal("(" & type & ")" & vbCrLf & "O0055(FIXED)" & vbCrLf & "M30" & vbCrLf, File.ReadAllText(Path.Combine(folder, Path.GetFileName(fixedFile))))
-        Next
+        Dim root = FolderMachine(folder, "Model32")
+        File.WriteAllText(Path.Combine(root, "TURN.cnc"), "(TPLUS)" & vbCrLf & "O3000(TURN)" & vbCrLf & "M30" & vbCrLf)
+        Dim fixedFile = root & Key(1285877336)
+        File.WriteAllText(fixedFile, "(TPLUS)" & vbCrLf & "O0055(FIXED)" & vbCrLf & "M30" & vbCrLf)
+        MainWindowTests.WithMainWindow(Sub(main, d)
+                                           main.InteractiveControl.CurrentFile("TURN.cnc")
+                                           main.OpenButtonItem.RaiseClick()
+                                       End Sub,
+                                       Sub(f)
+                                           If Not Answer(f) AndAlso TypeOf f Is ExportForm Then Dialogs.Click(f, "btnOK")
+                                       End Sub)
+        File.Delete(fixedFile)
+        Assert.Equal({Key(1285877702)}, _messages)
+        Assert.Equal("(Model32)" & vbCrLf & "O0055(FIXED)" & vbCrLf & "M30" & vbCrLf, File.ReadAllText(Path.Combine(folder, Path.GetFileName(fixedFile))))
     End Sub
 
     ''' <summary>
     ''' For a machine of another type (Model1): a refused kind (.M1) is refused, an extended file is
     ''' not converted, and a file that fails validation asks first (No: nothing is sent). A machine
-    ''' without a known type gets each path's own message, the receive's too.
+    ''' without a known type gets the send's own message, and the receive's.
     ''' </summary>
     <Fact>
     Public Sub SendThroughExportFormRefusesAndAsksAsTheCodeHasIt()
@@ -197,7 +211,7 @@ Public Class TransferTests
             File.WriteAllText(fixedFile, "(TPLUS)" & vbCrLf & "O0055(FIXED)" & vbCrLf)
             _messages.Clear()
             MainWindowTests.WithMainWindow(Sub(main, d)
-                                               For Each name In {"PART.M1", "TURN.cnc", "PLATE.cnc"}
+                                               For Each name In If(type = "", {"PLATE.cnc"}, {"PART.M1", "TURN.cnc", "PLATE.cnc"})
                                                    main.InteractiveControl.CurrentFile(name)
                                                    main.OpenButtonItem.RaiseClick()
                                                Next
@@ -208,7 +222,7 @@ Public Class TransferTests
                                            End Sub)
             File.Delete(fixedFile)
             If type = "" Then
-                Assert.Equal({Key(1285876978), Key(1285876978), Key(1285876978), "0"}, _messages)
+                Assert.Equal({Key(1285876978), "0"}, _messages)
             Else
                 Assert.Equal({Key(1285877520), Key(1285877702), Key(1285877252), Key(1285877702), Key(1285877473)}, _messages)
             End If

@@ -35,12 +35,12 @@ Public Class ViewConvertTests
     <Fact>
     Public Sub DoubleClickViewsTheFileInTheChosenLanguageAndUnit()
         Dim root = MainWindowTests.MakeMachine({"[Settings]", "Preview.Language=Deutsch", "Preview.Inch=1"})
-        File.WriteAllText(Path.Combine(root, "MILL.cnc"), "O1000(MILL)" & vbCrLf & "G21 G00 X25.4" & vbCrLf & "M30" & vbCrLf)
+        File.WriteAllText(Path.Combine(root, "MILL.cnc"), "O1000(MILL)" & vbCrLf & "G21 G90 G00 X25.4" & vbCrLf & "M30" & vbCrLf)
         Dim name = "vc" & Guid.NewGuid().ToString("N")
         Dim lng = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), name & ".lng")
         File.WriteAllLines(lng, {"[Deutsch]", "Metric input=Metrische Eingabe"})
         File.WriteAllLines(MainWindowTests.AppIni(), {"[Options]", "OnClickDb=1", "Language=" & name})
-        Dim shown As String() = Nothing, header As String = Nothing
+        Dim shown As String() = Nothing, header As String = Nothing, lathe As String = Nothing
         Try
             MainWindowTests.WithMainWindow(Sub(main, d)
                                                main.InteractiveControl.CurrentFile("MILL.cnc")
@@ -51,14 +51,18 @@ Public Class ViewConvertTests
                                                If Not TypeOf f Is frmView2 Then Return
                                                shown = Rows(CType(f, frmView2).PreviewPanel)
                                                header = CType(f, frmView2).PreviewPanel.Grid.Columns("Values").HeaderText
+                                               ' Entry 3 of the viewer's dialect list is a lathe's: G90 is its turning cycle.
+                                               CType(f, frmView2).PaperSizeCombo.SelectedIndex = 3
+                                               lathe = Rows(CType(f, frmView2).PreviewPanel)(1)
                                                f.Close()
                                            End Sub)
         Finally
             File.Delete(MainWindowTests.AppIni())
             File.Delete(lng)
         End Try
-        Assert.Equal({"O1000|||MILL", "G21 G00|Metrische Eingabe; Rapid traverse|X1|", "M30|Program end||"}, shown)
+        Assert.Equal({"O1000|||MILL", "G21 G90 G00|Metrische Eingabe; Absolute programming; Rapid traverse|X1|", "M30|Program end||"}, shown)
         Assert.Equal("Values (inch)", header)
+        Assert.Equal("G21 G90 G00|Metrische Eingabe; Turning cycle; Rapid traverse|X1|", lathe)
     End Sub
 
     <Fact>

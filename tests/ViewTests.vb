@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Text
 Imports DevComponents.DotNetBar
 Imports RaldeFen
 Imports Settings
@@ -18,12 +17,6 @@ Public Class ViewTests
     Public Sub New()
         Directory.CreateDirectory(_dir)
     End Sub
-
-    Private Function Make(name As String, text As String) As String
-        Dim file = Path.Combine(_dir, name)
-        IO.File.WriteAllText(file, text, Encoding.GetEncoding(1252))
-        Return file
-    End Function
 
     Private Shared Function Friendly(owner As Object, name As String) As Object
         Return owner.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
@@ -67,23 +60,6 @@ Public Class ViewTests
     End Function
 
     <Fact>
-    Public Sub ViewerShowsTheLinesAndTheChosenDialect()
-        Using f = Viewer(Make("plate.nc", Plate), False)
-            WhileShown(f, Sub()
-                              Dim g = Grid(f)
-                              Assert.Equal(7, g.Rows.Count)
-                              Assert.Equal("O1000|||PLATE", Row(g, 1))
-                              Assert.Equal("G00|Rapid traverse|X25.4 Y-50.8|START", Row(g, 3))
-                              Assert.Equal("Values (mm)", g.Columns("Values").HeaderText)
-                              Assert.Equal("G21 G90 G54|Metric input; Absolute programming; Work coordinate system 1||", Row(g, 2))
-                              ' Entry 3 of the viewer's dialect list is a lathe's: G90 is its turning cycle.
-                              CType(Friendly(f, "PaperSizeCombo"), ComboBoxItem).SelectedIndex = 3
-                              Assert.Equal("G21 G90 G54|Metric input; Turning cycle; Work coordinate system 1||", Row(Grid(f), 2))
-                          End Sub)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub UnlicensedViewerCutsABinaryFileShort()
         Dim data = Enumerable.Range(0, 400).Select(Function(i) CByte(If(i = 1, 0, 65 + i Mod 26))).ToArray()
         Dim file = Path.Combine(_dir, "part.bin")
@@ -105,7 +81,9 @@ Public Class ViewTests
     <Fact>
     Public Sub PrintsOnThePageSetUp()
         Dim before = Directory.GetFiles(Spool, "d*")
-        Using f = Viewer(Make("plate.nc", Plate), False)
+        Dim file = Path.Combine(_dir, "plate.nc")
+        IO.File.WriteAllText(file, Plate)
+        Using f = Viewer(file, False)
             WhileShown(f, Sub()
                               Dim t As New Timer With {.Interval = 300}
                               AddHandler t.Tick, Sub()

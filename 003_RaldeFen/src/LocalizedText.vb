@@ -1,6 +1,3 @@
-Imports System.Text
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' The converter for machine program files. A file is text (UTF-8, or code page 1252 as the program
 ''' writes received data) or binary (it holds a NUL byte). Each program begins at a line

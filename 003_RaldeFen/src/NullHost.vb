@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' The converters that take a program file (a header, then programs that each begin at an
 ''' "O&lt;number&gt;(NAME)" line, see LocalizedText) apart and put it together again. A P68 file is

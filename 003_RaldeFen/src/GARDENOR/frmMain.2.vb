@@ -52,8 +52,8 @@ Partial Public Class frmMain
                 newlvwItem.SubItems.Add(LocalizedText.GetUnitText(arrFileTime(i), DetectedFormat))
                 newlvwItem.SubItems.Add(arrRatio(i))
             Next
-            ' SFX creation is offered only for 7z, RAR and Zip. Every other result, including
-            ' NoFormat, disables it.
+            ' icFav is offered only for the Model640, MillTurn640 and MillTurn640Pro types. Every
+            ' other type, Unknown included, disables it.
             If DetectedFormat = LocalizedText.MachineType.Model640 Or DetectedFormat = LocalizedText.MachineType.MillTurn640 Or DetectedFormat = LocalizedText.MachineType.MillTurn640Pro Then
                 icFav.Enabled = True
             Else
@@ -99,8 +99,7 @@ Partial Public Class frmMain
             End If
             wb.CurrentFile()
             Select Case LocalizedText.GetFileKind(wb.CurrentFile())
-                ' Only usages that allow full opening pass. Extract-only, create-only, no-SFX and
-                ' unsupported formats are rejected.
+                ' Files of the kinds M1, M2, M4, M5 and M6 are rejected; every other kind opens.
                 Case LocalizedText.FileKind.M1, LocalizedText.FileKind.M2, LocalizedText.FileKind.M4, LocalizedText.FileKind.M5, LocalizedText.FileKind.M6
                     MsgBox(MainLanguage.GetText(StringPool.Decode(-1020362994), StringPool.Decode(-1020362898)), MsgBoxStyle.Critical)
                     Exit Sub

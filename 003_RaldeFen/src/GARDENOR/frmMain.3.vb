@@ -498,8 +498,8 @@ Partial Public Class frmMain
         For Each fileName As String In wb.SelectedFiles()
             If File.Exists(fileName) Then
                 Dim fileFormat As LocalizedText.MachineType = LocalizedText.DetectMachineType(fileName)
-                ' Packed and Compressed files are split into data, program and table parts before
-                ' decoding. Text files have only a data part, and other formats are skipped.
+                ' Tool640 and MillTurn640 files are split into data, program and table parts before
+                ' decoding. Model640 files have only a data part, and other types are skipped.
                 If fileFormat = LocalizedText.MachineType.Tool640 Or fileFormat = LocalizedText.MachineType.MillTurn640 Then
                     Dim tempData As String = Path.GetTempFileName()
                     Dim tempTable As String = Path.GetTempFileName()
@@ -512,7 +512,7 @@ Partial Public Class frmMain
                     NullHost.P68Generator(fileName, archiveName, tempData, tempTable, outFile)
                 ElseIf fileFormat = LocalizedText.MachineType.Model640 Then
                     Dim tempData As String = Path.GetTempFileName()
-                    ' Text files decode to ".dec", so they do not collide with ".unp" output of
+                    ' Model640 files decode to ".dec", so they do not collide with ".unp" output of
                     ' the same base name.
                     Dim outFile As String = Path.ChangeExtension(fileName, ".dec")
                     Dim header As String = String.Empty

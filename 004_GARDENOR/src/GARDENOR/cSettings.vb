@@ -108,7 +108,8 @@ Public Class cSettings
                     .UniCode = Unicode
                 }
                 sOut = iSetting.GetString(sSection, sParameter, sDefault)
-                ' A quoted value is read without its quotes, as Windows' profile functions read it.
+                ' A quoted value is read without its quotes, as Windows' profile functions read it; the
+                ' language files hold the texts that CLanguage.GetText wrote back quoted.
                 If sOut IsNot Nothing AndAlso sOut.Length > 1 AndAlso sOut.StartsWith("""") AndAlso sOut.EndsWith("""") Then
                     sOut = sOut.Substring(1, sOut.Length - 2)
                 End If
