@@ -3,7 +3,8 @@ Imports RaldeFen
 ''' <summary>
 ''' The start of the main window: the machine list from the settings folder, the chosen machine's
 ''' root folder in the tree and its files in the list (sorted, hidden files left out, as its settings
-''' say), the window's place kept from one start to the next. The unlicensed start's trial screen is answered as a user would.
+''' say), the window's place kept from one start to the next. The unlicensed start's trial screen is
+''' answered as a user would.
 ''' </summary>
 Public Class MainWindowTests
     ''' <summary>The name under which the settings folder's machine file is listed (the code's hidden pattern).</summary>
