@@ -34,6 +34,8 @@ gcc -shared -fPIC -o stubs/cnc-machine/bin/ptyserial.so stubs/cnc-machine/ptyser
 export MONO_IOMAP=all
 # Lets Mono's SerialPort open the machine stand-in's port (stubs/cnc-machine).
 export LD_PRELOAD="$PWD/stubs/cnc-machine/bin/ptyserial.so"
+# Lets the program find the outside file manager's stand-in (stubs/file-manager) that Shift + view starts.
+export PATH="$PWD/stubs/file-manager:$PATH"
 if [ -z "${DISPLAY:-}" ]; then
   n=97; while [ -e /tmp/.X$n-lock ]; do n=$((n + 1)); done
   Xvfb :$n -screen 0 1280x1024x24 >/dev/null 2>&1 &

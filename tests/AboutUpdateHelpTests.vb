@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports RaldeFen
 
 ''' <summary>
-''' About, the update notes, restart, help, exit and the licence timer, each run from the main window.
+''' About, the update notes and check, restart, help, exit and the licence timer, each run from the main window.
 ''' Beside the program (the xunit runner's folder) the update files are written for a test and removed.
 ''' </summary>
 Public Class AboutUpdateHelpTests
@@ -92,10 +92,7 @@ Public Class AboutUpdateHelpTests
     <Fact>
     Public Sub HelpListsTheWikiPagesOrTellsThatNoneAnswers()
         MainWindowTests.MakeMachine({})
-        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        free.Start()
-        Dim port = CType(free.LocalEndpoint, Net.IPEndPoint).Port
-        free.Stop()
+        Dim port = FreePort()
         Environment.SetEnvironmentVariable("DWHELP_URL", "http://127.0.0.1:" & port & "/")
         Dim wiki As Process = Nothing
         Dim pages = Function() String.Join("|", Application.OpenForms.OfType(Of frmHelp)().Last().Controls.Find("tvHelpItems", True).Cast(Of TreeView)().Single().Nodes.Cast(Of TreeNode)().SelectMany(Function(n) All(n)).Select(Function(n) n.FullPath))
@@ -105,8 +102,7 @@ Public Class AboutUpdateHelpTests
                                                main.HelpButtonItem.RaiseClick()
                                                Assert.Contains("MessageBoxForm: Error", d.Shown)
                                                Assert.Equal("Help", pages())
-                                               wiki = Process.Start(New ProcessStartInfo("python3", "-m http.server " & port & " --bind 127.0.0.1 --directory """ & Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/help-wiki")) & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-                                               Dialogs.WaitFor(Function() Answers(port))
+                                               wiki = Serve(Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/help-wiki")), port)
                                                main.HelpButtonItem.RaiseClick()
                                                Assert.Equal("Help|Help\Machines|Help\Machines\Machine settings|Help\Program files|Help\Program files\Send to the machine|Help\Program files\Receive from the machine|Help\Program files\Copy to a USB drive|Help\Compare and search", pages())
                                                For Each f In Application.OpenForms.OfType(Of frmHelp)().ToList()
@@ -126,6 +122,50 @@ Public Class AboutUpdateHelpTests
                 Yield d
             Next
         Next
+    End Function
+
+    ''' <summary>
+    ''' The update check at start swaps the update button's image (the designer's is one pixel wide) only
+    ''' when the server that UPDATE_URL names answers with a version other than the program's.
+    ''' </summary>
+    <Fact>
+    Public Sub UpdateCheckMarksTheButtonOnlyForAnotherServedVersion()
+        MainWindowTests.MakeMachine({})
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "raldefen-update-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim port = FreePort()
+        Environment.SetEnvironmentVariable("UPDATE_URL", "http://127.0.0.1:" & port & "/cm.txt")
+        Dim server As Process = Nothing
+        Dim widths As New List(Of Integer)
+        Dim start = Sub() MainWindowTests.WithMainWindow(Sub(main, d) widths.Add(main.ButtonItemFourth.Image.Width))
+        Try
+            start()
+            server = Serve(folder, port)
+            For Each version In {"0.0.0.1", FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion}
+                File.WriteAllText(Path.Combine(folder, "cm.txt"), version)
+                start()
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("UPDATE_URL", Nothing)
+            If server IsNot Nothing Then server.Kill()
+            Directory.Delete(folder, True)
+        End Try
+        Assert.Equal({1, 32, 1}, widths)
+    End Sub
+
+    ''' <summary>A port of this machine where nothing answers yet.</summary>
+    Private Shared Function FreePort() As Integer
+        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        free.Start()
+        Dim port = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+        free.Stop()
+        Return port
+    End Function
+
+    ''' <summary>Serves the folder's files on the port with Python's http.server, once it answers.</summary>
+    Private Shared Function Serve(folder As String, port As Integer) As Process
+        Dim server = Process.Start(New ProcessStartInfo("python3", "-m http.server " & port & " --bind 127.0.0.1 --directory """ & folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dialogs.WaitFor(Function() Answers(port))
+        Return server
     End Function
 
     Private Shared Function Answers(port As Integer) As Boolean

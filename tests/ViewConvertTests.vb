@@ -65,6 +65,33 @@ Public Class ViewConvertTests
         Assert.Equal("G21 G90 G00|Metrische Eingabe; Turning cycle; Rapid traverse|X1|", lathe)
     End Sub
 
+    ''' <summary>
+    ''' With Shift held (pressed on the X display, as a user does) the view button hands the file to the
+    ''' outside file manager, whose stand-in build.sh puts on PATH, and the program goes on.
+    ''' </summary>
+    <Fact>
+    Public Sub ViewWithShiftHeldShowsTheFileInTheFileManager()
+        Dim root = MainWindowTests.MakeMachine({})
+        Dim log = Path.Combine(Path.GetTempPath(), "Dopus.log")
+        File.Delete(log)
+        Dim xdotool = Sub(args As String) Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False}).WaitForExit()
+        MainWindowTests.WithMainWindow(Sub(main, d)
+                                           main.InteractiveControl.CurrentFile("PLATE.cnc")
+                                           Dim centre = main.PointToScreen(New Drawing.Point(main.ClientSize.Width \ 2, main.ClientSize.Height \ 2))
+                                           xdotool("mousemove " & centre.X & " " & centre.Y & " keydown shift")
+                                           Try
+                                               Dialogs.WaitFor(Function() Control.ModifierKeys = Keys.Shift)
+                                               main.PrintButtonItem.RaiseClick()
+                                           Finally
+                                               xdotool("keyup shift")
+                                               Dialogs.WaitFor(Function() Control.ModifierKeys = Keys.None)
+                                           End Try
+                                           Dialogs.WaitFor(Function() File.Exists(log))
+                                           Assert.True(main.Visible)
+                                       End Sub)
+        Assert.Equal("Dopus.exe: folder " & root & ", selected PLATE.cnc" & vbLf, File.ReadAllText(log))
+    End Sub
+
     <Fact>
     Public Sub CompareIsOnForTwoSelectedFilesAndMarksTheirDifference()
         Dim root = MainWindowTests.MakeMachine({})

@@ -37,8 +37,8 @@ Public NotInheritable Partial Class ProgressForm
     End Sub
 
     ''' <summary>
-    ''' Asks the update server for its current version, as the main window's update check does. The
-    ''' server cannot be reached here: as there, the message goes to the console, and the answer is empty.
+    ''' Asks the update server for its current version, as the main window's update check does. When
+    ''' it does not answer, the message goes to the console, as there, and the answer is empty.
     ''' </summary>
     Private Function GetVersion(ByVal iniFile As String, ByVal password As String) As String
         Try

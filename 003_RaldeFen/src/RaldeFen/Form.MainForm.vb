@@ -416,9 +416,14 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The update server's current version text, which the update check and ProgressForm ask.
+    ''' The update server's current version text, which the update check and ProgressForm ask; the
+    ''' setting UPDATE_URL (an environment variable) points it elsewhere.
     ''' </summary>
-    Friend Const UpdateAddress As String = "https://updates.example/cm.txt"
+    Friend Shared ReadOnly Property UpdateAddress As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("UPDATE_URL"), "https://updates.example/cm.txt")
+        End Get
+    End Property
 
     Private Sub CheckForUpdates()
         Try
