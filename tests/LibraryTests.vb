@@ -19,9 +19,12 @@ Public Class LibraryTests
         s.WriteString("General", "RootPath", "/cnc/progs")
         s.WriteInteger("Options", "Baudrate", 9600)
         s.WriteBool("Options", "Terminate", True)
+        ' A key that the later section holds too.
+        s.WriteInteger("General", "Baudrate", 4800)
         Dim again As New cSettings(file)
         Assert.Equal("/cnc/progs", again.ReadString("General", "RootPath"))
         Assert.Equal(9600, again.ReadInteger("Options", "Baudrate"))
+        Assert.Equal(4800, again.ReadInteger("General", "Baudrate"))
         Assert.True(again.ReadBool("Options", "Terminate"))
         Assert.Equal("fallback", again.ReadString("General", "Missing", "fallback"))
         Assert.Equal({"General", "Options"}, again.ReadSections())

@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Text;
 using System.Windows.Forms;
@@ -216,6 +217,7 @@ namespace Settings
                             iniLine = i;
                             continue;
                         }
+                        sectionCorrect = false;
                     }
 
                     if (sectionCorrect)
@@ -358,7 +360,7 @@ namespace Settings
             {
                 FontDialog c = control as FontDialog;
                 string sz = ReadString(section, setting, "Verdana");
-                int size = ReadInteger(section, setting + ".Size", 7);
+                float size = float.Parse(ReadString(section, setting + ".Size", "7"), CultureInfo.InvariantCulture);
                 c.Font = new Font(sz, size);
             }
             else
@@ -366,7 +368,7 @@ namespace Settings
                 Console.WriteLine(string.Format("Object not handled: {0}", control.GetType()));
                 return false;
             }
-            return false;
+            return true;
         }
         public bool SaveSetting(string setting, object control)
         {
@@ -408,14 +410,14 @@ namespace Settings
             {
                 FontDialog c = control as FontDialog;
                 WriteString(section, setting, c.Font.Name);
-                WriteInteger(section, setting + ".Size", (int)c.Font.Size);
+                WriteString(section, setting + ".Size", c.Font.Size.ToString(CultureInfo.InvariantCulture));
             }
             else
             {
                 Console.WriteLine(string.Format("Object not handled: {0}", control.GetType()));
                 return false;
             }
-            return false;
+            return true;
         }
         private static bool SetComboBoxItem(ComboBox cb, string s)
         {
