@@ -53,7 +53,7 @@ namespace GARDENOR.cLanguage
             get => _unicode;
         }
 
-        public bool Loaded => !String.IsNullOrEmpty(_setting.Path);
+        public bool Loaded => !String.IsNullOrEmpty(_setting?.Path);
 
         public string LanguageFile
         {
@@ -88,8 +88,9 @@ namespace GARDENOR.cLanguage
                 {
                     var MenuItem = (ToolStripMenuItem) MenuItemItem;
                     _setting?.LoadCaptionEx(MenuItem.Name, MenuItem, root.Name, MenuItem.Text);
+                    if (MenuItem.HasDropDownItems) Translate(MenuItem.DropDownItems, root);
                 }
-                else if (MenuItemItem.GetType() == typeof(ToolStripDropDownItem))
+                else if (MenuItemItem is ToolStripDropDownItem)
                 {
                     var MenuItem = (ToolStripDropDownItem) MenuItemItem;
                     _setting?.LoadCaptionEx(MenuItem.Name, MenuItem, root.Name, MenuItem.Text);
@@ -126,10 +127,10 @@ namespace GARDENOR.cLanguage
             }
 
             if (obj.GetType() == typeof(MenuItem.MenuItemCollection))
-            {
-                var mi = (MenuItem) obj;
-                _setting?.LoadCaptionEx(mi.Name, obj, root.Name, mi.Name);
-            }
+                foreach (MenuItem mi in (MenuItem.MenuItemCollection) obj)
+                {
+                    _setting?.LoadCaptionEx(mi.Name, mi, root.Name, mi.Name);
+                }
 
             return true;
         }
@@ -162,7 +163,7 @@ namespace GARDENOR.cLanguage
 
         public bool Translate(MenuItem obj, Control root)
         {
-            if (obj.GetType() == typeof(MenuItem.MenuItemCollection))
+            if (obj.GetType() == typeof(MenuItem))
             {
                 var mi = obj;
                 _setting?.LoadCaptionEx(mi.Name, obj, root.Name, mi.Name);
@@ -178,14 +179,14 @@ namespace GARDENOR.cLanguage
 
         public bool Translate(ItemContainer obj)
         {
-            foreach (ButtonItem mi in obj.SubItems) Translate(mi, obj);
+            foreach (var mi in obj.SubItems) if (mi is ButtonItem) Translate((ButtonItem) mi, obj);
 
             return true;
         }
 
         public bool Translate(ButtonItem control, ItemContainer root)
         {
-            _setting.LoadCaptionEx(control.Name, control, root.Name, control.Text);
+            _setting?.LoadCaptionEx(control.Name, control, root.Name, control.Text);
             return true;
         }
 
@@ -193,21 +194,21 @@ namespace GARDENOR.cLanguage
         {
             if (obj.GetType() == typeof(ExpandablePanel))
             {
-                _setting.LoadCaptionEx(obj.Name, obj, root.Name, ((ExpandablePanel) obj).TitleText);
-                if (ClickEdit) obj.DoubleClick += CLanguage_Click;
+                _setting?.LoadCaptionEx(obj.Name, obj, root.Name, ((ExpandablePanel) obj).TitleText);
+                if (ClickEdit) { obj.DoubleClick -= CLanguage_Click; obj.DoubleClick += CLanguage_Click; }
             }
             else if (obj.GetType() == typeof(TabControlPanel))
             {
-                _setting.LoadCaptionEx(obj.Name, obj, root.Name, ((TabControlPanel) obj).TabItem.Text);
+                _setting?.LoadCaptionEx(obj.Name, obj, root.Name, ((TabControlPanel) obj).TabItem.Text);
             }
             else if (obj.GetType() == typeof(SuperTabControlPanel))
             {
-                _setting.LoadCaptionEx(obj.Name, obj, root.Name, ((SuperTabControlPanel) obj).TabItem.Text);
+                _setting?.LoadCaptionEx(obj.Name, obj, root.Name, ((SuperTabControlPanel) obj).TabItem.Text);
             }
             else
             {
-                _setting.LoadCaptionEx(obj.Name, obj, root.Name, obj.Text);
-                if (ClickEdit) obj.DoubleClick += CLanguage_Click;
+                _setting?.LoadCaptionEx(obj.Name, obj, root.Name, obj.Text);
+                if (ClickEdit) { obj.DoubleClick -= CLanguage_Click; obj.DoubleClick += CLanguage_Click; }
             }
 
 
@@ -230,14 +231,14 @@ namespace GARDENOR.cLanguage
                     else
                     {
                         _setting.LoadCaptionEx(o.Name, o, root.Name, o.Text);
-                        if (ClickEdit) o.DoubleClick += CLanguage_Click;
+                        if (ClickEdit) { o.DoubleClick -= CLanguage_Click; o.DoubleClick += CLanguage_Click; }
                     }
                 }
 
                 if (o.HasChildren && o != obj)
                 {
                     Translate(o, root);
-                    if (ClickEdit) o.DoubleClick += CLanguage_Click;
+                    if (ClickEdit) { o.DoubleClick -= CLanguage_Click; o.DoubleClick += CLanguage_Click; }
                 }
 
                 if (o.GetType() == typeof(TabControlPanel))
@@ -256,14 +257,14 @@ namespace GARDENOR.cLanguage
                 if (o.GetType() == typeof(MenuStrip))
                     foreach (ToolStripItem menuItem in ((MenuStrip) o).Items)
                     {
-                        var mi = (ToolStripMenuItem) menuItem;
+                        var mi = menuItem as ToolStripMenuItem;
                         _setting?.LoadCaptionEx(menuItem.Name, menuItem, root.Name, menuItem.Text);
-                        Translate(mi.DropDownItems, root);
+                        if (mi != null) Translate(mi.DropDownItems, root);
                     }
 
                 if (o.GetType() == typeof(RibbonBar))
                 {
-                    _setting.LoadCaptionEx(o.Name, o, root.Name, o.Text);
+                    _setting?.LoadCaptionEx(o.Name, o, root.Name, o.Text);
                     foreach (BaseItem control in ((RibbonBar) o).Items)
                     {
                         if (_setting != null)
@@ -274,7 +275,7 @@ namespace GARDENOR.cLanguage
 
                 if (o.GetType() == typeof(Bar))
                 {
-                    _setting.LoadCaptionEx(o.Name, o, root.Name, "");
+                    _setting?.LoadCaptionEx(o.Name, o, root.Name, "");
                     foreach (BaseItem control in ((Bar) o).Items)
                     {
                         if (_setting != null)
@@ -283,7 +284,7 @@ namespace GARDENOR.cLanguage
                     }
                 }
 
-                if (o.GetType() == typeof(RibbonControl))
+                if (o.GetType() == typeof(RibbonControl) && _setting != null)
                 {
                     _setting.LoadCaptionEx(o.Name, o, root.Name, "");
                     foreach (BaseItem control in ((RibbonControl) o).Items)
@@ -335,7 +336,7 @@ namespace GARDENOR.cLanguage
                     foreach (Control control in ((DevComponents.DotNetBar.TabControl) o).Controls)
                     {
                         if (control.GetType() == typeof(TabControlPanel))
-                            _setting.LoadCaptionEx(control.Name, control, root.Name,
+                            _setting?.LoadCaptionEx(control.Name, control, root.Name,
                                 ((TabControlPanel) control).TabItem.Text);
                         else if (_setting != null)
                             _setting.LoadCaptionEx(control.Name, control, root.Name, control.Text);
@@ -379,12 +380,12 @@ namespace GARDENOR.cLanguage
 
         public bool Translate(BaseItem obj, Control root)
         {
-            _setting.LoadCaptionEx(obj.Name, obj, root.Name, obj.Text);
+            _setting?.LoadCaptionEx(obj.Name, obj, root.Name, obj.Text);
             foreach (BaseItem o in obj.SubItems)
                 if (o.GetType() == typeof(ItemContainer))
                 {
                     var ic = (ItemContainer) o;
-                    _setting.LoadCaptionEx(ic.Name, ic, root.Name, "");
+                    _setting?.LoadCaptionEx(ic.Name, ic, root.Name, "");
                     foreach (BaseItem icc in ic.SubItems)
                     {
                         if (_setting != null)
@@ -411,11 +412,12 @@ namespace GARDENOR.cLanguage
                         _setting.SaveCaption(MenuItem.Name, MenuItem, root.Name);
                         _setting.WriteString(root.Name, MenuItem.Name + ".tooltip", MenuItem.ToolTipText);
                     }
+                    if (MenuItem.HasDropDownItems) MakeTemplate(MenuItem.DropDownItems, root);
                 }
-                else if (MenuItemItem.GetType() == typeof(ToolStripDropDownItem))
+                else if (MenuItemItem is ToolStripDropDownItem)
                 {
                     var MenuItem = (ToolStripDropDownItem) MenuItemItem;
-                    _setting?.SaveCaption(MenuItem.Name, MenuItem, root.Text);
+                    _setting?.SaveCaption(MenuItem.Name, MenuItem, root.Name);
                     if (MenuItem.HasDropDownItems) MakeTemplate(MenuItem.DropDownItems, root);
                 }
 
@@ -483,7 +485,7 @@ namespace GARDENOR.cLanguage
 
         public bool MakeTemplate(UserControl obj, Control root)
         {
-            if (obj.ToString() == "GARDENOR.ColorSelect") return true;
+            if (obj.GetType().FullName == "GARDENOR.ColorSelect") return true;
             return MakeTemplate((Control) obj, root);
         }
 
@@ -522,14 +524,14 @@ namespace GARDENOR.cLanguage
                 {
                     foreach (ToolStripItem m in ((MenuStrip) o).Items)
                     {
-                        var mi = (ToolStripMenuItem) m;
+                        var mi = m as ToolStripMenuItem;
                         if (_setting != null)
                         {
                             _setting.SaveCaption(m.Name, m, root.Name);
                             _setting.WriteString(root.Name, m.Name + ".tooltip", m.ToolTipText);
                         }
 
-                        MakeTemplate(mi.DropDownItems, root);
+                        if (mi != null) MakeTemplate(mi.DropDownItems, root);
                     }
                 }
                 else if (o.GetType() == typeof(ToolStrip))
@@ -805,8 +807,8 @@ namespace GARDENOR.cLanguage
                 si.BodyText = GetText("ToolTips", control.Name + ".Tooltip", si.BodyText);
                 si.HeaderText = GetText("ToolTips", control.Name + ".TooltipHeader", si.HeaderText);
                 superTooltip1.SetSuperTooltip(control, si);
-                SetText("ToolTips", control.Name + ".Tooltip", si.BodyText);
-                SetText("ToolTips", control.Name + ".TooltipHeader", si.HeaderText);
+                SetText("ToolTips", control.Name + ".Tooltip", ToLiteral(si.BodyText));
+                SetText("ToolTips", control.Name + ".TooltipHeader", ToLiteral(si.HeaderText));
             }
         }
     }
