@@ -95,16 +95,15 @@ Public Class AboutUpdateHelpTests
         Dim port = FreePort()
         Environment.SetEnvironmentVariable("DWHELP_URL", "http://127.0.0.1:" & port & "/")
         Dim wiki As Process = Nothing
-        Dim pages = Function() String.Join("|", Application.OpenForms.OfType(Of frmHelp)().Last().Controls.Find("tvHelpItems", True).Cast(Of TreeView)().Single().Nodes.Cast(Of TreeNode)().SelectMany(Function(n) All(n)).Select(Function(n) n.FullPath))
         Try
             MainWindowTests.WithMainWindow(Sub(main, d)
                                                ' Nothing answers yet: the code's own message, and the tree keeps only its root.
                                                main.HelpButtonItem.RaiseClick()
                                                Assert.Contains("MessageBoxForm: Error", d.Shown)
-                                               Assert.Equal("Help", pages())
+                                               Assert.Equal("Help", HelpPages())
                                                wiki = Serve(Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/help-wiki")), port)
                                                main.HelpButtonItem.RaiseClick()
-                                               Assert.Equal("Help|Help\Machines|Help\Machines\Machine settings|Help\Program files|Help\Program files\Send to the machine|Help\Program files\Receive from the machine|Help\Program files\Copy to a USB drive|Help\Compare and search", pages())
+                                               Assert.Equal("Help|Help\Machines|Help\Machines\Machine settings|Help\Program files|Help\Program files\Send to the machine|Help\Program files\Receive from the machine|Help\Program files\Copy to a USB drive|Help\Compare and search", HelpPages())
                                                For Each f In Application.OpenForms.OfType(Of frmHelp)().ToList()
                                                    f.Close()
                                                Next
@@ -114,6 +113,34 @@ Public Class AboutUpdateHelpTests
             If wiki IsNot Nothing Then wiki.Kill()
         End Try
     End Sub
+
+    ''' <summary>A wiki page whose list entries carry more class words than levelN and node.</summary>
+    <Fact>
+    Public Sub HelpListsPagesWhoseEntriesCarryMoreClassWords()
+        MainWindowTests.MakeMachine({})
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "raldefen-wiki-" & Guid.NewGuid().ToString("N"))).FullName
+        File.WriteAllText(Path.Combine(folder, "doku.php"), "<ul class=""idx""><li class=""level1 node open""><div class=""li""><a href=""/doku.php?id=wiki:machines"">Machines</a></div>" &
+                          "<ul class=""idx""><li class=""level2""><div class=""li""><a href=""/doku.php?id=wiki:machines:settings"">Machine settings</a></div></li></ul></li></ul>")
+        Dim port = FreePort()
+        Environment.SetEnvironmentVariable("DWHELP_URL", "http://127.0.0.1:" & port & "/")
+        Dim wiki = Serve(folder, port)
+        Try
+            MainWindowTests.WithMainWindow(Sub(main, d)
+                                               main.HelpButtonItem.RaiseClick()
+                                               Assert.Equal("Help|Help\Machines|Help\Machines\Machine settings", HelpPages())
+                                               Application.OpenForms.OfType(Of frmHelp)().Single().Close()
+                                           End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("DWHELP_URL", Nothing)
+            wiki.Kill()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>The last help window's tree, each node's path.</summary>
+    Private Shared Function HelpPages() As String
+        Return String.Join("|", Application.OpenForms.OfType(Of frmHelp)().Last().Controls.Find("tvHelpItems", True).Cast(Of TreeView)().Single().Nodes.Cast(Of TreeNode)().SelectMany(Function(n) All(n)).Select(Function(n) n.FullPath))
+    End Function
 
     Private Shared Iterator Function All(n As TreeNode) As IEnumerable(Of TreeNode)
         Yield n

@@ -11,13 +11,13 @@ namespace DWHelp {
         public static void ShowHelp() {
             // An empty language goes through the constructor's default branch, and then
             // frmHelp_Load switches the content to Swedish.
-            frmHelp h = new frmHelp("", "", "", false);
-            h.ShowDialog();
+            using (frmHelp h = new frmHelp("", "", "", false))
+                h.ShowDialog();
         }
 
         public static void ShowHelp(string sLanguage, string sApplication, string SelectedFunction) {
-            frmHelp h = new frmHelp(sApplication, sLanguage, SelectedFunction, false);
-            h.ShowDialog();
+            using (frmHelp h = new frmHelp(sApplication, sLanguage, SelectedFunction, false))
+                h.ShowDialog();
         }
 
         /// <summary>
@@ -35,8 +35,8 @@ namespace DWHelp {
                     selected += s[i];
                 }
             }
-            frmHelp h = new frmHelp(s[1], s[0], selected,false);
-            h.ShowDialog();
+            using (frmHelp h = new frmHelp(s[1], s[0], selected,false))
+                h.ShowDialog();
         }
 
         /// <summary>
@@ -50,8 +50,8 @@ namespace DWHelp {
             if (!string.IsNullOrEmpty(SelectedFunction3)) {
                 s += ":" + SelectedFunction3;
             }
-            frmHelp h = new frmHelp(sApplication, sLanguage, s, false);
-            h.ShowDialog();
+            using (frmHelp h = new frmHelp(sApplication, sLanguage, s, false))
+                h.ShowDialog();
         }
 
         /// <summary>

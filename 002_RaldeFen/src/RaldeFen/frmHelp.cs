@@ -23,7 +23,7 @@ namespace RaldeFen {
             Rectangle r = Screen.FromPoint(Cursor.Position).Bounds;
             int iWWidth = r.Width;
             int iWHeight = r.Height;
-            Location = new Point(iWWidth * 20 / 100, iWHeight * 20 / 100);
+            Location = new Point(r.X + iWWidth * 20 / 100, r.Y + iWHeight * 20 / 100);
             Size = new Size(iWWidth * 80 / 100, iWHeight * 80 / 100);
             sApp = Application;
             sLang = Language;
@@ -79,6 +79,7 @@ namespace RaldeFen {
                 string[] sRow = File.ReadAllLines(Path.GetTempPath() + "\\wikihelp.tmp");
                 if (sRow.Length >= 1) {
                     sLang = sRow[0];
+                    sShortLang = sRow[0];
                 }
                 if (sRow.Length >= 2) {
                     sApp = sRow[1];
@@ -319,7 +320,7 @@ namespace RaldeFen {
                 // This check runs only when the id has a language. With bNoLang set, an empty page
                 // just yields no entries.
                 if (src == "") {
-                    if (sLang != "sv") {
+                    if (sShortLang != "sv") {
                         MessageBox.Show("Error accessing online help content. Please verify that you are connected to the internet and try again.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
                         return;
                     }
@@ -345,9 +346,9 @@ namespace RaldeFen {
                     src = src.Substring(iStart + sFind.Length);
                     iEnd = src.IndexOf(sFind2);
                     if (iEnd >= 0) {
-                        // The class must be "levelN" or "levelN node". Any other text makes
-                        // Convert.ToInt32 throw, and nothing here catches it.
-                        iIndent = Convert.ToInt32(src.Substring(0, iEnd).Replace(" node", ""));
+                        // The class is "levelN", maybe followed by other words such as "node"; N is
+                        // the word's digits.
+                        iIndent = Convert.ToInt32(src.Substring(0, iEnd).Split(' ')[0]);
                         sNext = src.Substring(iEnd + sFind2.Length);
                         iStart = sNext.IndexOf(sLink);
                         if (iStart >= 0) {
