@@ -22,9 +22,9 @@ Partial Public Class frmMain
 
             If dao.GetDataPresent(DataFormats.FileDrop) Then
                 Dim i As Integer
-                ' The trailing backslash lets each file name be appended directly, e.g. "D:\Prog"
+                ' The trailing separator lets each file name be appended directly, e.g. "D:\Prog"
                 ' becomes "D:\Prog\P1.prg".
-                Dim DropPath As String = wb.CurrentPath() & "\"
+                Dim DropPath As String = wb.CurrentPath() & Path.DirectorySeparatorChar
 
                 ' Copy is the default until the clipboard drop effect is read.
                 ScanType = DropMode.Copy
@@ -32,8 +32,10 @@ Partial Public Class frmMain
                 'retrieve the mode of drop
                 Dim bt(3) As Byte
                 ' Explorer stores the cut or copy choice as a 4-byte "Preferred DropEffect" value.
-                ' Only the low byte is checked: 2 is move, and 5 is copy plus link (1 or 4).
-                CType(My.Computer.Clipboard.GetData("Preferred DropEffect"), MemoryStream).Read(bt, 0, bt.Length)
+                ' Only the low byte is checked: 2 is move, and 5 is copy plus link (1 or 4). A list
+                ' from a program that sets no drop effect is copied.
+                Dim DropEffect As MemoryStream = CType(My.Computer.Clipboard.GetData("Preferred DropEffect"), MemoryStream)
+                If DropEffect Is Nothing Then bt(0) = 5 Else DropEffect.Read(bt, 0, bt.Length)
 
                 'check if the drop mode is Move or Copy
                 Select Case bt(0)
@@ -106,8 +108,8 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' This does the same as FileManager_Paste but does not skip same-path files and has no catch.
-    ''' An error from the file system leaves this handler.
+    ''' This does the same as FileManager_Paste but has no catch. An error from the file system
+    ''' leaves this handler.
     ''' </summary>
     Private Sub FileManager_PasteVersion(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If My.Computer.Clipboard.ContainsFileDropList Then
@@ -121,13 +123,14 @@ Partial Public Class frmMain
 
             If dao.GetDataPresent(DataFormats.FileDrop) Then
                 Dim i As Integer
-                Dim DropPath As String = wb.CurrentPath() & "\"
+                Dim DropPath As String = wb.CurrentPath() & Path.DirectorySeparatorChar
 
                 ScanType = DropMode.Copy
 
                 'retrieve the mode of drop
                 Dim bt(3) As Byte
-                CType(My.Computer.Clipboard.GetData("Preferred DropEffect"), MemoryStream).Read(bt, 0, bt.Length)
+                Dim DropEffect As MemoryStream = CType(My.Computer.Clipboard.GetData("Preferred DropEffect"), MemoryStream)
+                If DropEffect Is Nothing Then bt(0) = 5 Else DropEffect.Read(bt, 0, bt.Length)
 
                 'check if the drop mode is Move or Copy
                 Select Case bt(0)
@@ -145,14 +148,17 @@ Partial Public Class frmMain
 
                     Dim filesPasted() As String = CType(dao.GetData(DataFormats.FileDrop), String())
                     For i = 0 To filesPasted.Length - 1
-                        Select Case ScanType
-                            Case DropMode.Move
-                                My.Computer.FileSystem.MoveFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                        ' As in FileManager_Paste, a file is not pasted onto itself.
+                        If Not filesPasted(i).ToLower = (DropPath & Path.GetFileName(filesPasted(i))).ToLower Then
+                            Select Case ScanType
+                                Case DropMode.Move
+                                    My.Computer.FileSystem.MoveFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
 
-                            Case DropMode.Copy
-                                My.Computer.FileSystem.CopyFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                Case DropMode.Copy
+                                    My.Computer.FileSystem.CopyFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
 
-                        End Select
+                            End Select
+                        End If
                     Next
                 End If
 
@@ -215,7 +221,7 @@ Partial Public Class frmMain
                 OutDataFileName.InitialDirectory = expTree.SelectPath
 
                 OutDataFileName.FileName = "Pugin_List"
-                OutDataFileName.Filter = "OutDataFile" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+                OutDataFileName.Filter = "OutDataFile|*" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
                 ' DataFileType comes from the CONFIG section and falls back to ".dat" when it is
                 ' not set.
                 OutDataFileName.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
@@ -275,7 +281,7 @@ Partial Public Class frmMain
             If proc.ExitCode = 1 Then
                 Dim OutDataFileName As New SaveFileDialog
                 OutDataFileName.FileName = "Pugin_List"
-                OutDataFileName.Filter = "InDataFile"
+                OutDataFileName.Filter = "InDataFile|*.pin"
                 OutDataFileName.DefaultExt = ".pin"
                 If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     ' This copies the raw tool output unchanged, unlike FileManager_EditEx, which
@@ -285,7 +291,7 @@ Partial Public Class frmMain
             Else
                 Dim OutDataFileName2 As New SaveFileDialog
                 OutDataFileName2.FileName = "Log_List"
-                OutDataFileName2.Filter = "InDataFile"
+                OutDataFileName2.Filter = "InDataFile|*.pin"
                 OutDataFileName2.DefaultExt = ".pin"
                 If OutDataFileName2.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     FileCopy(DataFileName, OutDataFileName2.FileName)
@@ -308,7 +314,7 @@ Partial Public Class frmMain
         ' as the third parameter.
         Dim IRetValue As Integer = Frm.ShowDialog2()
         OutDataFileName.FileName = String.Empty
-        OutDataFileName.Filter = "InDataFile"
+        OutDataFileName.Filter = "InDataFile|*.pin"
         OutDataFileName.DefaultExt = ".pin"
 
         If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
@@ -316,7 +322,7 @@ Partial Public Class frmMain
             OutDataFileName2.InitialDirectory = expTree.SelectPath
             ' The suggested output name keeps the input base name, e.g. "P1.pin" gives "P1".
             OutDataFileName2.FileName = System.IO.Path.GetFileNameWithoutExtension(OutDataFileName.FileName)
-            OutDataFileName2.Filter = "OutDataFile" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+            OutDataFileName2.Filter = "OutDataFile|*" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
             OutDataFileName2.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
             If OutDataFileName2.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim DF As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
@@ -442,6 +448,8 @@ Partial Public Class frmMain
         Dim bConvert As Boolean = False
         Try
             For Each fileName As String In wb.SelectedFiles()
+                ' Each file is judged by its own kind.
+                bConvert = False
                 ' Selected paths that no longer exist are skipped without a message.
                 If File.Exists(fileName) Then
                     Select Case LocalizedText.GetFileKind(fileName)
