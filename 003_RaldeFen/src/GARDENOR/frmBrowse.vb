@@ -63,7 +63,7 @@ Public Class frmBrowse
         End If
     End Sub
 
-    Private Sub txtFilename_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilename.KeyPress
+    Private Sub txtFilename_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilename.TextChanged
         mazFileList.rz(txtFilename.Text & ".xml")
 
         _filename = mazFileList.CurrentPath & "\" & txtFilename.Text & ".xml"

@@ -108,12 +108,19 @@ Public Class frmInfo
     End Sub
 
     ''' <summary>
-    ''' With no TempFileName the file is renamed first, in its own folder, then moved. A clash on
-    ''' rename leaves HasChanged False and the dialog open, with nothing moved.
+    ''' With no TempFileName the file is renamed first, in its own folder, then moved. A clash in
+    ''' the target folder or on rename leaves HasChanged False and the dialog open, with nothing
+    ''' moved. OrgFileName follows the file.
     ''' </summary>
     Private Sub frmInfo_Saving(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If TempFileName = String.Empty Then
             Dim FNE As String = String.Empty
+
+            If Not MovedFrom = String.Empty AndAlso File.Exists(MovedFrom & "\" & txtFileName.Text & System.IO.Path.GetExtension(OrgFileName)) Then
+                MsgBox(oLeng.GetText("FileAlreadyExistShort", "File already exists"), MsgBoxStyle.Exclamation)
+                HasChanged = False
+                Exit Sub
+            End If
 
             If Not NewFileEx = txtFileName.Text Then
                 Dim Ext As String = System.IO.Path.GetExtension(OrgFileName)
@@ -126,6 +133,7 @@ Public Class frmInfo
                     Exit Sub
                 Else
                     File.Move(OrgFileName, FNE)
+                    OrgFileName = FNE
                     HasChanged = True
                 End If
             End If
@@ -139,6 +147,7 @@ Public Class frmInfo
                     Dim Ext As String = System.IO.Path.GetExtension(OrgFileName)
                     File.Move(OrgFileName, MovedFrom & "\" & txtFileName.Text & Ext)
                 End If
+                OrgFileName = MovedFrom & "\" & txtFileName.Text & System.IO.Path.GetExtension(OrgFileName)
             End If
 
             If Not NewFile = txtFileComment.Text Then
@@ -297,7 +306,7 @@ Public Class frmInfo
             fbdMove.SelectedPath = System.IO.Path.GetDirectoryName(OrgFileName) & "\"
 
             If fbdMove.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim SelPath1 As String = System.IO.Path.GetDirectoryName(fbdMove.SelectedPath & txtFileName.Text)
+                Dim SelPath1 As String = System.IO.Path.GetDirectoryName(System.IO.Path.Combine(fbdMove.SelectedPath, txtFileName.Text))
                 If Not System.IO.Path.GetDirectoryName(OrgFileName).ToLower = SelPath1.ToLower Then
                     ' Choosing a folder moves nothing yet; the move happens in frmInfo_Saving.
                     MovedFrom = fbdMove.SelectedPath
@@ -308,7 +317,7 @@ Public Class frmInfo
             HasChanged = True
         Else
             fbdMove.Description = oLeng.GetText("MoveDesc1", "Select the folder where you want to move the file")
-            fbdMove.SelectedPath = System.IO.Path.GetDirectoryName(txtLocation.Text) & "\"
+            fbdMove.SelectedPath = txtLocation.Text & "\"
             If fbdMove.ShowDialog = Windows.Forms.DialogResult.OK Then
                 txtLocation.Text = fbdMove.SelectedPath
             End If
