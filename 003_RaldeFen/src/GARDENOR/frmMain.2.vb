@@ -124,6 +124,8 @@ Partial Public Class frmMain
                             ' A failed test is not final: Yes goes on with the same temp copy, No
                             ' cancels the open.
                             If MsgBox(MainLanguage.GetText(StringPool.Decode(-1020366831), StringPool.Decode(-1020366738)), MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
+                                File.Delete(bintmpFile)
+                                Check.Dispose()
                                 Exit Sub
                             End If
                         End If
@@ -135,6 +137,7 @@ Partial Public Class frmMain
                             CleanupList.Add(bintmpFile)
                         End Try
                     End If
+                    Check.Dispose()
             End Select
         End If
     End Sub
@@ -253,6 +256,7 @@ Partial Public Class frmMain
                             wb.CurrentFile(IO.Path.GetFileName(newInfo.Filename))
                         End If
                     End With
+                    newInfo.Dispose()
                 End If
             End If
             Try
@@ -477,6 +481,7 @@ Partial Public Class frmMain
                 Dim copyInfo As New FileInfo(strPath)
                 If Settings.ReadInteger(StringPool.Decode(-1020368039), StringPool.Decode(-1020360534), 0) <> copyInfo.Length Then
                     Dim updateForm As New frmUpdate
+                    updateForm.Settings = Settings
                     updateForm.txtbox.LoadFile(strPath)
                     updateForm.Owner = Me
                     updateForm.Show(Me)

@@ -209,9 +209,11 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub ExtractZipFile(ByVal archiveFilenameIn As String, ByVal password As String, ByVal outFolder As String)
         Dim zf As ICSharpCode.SharpZipLib.Zip.ZipFile = Nothing
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As FileStream = File.OpenRead(archiveFilenameIn)
-            ' The ZipFile reads from fs, and fs is closed only through zf in the Finally block.
+            fs = File.OpenRead(archiveFilenameIn)
+            ' The ZipFile reads from fs, and fs is closed through zf in the Finally block, or alone
+            ' when no archive could be read from it.
             zf = New ICSharpCode.SharpZipLib.Zip.ZipFile(fs)
             If (Not String.IsNullOrEmpty(password)) Then
                 zf.Password = password     ' AES encrypted entries are handled automatically
@@ -244,6 +246,8 @@ Partial Public Class frmMain
                 ' file.
                 zf.IsStreamOwner = True ' Makes close also shut the underlying stream
                 zf.Close()     ' Ensure we release resources
+            ElseIf fs IsNot Nothing Then
+                fs.Close()
             End If
         End Try
     End Sub

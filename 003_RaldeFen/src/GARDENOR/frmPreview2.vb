@@ -48,12 +48,12 @@ Partial Public Class frmPreview2
 #Region "Text Handling functions"
     Private Function PadLeftZero(ByVal AddToNumber As Integer, ByVal MyString As String, ByVal FieldLength As Integer, ByVal Characters As String) As String
 
-        PadLeftZero = MyString
+        PadLeftZero = MyString & CStr(AddToNumber)
 
-        ' Zeros go on the end of MyString until it reaches FieldLength. A FieldLength at or below
-        ' the current length returns MyString unchanged.
+        ' Zeros go in front of MyString and the number until they reach FieldLength. A FieldLength
+        ' at or below the current length returns them unchanged.
         Do While PadLeftZero.Length < FieldLength
-            PadLeftZero = PadLeftZero & "0"
+            PadLeftZero = "0" & PadLeftZero
         Loop
 
     End Function

@@ -37,7 +37,7 @@ Public Class frmView
         ' so otherwise the text would not show until it ends.
         lblPleaseWait.Show()
         lblPleaseWait.Update()
-        Me.Text = String.Format(myLang.GetText("VIEWTITLE_STR", "View file %0"), OrgFilename)
+        Me.Text = myLang.GetText("VIEWTITLE_STR", "View file %0").Replace("%0", OrgFilename)
         MazFileView.ShownFilename = Filename
         MazFileView.FileComment = FileComment
         MazFileView.OrgFilename = OrgFilename
