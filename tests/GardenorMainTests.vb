@@ -70,6 +70,17 @@ Public Class GardenorMainTests
         Assert.Equal("O1000(PLATE)", File.ReadLines(plate).First())
     End Sub
 
+    ''' <summary>Encode and decode with no file selected leave the folder as it is.</summary>
+    <Fact>
+    Public Sub EncodeAndDecodeWithNoFileSelectedDoNothing()
+        Dim folder = NewFolder()
+        WithWindow(folder, Sub(main)
+                               Run(main, "btnEncodeDir_Click")
+                               Run(main, "btnDecodeDir_Click")
+                           End Sub)
+        Assert.Equal({"PLATE.cnc"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)))
+    End Sub
+
     ''' <summary>
     ''' The connection tool (CONNECT.EXE beside the program; NcTrace.exe's stand-in here) writes its data,
     ''' which is received (exit code 1) or kept as a log (another code), or converted; the script

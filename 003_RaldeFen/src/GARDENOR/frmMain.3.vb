@@ -491,6 +491,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnEncodeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' With no file selected the list gives Nothing, and there is nothing to do.
+        If wb.SelectedFiles() Is Nothing Then Exit Sub
         For Each fileName As String In wb.SelectedFiles()
             If File.Exists(fileName) Then
                 Dim baseName As String = Path.GetFileNameWithoutExtension(fileName)
@@ -503,6 +505,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnDecodeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' With no file selected the list gives Nothing, and there is nothing to do.
+        If wb.SelectedFiles() Is Nothing Then Exit Sub
         For Each fileName As String In wb.SelectedFiles()
             If File.Exists(fileName) Then
                 Dim fileFormat As LocalizedText.MachineType = LocalizedText.DetectMachineType(fileName)
