@@ -209,6 +209,12 @@ Public Class ViewConvertTests
                                            [Select](main, "PLATE.cnc")
                                            Assert.False(main.ButtonItemSeventeenth.Enabled)
                                            main.ButtonItemEighteenth.RaiseClick()
+                                           ' The selection cleared (Ctrl+click), the items still on have nothing to work on.
+                                           [Select](main, "A.PRG")
+                                           main.InteractiveControl.CurrentFile("")
+                                           Assert.True(main.ButtonItemSeventeenth.Enabled)
+                                           main.ButtonItemSeventeenth.RaiseClick()
+                                           main.ButtonItemSixteenth.RaiseClick()
                                        End Sub, Answer(Nothing, Nothing, messages))
         Dim read = Function(name As String) File.ReadAllText(Path.Combine(root, name))
         Assert.Equal("%" & vbCrLf & "(Model32)" & vbCrLf & Programs.Replace("O1000", "O1000(A)"), read("A.VM32"))

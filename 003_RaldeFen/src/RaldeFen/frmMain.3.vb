@@ -531,6 +531,8 @@ Partial Public Class frmMain
         Try
 
             Dim filterList As String() = InteractiveControl.SelectedFiles
+            ' With nothing selected there is nothing to convert.
+            If filterList Is Nothing Then Exit Sub
             For Each item As String In filterList
 
                 If File.Exists(item) = True Then
@@ -593,6 +595,8 @@ Partial Public Class frmMain
 
 
         Dim filterList As String() = InteractiveControl.SelectedFiles
+        ' With nothing selected there is nothing to extract.
+        If filterList Is Nothing Then Exit Sub
         For Each item As String In filterList
             If File.Exists(item) = True Then
 
