@@ -90,6 +90,9 @@ Public Class FileOperationTests
     <Fact>
     Public Sub CopyCutAndPasteGoThroughTheClipboard()
         Dim root = MainWindowTests.MakeMachine({}), folder = Path.Combine(root, "sub")
+        Directory.CreateDirectory(_outside)
+        File.WriteAllText(Path.Combine(_outside, "OTHER1.cnc"), "O1")
+        File.WriteAllText(Path.Combine(_outside, "OTHER2.cnc"), "O2")
         Clipboard.Clear()
         MainWindowTests.WithMainWindow(Sub(main, d)
                                            OpenAndClose(main.TreeContextMenu, main.InteractiveControl)
@@ -119,6 +122,18 @@ Public Class FileOperationTests
                                            OpenAndClose(main.ContextMenuMain, main.ExplorerTree.TreeView)
                                            Assert.True(main.MenuItemTwentySixth.Enabled And main.MenuItemTwentySecond.Enabled)
                                            main.MenuItemTwentySecond.PerformClick()
+                                           ' Copied and pasted with the folder menu onto its own folder, the file is left as it is.
+                                           main.InteractiveControl.CurrentFile("SHAFT.cnc")
+                                           main.MenuItemTwentieth.PerformClick()
+                                           OpenAndClose(main.ContextMenuMain, main.ExplorerTree.TreeView)
+                                           main.MenuItemTwentySecond.PerformClick()
+                                           ' A list that another program put there, without the drop effect, is copied by either paste.
+                                           Clipboard.SetDataObject(New DataObject(DataFormats.FileDrop, {Path.Combine(_outside, "OTHER1.cnc")}))
+                                           OpenAndClose(main.TreeContextMenu, main.InteractiveControl)
+                                           main.MenuItemTwentyFirst.PerformClick()
+                                           Clipboard.SetDataObject(New DataObject(DataFormats.FileDrop, {Path.Combine(_outside, "OTHER2.cnc")}))
+                                           OpenAndClose(main.ContextMenuMain, main.ExplorerTree.TreeView)
+                                           main.MenuItemTwentySecond.PerformClick()
                                        End Sub,
                                        Sub(f)
                                            If f.GetType().Name = "MessageBoxForm" Then Dialogs.Click(f, "OK")
@@ -127,6 +142,9 @@ Public Class FileOperationTests
         Assert.True(File.Exists(Path.Combine(root, "PLATE.cnc")))
         Assert.True(File.Exists(Path.Combine(folder, "SHAFT.cnc")))
         Assert.False(File.Exists(Path.Combine(root, "SHAFT.cnc")))
+        Assert.Equal("O1", File.ReadAllText(Path.Combine(folder, "OTHER1.cnc")))
+        Assert.Equal("O2", File.ReadAllText(Path.Combine(folder, "OTHER2.cnc")))
+        Assert.True(File.Exists(Path.Combine(_outside, "OTHER2.cnc")))
     End Sub
 
     <Fact>

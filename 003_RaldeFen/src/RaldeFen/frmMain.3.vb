@@ -103,10 +103,10 @@ Partial Public Class frmMain
                 Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
-                Dim buffer(0 To 3) As Byte
+                Dim buffer() As Byte = {5, 0, 0, 0}
                 ' Only the first byte is checked. An effect other than 2 or 5 ends the paste
-                ' before any file is touched.
-                DirectCast(My.Computer.Clipboard.GetData("Preferred DropEffect"), IO.MemoryStream).Read(buffer, 0, buffer.Length)
+                ' before any file is touched; a list without an effect is copied.
+                If formatobj.GetDataPresent("Preferred DropEffect") Then DirectCast(My.Computer.Clipboard.GetData("Preferred DropEffect"), IO.MemoryStream).Read(buffer, 0, buffer.Length)
 
                 Select Case buffer(0)
                     Case 2
@@ -179,8 +179,8 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Same paste, but without the same-path check and without catching errors, so a failure
-    ''' reaches the caller. The view is not reopened afterwards.
+    ''' Same paste, but without catching errors, so a failure reaches the caller. The view is not
+    ''' reopened afterwards.
     ''' </summary>
     Private Sub PasteFilesQuiet(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemTwentySecond.Click
         If My.Computer.Clipboard.ContainsFileDropList Then
@@ -192,11 +192,11 @@ Partial Public Class frmMain
             ' Diese Informationen sind wichtig für das einfügen der Dateien!!!!
             If formatobj.GetDataPresent(DataFormats.FileDrop) Then
 
-                Dim Brendl As String = InteractiveControl.CurrentPath + "\"
+                Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
-                Dim buffer(0 To 3) As Byte
-                DirectCast(My.Computer.Clipboard.GetData("Preferred DropEffect"), IO.MemoryStream).Read(buffer, 0, buffer.Length)
+                Dim buffer() As Byte = {5, 0, 0, 0}
+                If formatobj.GetDataPresent("Preferred DropEffect") Then DirectCast(My.Computer.Clipboard.GetData("Preferred DropEffect"), IO.MemoryStream).Read(buffer, 0, buffer.Length)
 
                 Select Case buffer(0)
                     Case 2
@@ -212,6 +212,8 @@ Partial Public Class frmMain
 
                     Dim a As Integer = files.Length - 1
                     For i = 0 To a
+                        ' As in PasteFiles, a file is not pasted onto itself in its own folder.
+                        If files(i).ToLower = (Brendl + Path.GetFileName(files(i))).ToLower Then Continue For
                         Select Case _dropMode
                             Case DropMode.Copy
                                 My.Computer.FileSystem.CopyFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
