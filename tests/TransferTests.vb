@@ -55,7 +55,7 @@ Public Class TransferTests
         Return CType(f.Controls.Find(name, True)(0), TextBox)
     End Function
 
-    ''' <summary>A program with every byte value after it arrives byte for byte.</summary>
+    ''' <summary>A program with every byte value after it arrives byte for byte; so does the file selected in the search results.</summary>
     <Fact>
     Public Sub SendOverTheSerialLinkDeliversTheSelectedFileUnchanged()
         Dim root = SerialMachine(Path.Combine(_dir, "port"))
@@ -64,7 +64,18 @@ Public Class TransferTests
         MainWindowTests.WithMainWindow(Sub(main, d)
                                            main.InteractiveControl.CurrentFile("DUMP.cnc")
                                            main.OpenButtonItem.RaiseClick()
+                                           ' From the search results, which hide the list, the file selected there goes.
+                                           main.InteractiveControl.CurrentFile("PLATE.cnc")
+                                           main.ButtonItemFifth.RaiseClick()
+                                           CType(main.SearchView.Controls.Find("lv", True)(0), ListView).Items(0).Selected = True
+                                           main.OpenButtonItem.RaiseClick()
+                                       End Sub,
+                                       Sub(f)
+                                           If Not TypeOf f Is frmSearch Then Return
+                                           Box(f, "txtFindWhat").Text = "SHAFT"
+                                           Dialogs.Click(f, "btnOK")
                                        End Sub)
+        sent = sent.Concat(File.ReadAllBytes(Path.Combine(root, "SHAFT.cnc"))).ToArray()
         Dialogs.WaitFor(Function() New FileInfo(Path.Combine(_dir, "received")).Length >= sent.Length)
         Assert.Equal(sent, File.ReadAllBytes(Path.Combine(_dir, "received")))
     End Sub

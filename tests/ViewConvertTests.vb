@@ -67,7 +67,8 @@ Public Class ViewConvertTests
 
     ''' <summary>
     ''' With Shift held (pressed on the X display, as a user does) the view button hands the file to the
-    ''' outside file manager, whose stand-in build.sh puts on PATH, and the program goes on.
+    ''' outside file manager, whose stand-in build.sh puts on PATH, and the program goes on; from the
+    ''' search results, the file selected there.
     ''' </summary>
     <Fact>
     Public Sub ViewWithShiftHeldShowsTheFileInTheFileManager()
@@ -78,18 +79,31 @@ Public Class ViewConvertTests
         MainWindowTests.WithMainWindow(Sub(main, d)
                                            main.InteractiveControl.CurrentFile("PLATE.cnc")
                                            Dim centre = main.PointToScreen(New Drawing.Point(main.ClientSize.Width \ 2, main.ClientSize.Height \ 2))
-                                           xdotool("mousemove " & centre.X & " " & centre.Y & " keydown shift")
-                                           Try
-                                               Dialogs.WaitFor(Function() Control.ModifierKeys = Keys.Shift)
-                                               main.PrintButtonItem.RaiseClick()
-                                           Finally
-                                               xdotool("keyup shift")
-                                               Dialogs.WaitFor(Function() Control.ModifierKeys = Keys.None)
-                                           End Try
-                                           Dialogs.WaitFor(Function() File.Exists(log))
+                                           For Each shown In {1, 2}
+                                               ' The second time from the search results, which hide the list: the file found there.
+                                               If shown = 2 Then
+                                                   main.ButtonItemFifth.RaiseClick()
+                                                   CType(main.SearchView.Controls.Find("lv", True)(0), ListView).Items(0).Selected = True
+                                               End If
+                                               xdotool("mousemove " & centre.X & " " & centre.Y & " keydown shift")
+                                               Try
+                                                   Dialogs.WaitFor(Function() Control.ModifierKeys = Keys.Shift)
+                                                   main.PrintButtonItem.RaiseClick()
+                                               Finally
+                                                   xdotool("keyup shift")
+                                                   Dialogs.WaitFor(Function() Control.ModifierKeys = Keys.None)
+                                               End Try
+                                               Dialogs.WaitFor(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = shown)
+                                           Next
                                            Assert.True(main.Visible)
+                                       End Sub,
+                                       Sub(f)
+                                           If Not TypeOf f Is frmSearch Then Return
+                                           CType(f.Controls.Find("txtFindWhat", True)(0), TextBox).Text = "SHAFT"
+                                           Dialogs.Click(f, "btnOK")
                                        End Sub)
-        Assert.Equal("Dopus.exe: folder " & root & ", selected PLATE.cnc" & vbLf, File.ReadAllText(log))
+        ' The search results keep their paths with the program's backslash, which the stand-in does not split at.
+        Assert.Equal({"Dopus.exe: folder " & root & ", selected PLATE.cnc", "Dopus.exe: folder " & Path.GetDirectoryName(root) & ", selected " & Path.GetFileName(root) & "\SHAFT.cnc"}, File.ReadAllLines(log))
     End Sub
 
     <Fact>

@@ -156,7 +156,9 @@ Partial Public Class frmMain
             Dim prc As New Process()
             Dim pInfo As New ProcessStartInfo()
             pInfo.FileName = "Dopus.exe"
-            pInfo.Arguments = "FRONTDIR=" & InteractiveControl.CurrentFile() & " REVEAL=SELECTED"
+            ' Two arguments, the first quoted whole, so a path with spaces arrives as one; the file
+            ' is the one selected in the view that is shown, as for the viewer below.
+            pInfo.Arguments = """FRONTDIR=" & If(InteractiveControl.Visible, InteractiveControl.CurrentFile(), SearchView.GetRootPath()) & """ REVEAL=SELECTED"
             prc.StartInfo = pInfo
             prc.Start()
         Else

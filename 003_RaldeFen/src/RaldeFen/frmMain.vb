@@ -578,18 +578,20 @@ Partial Public Class frmMain
     Private Sub OnTransferClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenameMenuItem.Click, PrimaryButton.Click, OpenButtonItem.Click, MenuItemEighth.Click
 
 
+        ' The file selected in the view that is shown: the file list or the search results.
+        Dim sFilename As String = String.Empty
         If (InteractiveControl.Visible) Then
-            InteractiveControl.CurrentFile()
+            sFilename = InteractiveControl.CurrentFile()
         ElseIf (SearchView.Visible) Then
-            SearchView.GetRootPath()
+            sFilename = SearchView.GetRootPath()
         End If
 
         ' A machine setting, False by default, decides whether the selected file is sent over the
         ' serial link or passed to the export window.
         If (_machineSettings.ReadBool(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285876058), False)) Then
-            SendToDevice(InteractiveControl.CurrentFile(), SelectionComboBox.Text, False)
+            SendToDevice(sFilename, SelectionComboBox.Text, False)
         Else
-            ProcessFile(InteractiveControl.CurrentFile(), False)
+            ProcessFile(sFilename, False)
         End If
 
     End Sub
