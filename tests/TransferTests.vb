@@ -84,6 +84,7 @@ Public Class TransferTests
     ''' The program the machine sends is saved under the name ParseDumpName derives (no match of its
     ''' hidden pattern: the machine's name and the fixed date), joined to the tree's folder by the
     ''' hidden separator, so beside the root folder: "&lt;root&gt;1285824644" and "1285876855_19740101".
+    ''' A write that fails there is shown.
     ''' </summary>
     <Fact>
     Public Sub ReceiveOverTheSerialLinkSavesTheProgramUnderTheDerivedName()
@@ -92,10 +93,16 @@ Public Class TransferTests
         Dim root = SerialMachine(Path.Combine(_dir, "port"), "Terminate=1")
         Dim saved = root & Key(1285824644) & LocalizedText.GetNewNameForFile(MainWindowTests.MachineName, #1/1/1974#)
         Dim info As String = Nothing
+        ' First a folder holds that name: the write fails, and the user is told.
+        Directory.CreateDirectory(saved)
         MainWindowTests.WithMainWindow(Sub(main, d)
+                                           main.NewButtonItem.RaiseClick()
+                                           Assert.Equal(1, _messages.Count)
+                                           Directory.Delete(saved)
                                            main.NewButtonItem.RaiseClick()
                                        End Sub,
                                        Sub(f)
+                                           If Answer(f) Then Return
                                            If TypeOf f Is frmEIAComm Then Run("send", tape)
                                            If TypeOf f Is frmInfo Then
                                                info = Box(f, "txtFOV").Text & "|" & Box(f, "txtComment").Text

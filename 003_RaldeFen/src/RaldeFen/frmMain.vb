@@ -618,10 +618,11 @@ Partial Public Class frmMain
             Dim sOutputFile As String = ExplorerTree.SelectPath & StringResolver.Resolve(1285824644) & sMeterNr
             Try
                 ' Code page 1252 is single-byte, so each character of the received text becomes
-                ' one byte; a failed write is ignored, and the existence check below then skips
-                ' the info dialog.
+                ' one byte; a failed write is shown, and the existence check below then skips
+                ' the info dialog unless an earlier file of that name is there.
                 System.IO.File.WriteAllText(sOutputFile, sHex, System.Text.Encoding.GetEncoding(1252))
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
             If (sOutputFile <> String.Empty) Then
                 If (System.IO.File.Exists(sOutputFile)) Then
