@@ -351,12 +351,13 @@ Partial Public Class frmMain
             InteractiveControl.LoadFolder(sFilename)
         End If
 
+        ' The items an archive disables stay disabled while its content is shown.
         PrimaryButton.Enabled = False
-        SecondaryButton.Enabled = True
+        SecondaryButton.Enabled = Not _isBusy
         MenuItemEighth.Enabled = False
-        MenuItemNinth.Enabled = True
+        MenuItemNinth.Enabled = Not _isBusy
         RenameMenuItem.Enabled = False
-        DeleteMenuItem.Enabled = True
+        DeleteMenuItem.Enabled = Not _isBusy
         OpenButtonItem.Enabled = False
         ItemListView.Items.Clear()
 
