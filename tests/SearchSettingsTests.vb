@@ -236,7 +236,8 @@ Public Class SearchSettingsTests
     ''' <summary>
     ''' The language picked at first start translates the window's captions from its .lng file beside
     ''' the program; the one picked later in the settings screen, the shipped German without texts of
-    ''' its own, is kept and leaves the next start's captions the program's own.
+    ''' its own, is kept and leaves the next start's captions the program's own. The older code
+    ''' "@russian" picks russian.lng.
     ''' </summary>
     <Fact>
     Public Sub TheLanguagePickedAtFirstStartAndLaterTranslatesTheWindow()
@@ -258,6 +259,7 @@ Public Class SearchSettingsTests
                 Dim main As New frmMain
                 own = main.ButtonItemFifth.Text
                 IO.File.WriteAllLines(lng(first), {"[" & main.Name & "]", main.ButtonItemFifth.Name & "=Find " & first})
+                IO.File.WriteAllLines(lng("russian"), {"[" & main.Name & "]", main.ButtonItemFifth.Name & "=Find russian"})
                 IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, later & ".lng"), lng(later), True)
                 main.Show()
                 Dialogs.WaitFor(Function() Not main.UseWaitCursor)
@@ -268,7 +270,11 @@ Public Class SearchSettingsTests
             End Using
             Assert.Equal(later, New Settings.Ini(MainWindowTests.AppIni()).ReadString("Options", "Language", ""))
             MainWindowTests.WithMainWindow(Sub(main, d) Assert.Equal(own, main.ButtonItemFifth.Text))
+            ' The settings' older code for Russian names its file.
+            Call New Settings.Ini(MainWindowTests.AppIni()).WriteString("Options", "Language", "@russian")
+            MainWindowTests.WithMainWindow(Sub(main, d) Assert.Equal("Find russian", main.ButtonItemFifth.Text))
         Finally
+            IO.File.Delete(lng("russian"))
             IO.File.Delete(lng(first))
             IO.File.Delete(lng(later))
             IO.File.Delete(MainWindowTests.AppIni())

@@ -458,7 +458,7 @@ Partial Public Class frmMain
             Case "@english-default"
                 result = "english"
             Case "@russian"
-                result = "ukrainian"
+                result = "russian"
             Case Else
                 result = lng
         End Select
