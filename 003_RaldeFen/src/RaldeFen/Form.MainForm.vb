@@ -51,10 +51,10 @@ Partial Public Class frmMain
                     OriginalCRC = CStr(CLng(OriginalCRC))
                 End If
                 If _machineSettings.Setting("Options/UseNowDate", True) AndAlso mnt.NeedsNewName() Then
-                    OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, New Date(1974, 1, 1))
+                    OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, Now)
                 End If
-                ' An empty name, or a new name requested with UseNowDate on, is generated from the
-                ' machine name and the fixed date.
+                ' A new name requested with UseNowDate on takes today's date; an empty name is
+                ' generated from the machine name and the fixed date.
                 If OriginalCRC = String.Empty Then OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, New Date(1974, 1, 1))
 
                 'Info
