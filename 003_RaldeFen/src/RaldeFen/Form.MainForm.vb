@@ -517,6 +517,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Me.UseWaitCursor = False
             Exit Sub
         End Try
 

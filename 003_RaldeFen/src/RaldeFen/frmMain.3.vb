@@ -610,6 +610,9 @@ Partial Public Class frmMain
                     Dim TemP68 As String = IO.Path.GetTempFileName()
                     Dim TemPpp As String = IO.Path.ChangeExtension(item, ".P68")
                     NullHost.P68Generator(item, String.Empty, TemP68, TemP22, TemPpp)
+                    For Each sTemp As String In {TemP2, TemP22, TemP68}
+                        File.Delete(sTemp)
+                    Next
                 ElseIf Result = LocalizedText.MachineType.Model640 Then
                     Dim tempp As String = Path.GetTempFileName()
                     Dim ppp As String = Path.ChangeExtension(item, ".PP3")
@@ -617,6 +620,7 @@ Partial Public Class frmMain
                     Dim P As String = String.Empty
                     NullHost.TextFilesExtractor(item, P, pp, tempp)
                     NullHost.TextFilesKombinator(tempp, pp, ppp)
+                    File.Delete(tempp)
 
                 End If
             End If
@@ -684,6 +688,9 @@ Partial Public Class frmMain
                     ' Both calls share temp2, temp68 and temppp, so they must run in this order.
                     NullHost.P68Generator(item, ge, temp2, temp68, temppp)
                     NullHost.P68Generator(p, pr, temp68, temp2, temppp, pp, Result)
+                    For Each sTemp As String In {temp2, temppp, temp68, tempi}
+                        File.Delete(sTemp)
+                    Next
 
                 End If
 

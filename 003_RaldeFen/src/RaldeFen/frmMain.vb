@@ -530,6 +530,7 @@ Partial Public Class frmMain
                     (iPluginType = LocalizedText.MachineType.TPLUS)) Then
 
                 MsgBox(_language.GetText(StringResolver.Resolve(1285877352), StringResolver.Resolve(1285877252)), MsgBoxStyle.Exclamation)
+                System.IO.File.Delete(sFile)
                 Exit Sub
             End If
 
@@ -564,15 +565,14 @@ Partial Public Class frmMain
                         Report.ShowDialog()
                     End If
                 End If
-
-                Try
-                    If System.IO.File.Exists(sFile) Then System.IO.File.Delete(sFile)
-                Catch
-                    Program.OpenForms.Add(sFile)
-                End Try
             End If
         End If
 
+        Try
+            If System.IO.File.Exists(sFile) Then System.IO.File.Delete(sFile)
+        Catch
+            Program.OpenForms.Add(sFile)
+        End Try
 
     End Sub
 
