@@ -55,7 +55,7 @@ Public Class TransferTests
         Return CType(f.Controls.Find(name, True)(0), TextBox)
     End Function
 
-    ''' <summary>A program with every byte value after it arrives byte for byte.</summary>
+    ''' <summary>A program with every byte value after it arrives byte for byte; so does the file selected in the search results.</summary>
     <Fact>
     Public Sub SendOverTheSerialLinkDeliversTheSelectedFileUnchanged()
         Dim root = SerialMachine(Path.Combine(_dir, "port"))
@@ -64,7 +64,18 @@ Public Class TransferTests
         MainWindowTests.WithMainWindow(Sub(main, d)
                                            main.InteractiveControl.CurrentFile("DUMP.cnc")
                                            main.OpenButtonItem.RaiseClick()
+                                           ' From the search results, which hide the list, the file selected there goes.
+                                           main.InteractiveControl.CurrentFile("PLATE.cnc")
+                                           main.ButtonItemFifth.RaiseClick()
+                                           CType(main.SearchView.Controls.Find("lv", True)(0), ListView).Items(0).Selected = True
+                                           main.OpenButtonItem.RaiseClick()
+                                       End Sub,
+                                       Sub(f)
+                                           If Not TypeOf f Is frmSearch Then Return
+                                           Box(f, "txtFindWhat").Text = "SHAFT"
+                                           Dialogs.Click(f, "btnOK")
                                        End Sub)
+        sent = sent.Concat(File.ReadAllBytes(Path.Combine(root, "SHAFT.cnc"))).ToArray()
         Dialogs.WaitFor(Function() New FileInfo(Path.Combine(_dir, "received")).Length >= sent.Length)
         Assert.Equal(sent, File.ReadAllBytes(Path.Combine(_dir, "received")))
     End Sub
@@ -73,6 +84,7 @@ Public Class TransferTests
     ''' The program the machine sends is saved under the name ParseDumpName derives (no match of its
     ''' hidden pattern: the machine's name and the fixed date), joined to the tree's folder by the
     ''' hidden separator, so beside the root folder: "&lt;root&gt;1285824644" and "1285876855_19740101".
+    ''' A write that fails there is shown.
     ''' </summary>
     <Fact>
     Public Sub ReceiveOverTheSerialLinkSavesTheProgramUnderTheDerivedName()
@@ -81,10 +93,16 @@ Public Class TransferTests
         Dim root = SerialMachine(Path.Combine(_dir, "port"), "Terminate=1")
         Dim saved = root & Key(1285824644) & LocalizedText.GetNewNameForFile(MainWindowTests.MachineName, #1/1/1974#)
         Dim info As String = Nothing
+        ' First a folder holds that name: the write fails, and the user is told.
+        Directory.CreateDirectory(saved)
         MainWindowTests.WithMainWindow(Sub(main, d)
+                                           main.NewButtonItem.RaiseClick()
+                                           Assert.Equal(1, _messages.Count)
+                                           Directory.Delete(saved)
                                            main.NewButtonItem.RaiseClick()
                                        End Sub,
                                        Sub(f)
+                                           If Answer(f) Then Return
                                            If TypeOf f Is frmEIAComm Then Run("send", tape)
                                            If TypeOf f Is frmInfo Then
                                                info = Box(f, "txtFOV").Text & "|" & Box(f, "txtComment").Text

@@ -51,10 +51,10 @@ Partial Public Class frmMain
                     OriginalCRC = CStr(CLng(OriginalCRC))
                 End If
                 If _machineSettings.Setting("Options/UseNowDate", True) AndAlso mnt.NeedsNewName() Then
-                    OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, New Date(1974, 1, 1))
+                    OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, Now)
                 End If
-                ' An empty name, or a new name requested with UseNowDate on, is generated from the
-                ' machine name and the fixed date.
+                ' A new name requested with UseNowDate on takes today's date; an empty name is
+                ' generated from the machine name and the fixed date.
                 If OriginalCRC = String.Empty Then OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, New Date(1974, 1, 1))
 
                 'Info
@@ -458,7 +458,7 @@ Partial Public Class frmMain
             Case "@english-default"
                 result = "english"
             Case "@russian"
-                result = "ukrainian"
+                result = "russian"
             Case Else
                 result = lng
         End Select
@@ -517,6 +517,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Me.UseWaitCursor = False
             Exit Sub
         End Try
 

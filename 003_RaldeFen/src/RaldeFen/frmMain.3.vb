@@ -103,10 +103,10 @@ Partial Public Class frmMain
                 Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
-                Dim buffer(0 To 3) As Byte
+                Dim buffer() As Byte = {5, 0, 0, 0}
                 ' Only the first byte is checked. An effect other than 2 or 5 ends the paste
-                ' before any file is touched.
-                DirectCast(My.Computer.Clipboard.GetData("Preferred DropEffect"), IO.MemoryStream).Read(buffer, 0, buffer.Length)
+                ' before any file is touched; a list without an effect is copied.
+                If formatobj.GetDataPresent("Preferred DropEffect") Then DirectCast(My.Computer.Clipboard.GetData("Preferred DropEffect"), IO.MemoryStream).Read(buffer, 0, buffer.Length)
 
                 Select Case buffer(0)
                     Case 2
@@ -179,8 +179,8 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Same paste, but without the same-path check and without catching errors, so a failure
-    ''' reaches the caller. The view is not reopened afterwards.
+    ''' Same paste, but without catching errors, so a failure reaches the caller. The view is not
+    ''' reopened afterwards.
     ''' </summary>
     Private Sub PasteFilesQuiet(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemTwentySecond.Click
         If My.Computer.Clipboard.ContainsFileDropList Then
@@ -192,11 +192,11 @@ Partial Public Class frmMain
             ' Diese Informationen sind wichtig für das einfügen der Dateien!!!!
             If formatobj.GetDataPresent(DataFormats.FileDrop) Then
 
-                Dim Brendl As String = InteractiveControl.CurrentPath + "\"
+                Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
-                Dim buffer(0 To 3) As Byte
-                DirectCast(My.Computer.Clipboard.GetData("Preferred DropEffect"), IO.MemoryStream).Read(buffer, 0, buffer.Length)
+                Dim buffer() As Byte = {5, 0, 0, 0}
+                If formatobj.GetDataPresent("Preferred DropEffect") Then DirectCast(My.Computer.Clipboard.GetData("Preferred DropEffect"), IO.MemoryStream).Read(buffer, 0, buffer.Length)
 
                 Select Case buffer(0)
                     Case 2
@@ -212,6 +212,8 @@ Partial Public Class frmMain
 
                     Dim a As Integer = files.Length - 1
                     For i = 0 To a
+                        ' As in PasteFiles, a file is not pasted onto itself in its own folder.
+                        If files(i).ToLower = (Brendl + Path.GetFileName(files(i))).ToLower Then Continue For
                         Select Case _dropMode
                             Case DropMode.Copy
                                 My.Computer.FileSystem.CopyFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
@@ -531,6 +533,8 @@ Partial Public Class frmMain
         Try
 
             Dim filterList As String() = InteractiveControl.SelectedFiles
+            ' With nothing selected there is nothing to convert.
+            If filterList Is Nothing Then Exit Sub
             For Each item As String In filterList
 
                 If File.Exists(item) = True Then
@@ -593,6 +597,8 @@ Partial Public Class frmMain
 
 
         Dim filterList As String() = InteractiveControl.SelectedFiles
+        ' With nothing selected there is nothing to extract.
+        If filterList Is Nothing Then Exit Sub
         For Each item As String In filterList
             If File.Exists(item) = True Then
 
@@ -604,6 +610,9 @@ Partial Public Class frmMain
                     Dim TemP68 As String = IO.Path.GetTempFileName()
                     Dim TemPpp As String = IO.Path.ChangeExtension(item, ".P68")
                     NullHost.P68Generator(item, String.Empty, TemP68, TemP22, TemPpp)
+                    For Each sTemp As String In {TemP2, TemP22, TemP68}
+                        File.Delete(sTemp)
+                    Next
                 ElseIf Result = LocalizedText.MachineType.Model640 Then
                     Dim tempp As String = Path.GetTempFileName()
                     Dim ppp As String = Path.ChangeExtension(item, ".PP3")
@@ -611,6 +620,7 @@ Partial Public Class frmMain
                     Dim P As String = String.Empty
                     NullHost.TextFilesExtractor(item, P, pp, tempp)
                     NullHost.TextFilesKombinator(tempp, pp, ppp)
+                    File.Delete(tempp)
 
                 End If
             End If
@@ -678,6 +688,9 @@ Partial Public Class frmMain
                     ' Both calls share temp2, temp68 and temppp, so they must run in this order.
                     NullHost.P68Generator(item, ge, temp2, temp68, temppp)
                     NullHost.P68Generator(p, pr, temp68, temp2, temppp, pp, Result)
+                    For Each sTemp As String In {temp2, temppp, temp68, tempi}
+                        File.Delete(sTemp)
+                    Next
 
                 End If
 

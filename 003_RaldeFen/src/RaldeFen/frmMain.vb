@@ -351,12 +351,13 @@ Partial Public Class frmMain
             InteractiveControl.LoadFolder(sFilename)
         End If
 
+        ' The items an archive disables stay disabled while its content is shown.
         PrimaryButton.Enabled = False
-        SecondaryButton.Enabled = True
+        SecondaryButton.Enabled = Not _isBusy
         MenuItemEighth.Enabled = False
-        MenuItemNinth.Enabled = True
+        MenuItemNinth.Enabled = Not _isBusy
         RenameMenuItem.Enabled = False
-        DeleteMenuItem.Enabled = True
+        DeleteMenuItem.Enabled = Not _isBusy
         OpenButtonItem.Enabled = False
         ItemListView.Items.Clear()
 
@@ -529,6 +530,7 @@ Partial Public Class frmMain
                     (iPluginType = LocalizedText.MachineType.TPLUS)) Then
 
                 MsgBox(_language.GetText(StringResolver.Resolve(1285877352), StringResolver.Resolve(1285877252)), MsgBoxStyle.Exclamation)
+                System.IO.File.Delete(sFile)
                 Exit Sub
             End If
 
@@ -563,33 +565,34 @@ Partial Public Class frmMain
                         Report.ShowDialog()
                     End If
                 End If
-
-                Try
-                    If System.IO.File.Exists(sFile) Then System.IO.File.Delete(sFile)
-                Catch
-                    Program.OpenForms.Add(sFile)
-                End Try
             End If
         End If
 
+        Try
+            If System.IO.File.Exists(sFile) Then System.IO.File.Delete(sFile)
+        Catch
+            Program.OpenForms.Add(sFile)
+        End Try
 
     End Sub
 
     Private Sub OnTransferClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenameMenuItem.Click, PrimaryButton.Click, OpenButtonItem.Click, MenuItemEighth.Click
 
 
+        ' The file selected in the view that is shown: the file list or the search results.
+        Dim sFilename As String = String.Empty
         If (InteractiveControl.Visible) Then
-            InteractiveControl.CurrentFile()
+            sFilename = InteractiveControl.CurrentFile()
         ElseIf (SearchView.Visible) Then
-            SearchView.GetRootPath()
+            sFilename = SearchView.GetRootPath()
         End If
 
         ' A machine setting, False by default, decides whether the selected file is sent over the
         ' serial link or passed to the export window.
         If (_machineSettings.ReadBool(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285876058), False)) Then
-            SendToDevice(InteractiveControl.CurrentFile(), SelectionComboBox.Text, False)
+            SendToDevice(sFilename, SelectionComboBox.Text, False)
         Else
-            ProcessFile(InteractiveControl.CurrentFile(), False)
+            ProcessFile(sFilename, False)
         End If
 
     End Sub
@@ -616,10 +619,11 @@ Partial Public Class frmMain
             Dim sOutputFile As String = ExplorerTree.SelectPath & StringResolver.Resolve(1285824644) & sMeterNr
             Try
                 ' Code page 1252 is single-byte, so each character of the received text becomes
-                ' one byte; a failed write is ignored, and the existence check below then skips
-                ' the info dialog.
+                ' one byte; a failed write is shown, and the existence check below then skips
+                ' the info dialog unless an earlier file of that name is there.
                 System.IO.File.WriteAllText(sOutputFile, sHex, System.Text.Encoding.GetEncoding(1252))
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
             If (sOutputFile <> String.Empty) Then
                 If (System.IO.File.Exists(sOutputFile)) Then
