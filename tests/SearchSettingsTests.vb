@@ -92,6 +92,11 @@ Public Class SearchSettingsTests
                 Assert.Equal({"A1.nc", "A3.nc"}, Names(found).OrderBy(Function(n) n))
                 Search(main, tree, "a", ".nc")
                 Assert.Equal({"A1.nc"}, Names(found))
+                ' A star in the words or the filter stands for any characters.
+                Search(main, tree, "a*nc", "", "chkSubfolders")
+                Assert.Equal({"A1.nc", "A3.nc"}, Names(found).OrderBy(Function(n) n))
+                Search(main, tree, "", "A*.t", "chkSubfolders")
+                Assert.Equal({"A2.txt"}, Names(found))
                 ' Comments: the first program's name; part comments: any program's; part numbers: the O numbers.
                 Search(main, tree, "flange", "", "chkSubfolders", "chkComments")
                 Assert.Equal({"A2.txt", "B4.nc"}, Names(found).OrderBy(Function(n) n))

@@ -269,7 +269,7 @@ Public NotInheritable Class FileSearchView
 	''' <returns>比較結果 [True] 一致</returns>
 	Private Function MatchText(ByVal text As String, ByVal pattern As String) As Boolean
 		' An empty keyword gives an empty pattern, which matches every name.
-		Dim regexPattern As String = Regex.Escape(pattern).Replace("%", ".*").Replace("*", ".*")
+		Dim regexPattern As String = Regex.Escape(pattern).Replace("%", ".*").Replace("\*", ".*")
 		Return Regex.IsMatch(text, regexPattern, RegexOptions.IgnoreCase)
 	End Function
 
@@ -280,7 +280,7 @@ Public NotInheritable Class FileSearchView
 	''' <param name="pattern">比較対象文字列</param>
 	''' <returns>比較結果 [True] 一致</returns>
 	Private Function MatchFileName(ByVal text As String, ByVal pattern As String) As Boolean
-		Dim regexPattern As String = Regex.Escape(pattern.Replace("?", ".*")).Replace("%", ".*").Replace("*", ".*")
+		Dim regexPattern As String = Regex.Escape(pattern).Replace("\?", ".*").Replace("%", ".*").Replace("\*", ".*")
 		Return Regex.IsMatch(text, regexPattern, RegexOptions.IgnoreCase)
 	End Function
 
