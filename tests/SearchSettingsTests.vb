@@ -145,7 +145,10 @@ Public Class SearchSettingsTests
             End Sub, AddressOf Answer)
     End Sub
 
-    ''' <summary>The search view's button stops the walk at its first folder; the next search runs in full.</summary>
+    ''' <summary>
+    ''' The search view's button stops the walk at its first folder; the next search runs in full. In a folder
+    ''' of many files and no subfolder a click made while the walk runs stops it too.
+    ''' </summary>
     <Fact>
     Public Sub TheButtonStopsARunningSearch()
         Dim tree = Path.Combine(MainWindowTests.MakeMachine({}), "stop")
@@ -165,6 +168,18 @@ Public Class SearchSettingsTests
                 Assert.Empty(Names(Results(main)))
                 Search(main, tree, "", "", "chkSubfolders")
                 Assert.Equal(3, Names(Results(main)).Length)
+                For i = 1 To 60
+                    Plant(Path.Combine(tree, "flat"), "F" & i & ".nc", "O1")
+                Next
+                ' The click waits in the queue from the search's start; once the search is over it is not made.
+                Dim stopLater As EventHandler = Sub(s, e)
+                                                    RemoveHandler button.TextChanged, stopLater
+                                                    Dim searching = button.Text
+                                                    button.BeginInvoke(New Action(Sub() If button.Text = searching Then button.PerformClick()))
+                                                End Sub
+                AddHandler button.TextChanged, stopLater
+                Search(main, Path.Combine(tree, "flat"), "", "", "chkSubfolders")
+                Assert.InRange(Names(Results(main)).Length, 1, 59)
             End Sub, AddressOf Answer)
     End Sub
 

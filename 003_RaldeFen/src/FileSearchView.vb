@@ -310,6 +310,7 @@ Public NotInheritable Class FileSearchView
 	Public Sub ScanFolder(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal lookInfoOnly As Boolean, ByVal lookInfoLabel As Boolean, ByVal lookInfoStream As Boolean)
 		Dim fileName As String
 		Dim findData As NativeFindData
+		Dim fileCount As Integer = 0
 		isSearching = True
 
 		If stopRequested = False Then
@@ -354,11 +355,16 @@ Public NotInheritable Class FileSearchView
 					Dim isMatch As Boolean = False
 					Dim infoText As String = String.Empty
 					Dim fileType As LocalizedText.MachineType = LocalizedText.MachineType.Unknown
-					Dim fileCount As Integer = 0
 
 					If (findData.Attributes And FileAttributes.Directory) <> FileAttributes.Directory Then
 						fileCount += 1
-						If fileCount Mod 20 = 0 Then Application.DoEvents()
+						' Every 20 files clicks are handled here as well; as at a subfolder, the list
+						' leaves its update state meanwhile, so it is not painted with a stale layout.
+						If fileCount Mod 20 = 0 Then
+							ResultList.EndUpdate()
+							Application.DoEvents()
+							ResultList.BeginUpdate()
+						End If
 
 						' The cheapest check runs first, and every later check runs only while
 						' nothing has matched.
@@ -489,6 +495,7 @@ Public NotInheritable Class FileSearchView
 
 		Catch ex As Exception
 			Console.WriteLine(ex.Message)
+			Me.isSearching = False
 			' Restores sorting, the update state and the cursor so the list is not left frozen
 			' after a failure.
 			With ResultList
