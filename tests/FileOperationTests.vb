@@ -236,6 +236,28 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
+    Public Sub PropertiesKeepTheProgramNameWhenItsWarningIsCancelled()
+        Dim root = MainWindowTests.MakeMachine({})
+        MainWindowTests.WithMainWindow(Sub(main, d)
+                                           main.InteractiveControl.CurrentFile("PLATE.cnc")
+                                           main.PropertiesMenuItem.PerformClick()
+                                       End Sub,
+                                       Sub(f)
+                                           Dim info = TryCast(f, frmInfo)
+                                           If info IsNot Nothing Then
+                                               Act(info, Sub()
+                                                             info.ProgramNameBox.Text = "BRACKET"
+                                                             info.ApplyButton.PerformClick()
+                                                         End Sub)
+                                           ElseIf f.GetType().Name = "MessageBoxForm" Then
+                                               Dialogs.Click(f, "Cancel")
+                                           End If
+                                       End Sub)
+        Assert.Null(_failure)
+        Assert.Equal("O1000(PLATE)", File.ReadLines(Path.Combine(root, "PLATE.cnc")).First())
+    End Sub
+
+    <Fact>
     Public Sub PropertiesSplitAFileOfSeveralProgramsAndShowIt()
         Dim root = MainWindowTests.MakeMachine({})
         File.WriteAllText(Path.Combine(root, "MULTI.cnc"), "%" & vbCrLf & "O3000(FIRST)" & vbCrLf & "M30" & vbCrLf & "O3001(SECOND)" & vbCrLf & "M30" & vbCrLf)

@@ -175,11 +175,13 @@ Public Class frmInfo
                             If Not LocalizedText.CreateUtf8File(OrgFileName, OrgFileName) Then
                                 MsgBox(mLanguage.GetText("GetMachineTimeError", "System couldn't get machine time from this file.Do you want to save info anyway?"))
                             End If
+                        Else
+                            ProgramNameBox.Text = mOldRaldeFenName
                         End If
                 End Select
-                ' This runs whenever the name text differs, including when the warning is
-                ' cancelled or the file kind is not listed above.
-                LocalizedText.SetFileDateModify(OrgFileName, ProgramNameBox.Text)
+                ' This runs whenever the name text still differs, including when the file kind is
+                ' not listed above; a cancelled warning has put the old name back.
+                If mOldRaldeFenName <> ProgramNameBox.Text Then LocalizedText.SetFileDateModify(OrgFileName, ProgramNameBox.Text)
             End If
 
         Else
@@ -222,8 +224,9 @@ Public Class frmInfo
 
             Dim newitem As New ListViewItem(item.Text)
 
+            ' The first subitem is the item's own text, which the new item already holds.
             For Each subitem As ListViewItem.ListViewSubItem In item.SubItems
-                newitem.SubItems.Add(subitem)
+                If subitem IsNot item.SubItems(0) Then newitem.SubItems.Add(subitem)
             Next
 
             InfoListView.Items.Add(newitem)
@@ -258,6 +261,7 @@ Public Class frmInfo
         Dim LastTimes As Integer
         Dim ExtraInfo(0) As String
         mVTSetup.LoadData(tmpFilename, Machine, Text, ToolNo, LastTime, RunCount, ExtraInfo)
+        System.IO.File.Delete(tmpFilename)
 
 
         InfoListView.Items.Clear()
