@@ -289,12 +289,12 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub BrowsingForANameInTheUnlicensedReceiveFindsNothingToPick()
+    Public Sub BrowsingForANameInTheUnlicensedReceiveFindsNothingToPickButTakesATypedOne()
         Dim rec = Path.Combine(_outside, "rec")
         Directory.CreateDirectory(rec)
         File.WriteAllText(Path.Combine(rec, "00123.cnc"), "O0123(RECEIVED)" & vbCrLf & "M30")
         MainWindowTests.MakeMachine({StringResolver.Resolve(-1020360453) & "=cnc", "RecPath=" & rec, "[" & StringResolver.Resolve(1285868246) & "]", StringResolver.Resolve(1285870032) & "=Eia"})
-        Dim listed As Integer = -1, canPick As Boolean = True
+        Dim listed As Integer = -1, canPick As Boolean = True, canTake As Boolean = False, named As String = Nothing
         MainWindowTests.WithMainWindow(Sub(main, d)
                                            main.MenuItemNinth.PerformClick()
                                        End Sub,
@@ -308,19 +308,27 @@ Public Class FileOperationTests
                                                Dim info = CType(f, frmInfo)
                                                Act(info, Sub()
                                                              info.BrowseFileButton.PerformClick()
+                                                             named = info.FileNameBox.Text
                                                              info.CancelButton.PerformClick()
                                                          End Sub)
                                            ElseIf TypeOf f Is frmBrowse Then
                                                Dim browse = CType(f, frmBrowse)
                                                listed = browse.FileList.Controls.OfType(Of ListView)().Single().Items.Count
                                                canPick = browse.OkButton.Enabled
-                                               Dialogs.Click(f, "Cancel")
+                                               ' Typed keys, as the system hands them to the name box.
+                                               For Each c In "NEW1"
+                                                   GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(browse.FileNameTextBox, {Message.Create(browse.FileNameTextBox.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+                                               Next
+                                               canTake = browse.OkButton.Enabled
+                                               Dialogs.Click(f, If(canTake, "OK", "Cancel"))
                                            End If
                                        End Sub)
         Assert.Null(_failure)
-        ' The unlicensed receive names the folder "NEVER WORK": nothing there to pick, so OK stays off.
+        ' The unlicensed receive names the folder "NEVER WORK": nothing there to pick, so OK stays off until a name is typed.
         Assert.Equal(0, listed)
         Assert.False(canPick)
+        Assert.True(canTake)
+        Assert.Equal("NEW1", named)
     End Sub
 
     <Fact>

@@ -39,7 +39,7 @@ Public Class frmBrowse
 
     Private Sub FileList_Activation(ByVal fileName As String) Handles FileList.Activation
 
-        ' OK starts disabled, and only this handler enables it.
+        ' OK starts disabled; picking a file or typing a name enables it.
         OkButton.Enabled = True
         FileNameTextBox.Text = System.IO.Path.GetFileNameWithoutExtension(fileName)
         ' The extension is always replaced with ".flm"; picking "a.txt" in folder C:\Docs gives
@@ -69,8 +69,9 @@ Public Class frmBrowse
 
     End Sub
 
-    Private Sub FileNameTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FileNameTextBox.KeyPress
+    Private Sub FileNameTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileNameTextBox.TextChanged
 
+        OkButton.Enabled = True
         FileList.rz(FileNameTextBox.Text + ".flm")
         _filename = FileList.CurrentPath() + "\" + FileNameTextBox.Text + ".flm"
 
