@@ -240,16 +240,16 @@ Namespace RaldeFen
                 ' the form root\a\b gives the subkey a\b.
                 Dim subKeyName As String = keyName.Substring(keyName.IndexOf(StringResolver.jy(1285824644)) + 1)
                 If (rootKey = StringResolver.jy(1285859066)) Then
-                    key = Registry.ClassesRoot.OpenSubKey(subKeyName, True)
+                    key = Registry.ClassesRoot.CreateSubKey(subKeyName)
                 ElseIf (rootKey = StringResolver.jy(1285858962)) Then
-                    key = Registry.CurrentUser.OpenSubKey(subKeyName, True)
+                    key = Registry.CurrentUser.CreateSubKey(subKeyName)
                 ElseIf (rootKey = StringResolver.jy(1285858986)) Then
-                    key = Registry.LocalMachine.OpenSubKey(subKeyName, True)
+                    key = Registry.LocalMachine.CreateSubKey(subKeyName)
                 ElseIf (rootKey = StringResolver.jy(1285857605)) Then
-                    key = Registry.Users.OpenSubKey(subKeyName, True)
+                    key = Registry.Users.CreateSubKey(subKeyName)
                 End If
                 If (key Is Nothing) Then
-                    ' if the intended key was not found, let's create it
+                    ' the four roots above create a missing key under themselves; any other root name gets it here
                     key = Registry.ClassesRoot.CreateSubKey(subKeyName)
                 End If
                 ' When the root name matches none of the four branches, key stays Nothing until
