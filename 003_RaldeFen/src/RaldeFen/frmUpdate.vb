@@ -106,10 +106,10 @@ Public Class frmUpdate
         pstrResponse = Regex.Replace(pstrResponse, "<META.*?>", "")
 
         'New line removal
-        pstrResponse = Regex.Replace(pstrResponse, "(\r|\n|\t)+", String.Empty, RegexOptions.Multiline)
+        pstrResponse = Regex.Replace(pstrResponse, "(\r|\n|\t)+", " ", RegexOptions.Multiline)
 
         'Multiple spaces
-        pstrResponse = Regex.Replace(pstrResponse, "\s{2,}", String.Empty, RegexOptions.Multiline)
+        pstrResponse = Regex.Replace(pstrResponse, "\s{2,}", " ", RegexOptions.Multiline)
 
         Return "<html><head><style type='text/css'>" & style & "</style></head><body>" & pstrResponse & "</body></html>"
     End Function
