@@ -162,7 +162,7 @@ Public NotInheritable Class FileBrowserForm
                             Case "folder"
                                 itemX.ImageIndex = 0
                         End Select
-                        If sItemSeleccionado = valores(3) Then
+                        If sItemSeleccionado = valores(0) Then
                             itemX.Selected = True
                         End If
                         ' The raw line is stored as a fourth sub-item beyond the three columns.
@@ -182,8 +182,8 @@ Public NotInheritable Class FileBrowserForm
         fileInfo = New FileInfo(_CarpetaDocumentos & "\zMemo_" & _sectionKey & ".lst")
         Dim sItemSeleccionado As String
         sItemSeleccionado = String.Empty
-        If FileListView.SelectedItems.Count > 0 Then
-            sItemSeleccionado = FileListView.SelectedItems(0).Text
+        If PageListView.SelectedItems.Count > 0 Then
+            sItemSeleccionado = PageListView.SelectedItems(0).Text
         End If
         Dim lineas_doc() As String
         lineas_doc = Split(ReadTail(_CarpetaDocumentos & "\zMemo_" & _sectionKey & ".lst", 99999), vbCrLf)
@@ -208,8 +208,7 @@ Public NotInheritable Class FileBrowserForm
                 End If
             End If
         Next
-        ' This is the memo file's time, which differs from zdocum.car's, so the next tick reloads
-        ' the memos once and then tracks zdocum.car.
+        ' This is the memo file's time, which the timer compares while the memo tab is shown.
         Me._ThisDateTime = fileInfo.LastWriteTime
     End Sub
 
@@ -304,7 +303,8 @@ Public NotInheritable Class FileBrowserForm
         'En dos tabs distintas el Timer es Activado las actualizaciones al menos cada 5 segundos, pero la actualización se procesa unicamente en el tab activo a la vez
         Dim fileInfo As FileInfo
         fileInfo = New FileInfo(_CarpetaDocumentos & "\zdocum.car")
-        ' si ha cambiado la fecha de modificación del archivo de documentos entonces lo actualiza'
+        If TabControl.SelectedTab.Name <> FirstTab.Name Then fileInfo = New FileInfo(_CarpetaDocumentos & "\zMemo_" & _sectionKey & ".lst")
+        ' si ha cambiado la fecha de modificación del archivo de la pestaña activa (documentos o memos) entonces lo actualiza'
 
         If fileInfo.LastWriteTime <> Me._ThisDateTime Then
             'doc -0
@@ -316,7 +316,7 @@ Public NotInheritable Class FileBrowserForm
                 OkButton.Visible = False
                 CargaMemos()
             End If
-            ' This resyncs to zdocum.car even after CargaMemos stored the memo file's time.
+            ' This resyncs to the active tab's list file.
             Me._ThisDateTime = fileInfo.LastWriteTime
         End If
     End Sub

@@ -102,6 +102,7 @@ Partial Public Class frmMain
                     End If
 
                 End If
+                dlg.Dispose()
             Else
                 InteractiveControl.Hide()
                 SearchView.Show()
@@ -406,6 +407,7 @@ Partial Public Class frmMain
             .Settings = _appSettings
             .Directory = myFolder
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 
@@ -429,6 +431,7 @@ Partial Public Class frmMain
             .Settings = _appSettings
             .Filename = myProg
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 

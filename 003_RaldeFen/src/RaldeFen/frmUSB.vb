@@ -180,7 +180,7 @@ Public Class frmUSB
 			' Only the file name is kept, so C:\Reports\a.pdf goes to E:\a.pdf.
 			p = SlashCheck(p) & System.IO.Path.GetFileName(Me.m_Filename)
 			Try
-				My.Computer.FileSystem.CopyFile(Me.m_Filename, p, FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+				My.Computer.FileSystem.CopyFile(Me.m_Filename, p, FileIO.UIOption.AllDialogs, FileIO.UICancelOption.ThrowException)
 			Catch ex As Exception
 				MessageBox.Show(ex.Message, m_Language.GetText("M_EXCEPT_CAPTION", "Error"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 				Me.Close()
@@ -194,7 +194,7 @@ Public Class frmUSB
 			' The folder's last segment becomes the target, so C:\Reports\Car1 goes to E:\Car1.
 			p = SlashCheck(p) & System.IO.Path.GetFileName(Me.m_Directory)
 			Try
-				My.Computer.FileSystem.CopyDirectory(Me.m_Directory, p, FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+				My.Computer.FileSystem.CopyDirectory(Me.m_Directory, p, FileIO.UIOption.AllDialogs, FileIO.UICancelOption.ThrowException)
 
 			Catch ex As Exception
 				MessageBox.Show(ex.Message, m_Language.GetText("M_EXCEPT_CAPTION", "Error"), MessageBoxButtons.OK, MessageBoxIcon.Error)
