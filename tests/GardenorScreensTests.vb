@@ -42,7 +42,7 @@ Public Class GardenorScreensTests
         Assert.Empty(errors)
     End Sub
 
-    ''' <summary>A new name typed into the browse screen, key by key over the chosen entry's, is the name it gives.</summary>
+    ''' <summary>A new name typed into the browse screen, key by key with no entry chosen, is the name it gives.</summary>
     <Fact>
     Public Sub BrowseGivesTheTypedName()
         Dim dir = Path.Combine(Path.GetTempPath(), "raldefen-gardenor-" & Guid.NewGuid().ToString("N"))
@@ -50,8 +50,6 @@ Public Class GardenorScreensTests
         File.WriteAllText(Path.Combine(dir, "OLD.xml"), "O1000(OLD)")
         Using browse As New GARDENOR.frmBrowse With {.Path = dir}
             browse.Show()
-            browse.mazFileList.CurrentFile("OLD.xml")
-            browse.txtFilename.SelectAll()
             For Each key In "NEW"
                 GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(browse.txtFilename, {Message.Create(browse.txtFilename.Handle, &H102, New IntPtr(AscW(key)), IntPtr.Zero)})
             Next

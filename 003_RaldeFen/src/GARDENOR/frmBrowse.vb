@@ -64,6 +64,7 @@ Public Class frmBrowse
     End Sub
 
     Private Sub txtFilename_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilename.TextChanged
+        btnSelect.Enabled = True
         mazFileList.rz(txtFilename.Text & ".xml")
 
         _filename = mazFileList.CurrentPath & "\" & txtFilename.Text & ".xml"
