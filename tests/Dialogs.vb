@@ -47,6 +47,13 @@ Friend NotInheritable Class Dialogs
         Next
     End Function
 
+    ''' <summary>Types the text into the box key by key, as the system hands typed keys to it.</summary>
+    Public Shared Sub Type(ByVal box As TextBox, ByVal text As String)
+        For Each key In text
+            GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {Message.Create(box.Handle, &H102, New IntPtr(AscW(key)), IntPtr.Zero)})
+        Next
+    End Sub
+
     ''' <summary>Lets the program run until the condition holds (at most ten seconds).</summary>
     Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim clock = Stopwatch.StartNew()

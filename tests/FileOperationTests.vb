@@ -333,10 +333,7 @@ Public Class FileOperationTests
                                                Dim browse = CType(f, frmBrowse)
                                                listed = browse.FileList.Controls.OfType(Of ListView)().Single().Items.Count
                                                canPick = browse.OkButton.Enabled
-                                               ' Typed keys, as the system hands them to the name box.
-                                               For Each c In "NEW1"
-                                                   GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(browse.FileNameTextBox, {Message.Create(browse.FileNameTextBox.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
-                                               Next
+                                               Dialogs.Type(browse.FileNameTextBox, "NEW1")
                                                canTake = browse.OkButton.Enabled
                                                Dialogs.Click(f, If(canTake, "OK", "Cancel"))
                                            End If

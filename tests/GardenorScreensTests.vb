@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The screens that nothing in the running program opens (the GARDENOR ones and the root folder's
 ''' FileBrowserForm, DocumentEditor and ProgressForm): each is built and shown with what it needs;
@@ -50,9 +48,7 @@ Public Class GardenorScreensTests
         File.WriteAllText(Path.Combine(dir, "OLD.xml"), "O1000(OLD)")
         Using browse As New GARDENOR.frmBrowse With {.Path = dir}
             browse.Show()
-            For Each key In "NEW"
-                GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(browse.txtFilename, {Message.Create(browse.txtFilename.Handle, &H102, New IntPtr(AscW(key)), IntPtr.Zero)})
-            Next
+            Dialogs.Type(browse.txtFilename, "NEW")
             browse.btnSelect.PerformClick()
             Assert.Equal(DialogResult.OK, browse.DialogResult)
             Assert.Equal(dir & "\NEW.xml", browse.Filename)
