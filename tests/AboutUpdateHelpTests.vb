@@ -72,10 +72,18 @@ Public Class AboutUpdateHelpTests
                                                CType(f, frmUpdate).DontShowAgainCheck.Checked = True
                                                Dialogs.Click(f, "btnClose")
                                            End Sub)
-            Assert.False(New Settings.Ini(updateIni).ReadBool("updates.rss", "update1", True))
+            Assert.True(New Settings.Ini(updateIni).ReadBool("updates.rss", "update1", False))
         Finally
             Directory.Delete(folder, True)
         End Try
+        ' GARDENOR's update note, given the settings as its main window's start gives them.
+        Dim gardenorIni = Path.Combine(Path.GetTempPath(), "raldefen-update-" & Guid.NewGuid().ToString("N") & ".ini")
+        Using note As New GARDENOR.frmUpdate With {.Settings = New GARDENOR.cSettings(gardenorIni)}
+            note.Show()
+            note.chkDontShow.Checked = True
+            Dialogs.Click(note, "btnClose")
+        End Using
+        Assert.True(New Settings.Ini(gardenorIni).ReadBool("updates.rss", "update1", False))
     End Sub
 
     <Fact>

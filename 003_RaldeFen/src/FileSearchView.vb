@@ -319,112 +319,114 @@ Public NotInheritable Class FileSearchView
 
 			'検索開始
 			Dim findHandle As IntPtr = FindFirstFileW(folderPath & "\*", findData)
-			' The loop only starts when the handle is neither zero nor the -1 invalid handle value
-			' that a failed first find returns.
-			Dim hasNext As Boolean = findHandle <> IntPtr.Zero And findHandle.ToInt32 <> &HFFFFFFFF
-			' Ends as soon as a stop is requested; each nested call checks the same flag, so the
-			' whole recursion unwinds.
-			While hasNext And stopRequested = False
+			Try
+				' The loop only starts when the handle is neither zero nor the -1 invalid handle value
+				' that a failed first find returns.
+				Dim hasNext As Boolean = findHandle <> IntPtr.Zero And findHandle.ToInt32 <> &HFFFFFFFF
+				' Ends as soon as a stop is requested; each nested call checks the same flag, so the
+				' whole recursion unwinds.
+				While hasNext And stopRequested = False
 
-				'検索結果の各項目を表す変数を宣言する
-				fileName = findData.FileName
+					'検索結果の各項目を表す変数を宣言する
+					fileName = findData.FileName
 
-				' Skipping "." and ".." keeps the recursion from revisiting the same folder or its
-				' parent forever.
-				If lookSubDir AndAlso (findData.Attributes And FileAttributes.Directory) = FileAttributes.Directory AndAlso (fileName <> "." And fileName <> "..") Then
-					' The EndUpdate/BeginUpdate pair runs only when items were added since the
-					' last repaint, so the one BeginUpdate from StartSearch stays balanced and new
-					' hits get drawn.
-					If lastItemCount <> ResultList.Items.Count Then
-						ResultList.EndUpdate()
-					End If
-					' The scan runs on the UI thread, so this is where button clicks that set
-					' stopRequested are handled.
-					Application.DoEvents()
-					If lastItemCount <> ResultList.Items.Count Then
-						ResultList.BeginUpdate()
-					End If
-					lastItemCount = ResultList.Items.Count
-					TitleLabel.Text = String.Format(Me.Localizer.GetText("d1520.1", "{0} ..."), fileName)
-					Me.ScanFolder(folderPath & "\" & fileName, keyword, extension, lookSubDir, lookInfoOnly, lookInfoLabel, lookInfoStream)
-				End If
-
-				' Not anchored and case is ignored, so the name matches when the pattern occurs
-				' anywhere in it.
-				If MatchFileName(fileName, extension) Then
-					Dim isMatch As Boolean = False
-					Dim infoText As String = String.Empty
-					Dim fileType As LocalizedText.MachineType = LocalizedText.MachineType.Unknown
-
-					If (findData.Attributes And FileAttributes.Directory) <> FileAttributes.Directory Then
-						fileCount += 1
-						' Every 20 files clicks are handled here as well; as at a subfolder, the list
-						' leaves its update state meanwhile, so it is not painted with a stale layout.
-						If fileCount Mod 20 = 0 Then
+					' Skipping "." and ".." keeps the recursion from revisiting the same folder or its
+					' parent forever.
+					If lookSubDir AndAlso (findData.Attributes And FileAttributes.Directory) = FileAttributes.Directory AndAlso (fileName <> "." And fileName <> "..") Then
+						' The EndUpdate/BeginUpdate pair runs only when items were added since the
+						' last repaint, so the one BeginUpdate from StartSearch stays balanced and new
+						' hits get drawn.
+						If lastItemCount <> ResultList.Items.Count Then
 							ResultList.EndUpdate()
-							Application.DoEvents()
+						End If
+						' The scan runs on the UI thread, so this is where button clicks that set
+						' stopRequested are handled.
+						Application.DoEvents()
+						If lastItemCount <> ResultList.Items.Count Then
 							ResultList.BeginUpdate()
 						End If
-
-						' The cheapest check runs first, and every later check runs only while
-						' nothing has matched.
-						If isMatch = False Then
-							isMatch = MatchText(fileName, keyword)
-						End If
-
-						If lookInfoOnly AndAlso isMatch = False Then
-							infoText = LocalizedText.GetFileComment(folderPath & "\" & fileName, fileType)
-							isMatch = MatchText(infoText, keyword)
-						End If
-
-						If lookInfoLabel AndAlso isMatch = False Then
-							Dim labels() As String = LocalizedText.GetLongProgrammName(folderPath & "\" & fileName)
-							For labelIndex As Integer = 0 To labels.Length - 1
-								Dim labelText As String = labels(labelIndex)
-								isMatch = MatchText(labelText, keyword)
-								If isMatch Then Exit For
-							Next
-						End If
-
-						If lookInfoStream AndAlso isMatch = False Then
-							Dim streams() As String = LocalizedText.awx(folderPath & "\" & fileName)
-							Dim streamIndex As Integer
-							For streamIndex = 0 To streams.Length - 1
-								Dim streamName As String = streams(streamIndex)
-								isMatch = MatchText(streamName, keyword)
-								If isMatch Then Exit For
-							Next
-						End If
+						lastItemCount = ResultList.Items.Count
+						TitleLabel.Text = String.Format(Me.Localizer.GetText("d1520.1", "{0} ..."), fileName)
+						Me.ScanFolder(folderPath & "\" & fileName, keyword, extension, lookSubDir, lookInfoOnly, lookInfoLabel, lookInfoStream)
 					End If
 
-					' Folders are only searched into, never listed.
-					If isMatch AndAlso (findData.Attributes And FileAttributes.Directory) <> FileAttributes.Directory Then
+					' Not anchored and case is ignored, so the name matches when the pattern occurs
+					' anywhere in it.
+					If MatchFileName(fileName, extension) Then
+						Dim isMatch As Boolean = False
+						Dim infoText As String = String.Empty
+						Dim fileType As LocalizedText.MachineType = LocalizedText.MachineType.Unknown
 
-						' When the file info step left the type unset, it is looked up on its own.
-						If fileType = 0 Then fileType = LocalizedText.DetectMachineType(folderPath & "\" & fileName)
+						If (findData.Attributes And FileAttributes.Directory) <> FileAttributes.Directory Then
+							fileCount += 1
+							' Every 20 files clicks are handled here as well; as at a subfolder, the list
+							' leaves its update state meanwhile, so it is not painted with a stale layout.
+							If fileCount Mod 20 = 0 Then
+								ResultList.EndUpdate()
+								Application.DoEvents()
+								ResultList.BeginUpdate()
+							End If
 
-						' Subitem order sets the column indexes used by ItemComparer (0 name, 1
-						' size, 2 folder, 3 info, 4 type, 5 date) and by FilterItems (2 folder).
-						Dim item As ListViewItem = ResultList.Items.Add(Path.GetFileName(fileName))
-						' The low half is masked so its sign bit is not extended; SizeHigh 1 and
-						' SizeLow -1 give 4294967296 + 4294967295 = 8589934591.
-						item.SubItems.Add((CLng(findData.SizeHigh) << 32 Or (CLng(findData.SizeLow) And &HFFFFFFFFL)).ToString())
-						item.SubItems.Add(folderPath)
-						item.SubItems.Add(infoText)
-						item.SubItems.Add(LocalizedText.MachineTypeName(fileType))
-						' Converted to local time and written in the current culture's format,
-						' which is what Date.Parse in column 5 sorting reads back.
-						item.SubItems.Add((Date.FromFileTime(CLng(findData.LastWriteTime.High) << 32 Or findData.LastWriteTime.Low)).ToString())
-						' The Tag holds the full path that selection events pass to the host.
-						item.Tag = folderPath & "\" & fileName
+							' The cheapest check runs first, and every later check runs only while
+							' nothing has matched.
+							If isMatch = False Then
+								isMatch = MatchText(fileName, keyword)
+							End If
 
+							If lookInfoOnly AndAlso isMatch = False Then
+								infoText = LocalizedText.GetFileComment(folderPath & "\" & fileName, fileType)
+								isMatch = MatchText(infoText, keyword)
+							End If
+
+							If lookInfoLabel AndAlso isMatch = False Then
+								Dim labels() As String = LocalizedText.GetLongProgrammName(folderPath & "\" & fileName)
+								For labelIndex As Integer = 0 To labels.Length - 1
+									Dim labelText As String = labels(labelIndex)
+									isMatch = MatchText(labelText, keyword)
+									If isMatch Then Exit For
+								Next
+							End If
+
+							If lookInfoStream AndAlso isMatch = False Then
+								Dim streams() As String = LocalizedText.awx(folderPath & "\" & fileName)
+								Dim streamIndex As Integer
+								For streamIndex = 0 To streams.Length - 1
+									Dim streamName As String = streams(streamIndex)
+									isMatch = MatchText(streamName, keyword)
+									If isMatch Then Exit For
+								Next
+							End If
+						End If
+
+						' Folders are only searched into, never listed.
+						If isMatch AndAlso (findData.Attributes And FileAttributes.Directory) <> FileAttributes.Directory Then
+
+							' When the file info step left the type unset, it is looked up on its own.
+							If fileType = 0 Then fileType = LocalizedText.DetectMachineType(folderPath & "\" & fileName)
+
+							' Subitem order sets the column indexes used by ItemComparer (0 name, 1
+							' size, 2 folder, 3 info, 4 type, 5 date) and by FilterItems (2 folder).
+							Dim item As ListViewItem = ResultList.Items.Add(Path.GetFileName(fileName))
+							' The low half is masked so its sign bit is not extended; SizeHigh 1 and
+							' SizeLow -1 give 4294967296 + 4294967295 = 8589934591.
+							item.SubItems.Add((CLng(findData.SizeHigh) << 32 Or (CLng(findData.SizeLow) And &HFFFFFFFFL)).ToString())
+							item.SubItems.Add(folderPath)
+							item.SubItems.Add(infoText)
+							item.SubItems.Add(LocalizedText.MachineTypeName(fileType))
+							' Converted to local time and written in the current culture's format,
+							' which is what Date.Parse in column 5 sorting reads back.
+							item.SubItems.Add((Date.FromFileTime(CLng(findData.LastWriteTime.High) << 32 Or findData.LastWriteTime.Low)).ToString())
+							' The Tag holds the full path that selection events pass to the host.
+							item.Tag = folderPath & "\" & fileName
+
+						End If
 					End If
-				End If
-				hasNext = FindNextFileW(findHandle, findData)
-			End While
-
-			'検索終了
-			FindClose(findHandle)
+					hasNext = FindNextFileW(findHandle, findData)
+				End While
+			Finally
+				'検索終了
+				FindClose(findHandle)
+			End Try
 		End If
 
 	End Sub

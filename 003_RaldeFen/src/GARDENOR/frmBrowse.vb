@@ -52,7 +52,7 @@ Public Class frmBrowse
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         If System.IO.File.Exists(mazFileList.CurrentPath & "\" & txtFilename.Text & ".xml") Then
-            If MsgBox(String.Format(lang.GetText("MSG_OVERWRITE_EXISTING_ENTRY", "The entry '{0}' already exists. Overwrite it?"), txtFilename.Text), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+            If MsgBox(String.Format(lang.GetText("MSG_OVERWRITE_EXISTING_ENTRY", "The entry '{0}' already exists. Overwrite it?"), txtFilename.Text), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 DialogResult = Windows.Forms.DialogResult.OK
             Else
                 ' DialogResult stays unset here, so the dialog stays open for another name.

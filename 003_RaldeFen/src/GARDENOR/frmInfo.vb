@@ -176,7 +176,7 @@ Public Class frmInfo
             ' In temp-file mode nothing is written here; only overwriting the target is confirmed
             ' before returning OK.
             If File.Exists(txtLocation.Text & "\" & txtFileName.Text & ".xml") Then
-                If MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), txtFileName.Text), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then
+                If MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), txtFileName.Text), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then
                     Exit Sub
                 End If
             End If
@@ -343,7 +343,7 @@ Public Class frmInfo
                 Call mcs.qd(oLeng)
                 ' OrElse means the overwrite prompt appears only when the target file already
                 ' exists, and a No skips just that piece.
-                If Not File.Exists(txtLocation.Text & "\" & mcs.qd(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), mcs.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If Not File.Exists(txtLocation.Text & "\" & mcs.qd(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), mcs.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     ' Each piece is named after its first machining name, so two pieces with the
                     ' same name ask again for the same file.
                     File.WriteAllText(txtLocation.Text & "\" & mcs.qd(0) & ".xml", strItem)

@@ -11,7 +11,7 @@ Public Class frmUpdate
         If chkDontShow.Checked = True Then
 
             'Aktuelle Version unterdrücken
-            Settings.WriteBool("updates.rss", "update1", False)
+            Settings.WriteBool("updates.rss", "update1", True)
         End If
 
         Me.Close()

@@ -60,7 +60,7 @@ Public Class frmBrowse
         _filename = FileList.CurrentPath() + "\" + FileNameTextBox.Text + ".flm"
         If System.IO.File.Exists(FileList.CurrentPath() + "\" + FileNameTextBox.Text + ".flm") Then
             ' Answering No leaves DialogResult unset, so the dialog stays open for another name.
-            If MsgBox(String.Format(translator.GetText("ConfirmReplace", "'{0}' exist do you want to replace it?"), FileNameTextBox.Text), MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+            If MsgBox(String.Format(translator.GetText("ConfirmReplace", "'{0}' exist do you want to replace it?"), FileNameTextBox.Text), MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 DialogResult = System.Windows.Forms.DialogResult.OK
             End If
         Else

@@ -190,7 +190,7 @@ Public Class frmInfo
             ' and this only confirms an overwrite.
             If System.IO.File.Exists(DirectoryBox.Text & "\" & FileNameBox.Text & ".cnc") Then
 
-                If MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), FileNameBox.Text), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), FileNameBox.Text), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 
                 Else
                     Exit Sub
@@ -434,7 +434,7 @@ Public Class frmInfo
                 ' OrElse short-circuits, so the overwrite prompt appears only for files that
                 ' already exist. Answering No skips just that part.
                 If Not System.IO.File.Exists(cFilename & "\" & nparse.qd(0) & ".cnc") OrElse _
-                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 
                     System.IO.File.WriteAllText(cFilename & "\" & nparse.qd(0) & ".cnc", FF)
                     HasChanged = True
@@ -455,7 +455,7 @@ Public Class frmInfo
                 Dim nparse As New LocalizedText.LineList(FF)
                 nparse.qd(mLanguage)
                 If Not System.IO.File.Exists(Me.DirectoryBox.Text & "\" & nparse.qd(0) & ".cnc") OrElse _
-                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     System.IO.File.WriteAllText(Me.DirectoryBox.Text & "\" & nparse.qd(0) & ".cnc", FF)
                     HasChanged = True
                 End If

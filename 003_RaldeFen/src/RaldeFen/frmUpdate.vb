@@ -19,7 +19,7 @@ Public Class frmUpdate
 
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         If DontShowAgainCheck.Checked Then
-            oIni.WriteBool("updates.rss", "update1", False)
+            oIni.WriteBool("updates.rss", "update1", True)
         End If
 
         Me.Close()
