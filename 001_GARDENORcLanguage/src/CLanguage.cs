@@ -5,12 +5,12 @@ using System.Text;
 using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using DevComponents.DotNetBar;
+using Force.Crc32;
 using Microsoft.VisualBasic;
 using Settings;
 using ButtonItem = DevComponents.DotNetBar.ButtonItem;
 using ComboBox = System.Windows.Forms.ComboBox;
 using ContextMenu = System.Windows.Forms.ContextMenu;
-using Crc32 = Force.Crc32.Crc32Algorithm;
 using ContextMenuStrip = System.Windows.Forms.ContextMenuStrip;
 using Control = System.Windows.Forms.Control;
 using ExpandablePanel = DevComponents.DotNetBar.ExpandablePanel;
@@ -677,19 +677,7 @@ namespace GARDENOR.cLanguage
 
         private uint GetCrc32(string data)
         {
-            uint value;
-            var hex = Crc32.Compute(Encoding.Default.GetBytes(data));
-            var nHash = Convert.ToInt32(hex.ToString("X"), 16);
-            try
-            {
-                value = (uint) nHash;
-            }
-            catch (Exception)
-            {
-                value = 0;
-            }
-
-            return value;
+            return Crc32Algorithm.Compute(Encoding.Default.GetBytes(data));
         }
 
         private string CompactString(string s)
