@@ -83,18 +83,18 @@ namespace GARDENOR.cLanguage
 
         public bool Translate(ToolStripItemCollection obj, Control root)
         {
-            foreach (var MenuItemItem in obj)
-                if (MenuItemItem.GetType() == typeof(ToolStripMenuItem))
+            foreach (var item in obj)
+                if (item.GetType() == typeof(ToolStripMenuItem))
                 {
-                    var MenuItem = (ToolStripMenuItem) MenuItemItem;
-                    _setting?.LoadCaptionEx(MenuItem.Name, MenuItem, root.Name, MenuItem.Text);
-                    if (MenuItem.HasDropDownItems) Translate(MenuItem.DropDownItems, root);
+                    var menuItem = (ToolStripMenuItem) item;
+                    _setting?.LoadCaptionEx(menuItem.Name, menuItem, root.Name, menuItem.Text);
+                    if (menuItem.HasDropDownItems) Translate(menuItem.DropDownItems, root);
                 }
-                else if (MenuItemItem is ToolStripDropDownItem)
+                else if (item is ToolStripDropDownItem)
                 {
-                    var MenuItem = (ToolStripDropDownItem) MenuItemItem;
-                    _setting?.LoadCaptionEx(MenuItem.Name, MenuItem, root.Name, MenuItem.Text);
-                    if (MenuItem.HasDropDownItems) Translate(MenuItem.DropDownItems, root);
+                    var menuItem = (ToolStripDropDownItem) item;
+                    _setting?.LoadCaptionEx(menuItem.Name, menuItem, root.Name, menuItem.Text);
+                    if (menuItem.HasDropDownItems) Translate(menuItem.DropDownItems, root);
                 }
 
             return true;
@@ -140,9 +140,8 @@ namespace GARDENOR.cLanguage
         {
             if (obj.GetType() == typeof(ContextMenu))
             {
-                var menu = obj;
-                Translate(menu.MenuItems, root);
-                _setting?.LoadCaptionEx(menu.Name, obj, root.Name, menu.Name);
+                Translate(obj.MenuItems, root);
+                _setting?.LoadCaptionEx(obj.Name, obj, root.Name, obj.Name);
             }
 
             return true;
@@ -165,8 +164,7 @@ namespace GARDENOR.cLanguage
         {
             if (obj.GetType() == typeof(MenuItem))
             {
-                var mi = obj;
-                _setting?.LoadCaptionEx(mi.Name, obj, root.Name, mi.Name);
+                _setting?.LoadCaptionEx(obj.Name, obj, root.Name, obj.Name);
             }
 
             return true;
@@ -350,7 +348,7 @@ namespace GARDENOR.cLanguage
         private void CLanguage_Click(object sender, EventArgs e)
         {
             var obj = (Control) sender;
-            var root = ((Control) sender).Parent;
+            var root = obj.Parent;
             var sName = obj.Name;
             var sNameRoot = "";
             if (root == null)
@@ -369,11 +367,11 @@ namespace GARDENOR.cLanguage
             if (!string.IsNullOrEmpty(sNameRoot))
                 if (obj != null)
                 {
-                    var i = Interaction.InputBox("Enter new text for " + obj.Name + ":", obj.Name, obj.Text);
-                    if (!String.IsNullOrEmpty(i))
+                    var text = Interaction.InputBox("Enter new text for " + obj.Name + ":", obj.Name, obj.Text);
+                    if (!String.IsNullOrEmpty(text))
                     {
-                        obj.Text = i;
-                        _setting.WriteString(sNameRoot, sName, i);
+                        obj.Text = text;
+                        _setting.WriteString(sNameRoot, sName, text);
                     }
                 }
         }
@@ -403,22 +401,22 @@ namespace GARDENOR.cLanguage
 
         public bool MakeTemplate(ToolStripItemCollection obj, Control root)
         {
-            foreach (var MenuItemItem in obj)
-                if (MenuItemItem.GetType() == typeof(ToolStripMenuItem))
+            foreach (var item in obj)
+                if (item.GetType() == typeof(ToolStripMenuItem))
                 {
-                    var MenuItem = (ToolStripMenuItem) MenuItemItem;
+                    var menuItem = (ToolStripMenuItem) item;
                     if (_setting != null)
                     {
-                        _setting.SaveCaption(MenuItem.Name, MenuItem, root.Name);
-                        _setting.WriteString(root.Name, MenuItem.Name + ".tooltip", MenuItem.ToolTipText);
+                        _setting.SaveCaption(menuItem.Name, menuItem, root.Name);
+                        _setting.WriteString(root.Name, menuItem.Name + ".tooltip", menuItem.ToolTipText);
                     }
-                    if (MenuItem.HasDropDownItems) MakeTemplate(MenuItem.DropDownItems, root);
+                    if (menuItem.HasDropDownItems) MakeTemplate(menuItem.DropDownItems, root);
                 }
-                else if (MenuItemItem is ToolStripDropDownItem)
+                else if (item is ToolStripDropDownItem)
                 {
-                    var MenuItem = (ToolStripDropDownItem) MenuItemItem;
-                    _setting?.SaveCaption(MenuItem.Name, MenuItem, root.Name);
-                    if (MenuItem.HasDropDownItems) MakeTemplate(MenuItem.DropDownItems, root);
+                    var menuItem = (ToolStripDropDownItem) item;
+                    _setting?.SaveCaption(menuItem.Name, menuItem, root.Name);
+                    if (menuItem.HasDropDownItems) MakeTemplate(menuItem.DropDownItems, root);
                 }
 
             return true;
