@@ -196,15 +196,14 @@ namespace RaldeFen {
         /// passes that null back in, so every later entry fails too.
         /// </summary>
         private TreeNode AddOnlineDir(int level, string title, string path, TreeNode lastnode) {
-            TreeNode n3 = (TreeNode)lastnode;
+            TreeNode n3 = lastnode;
             TreeNode n;
             HelpInfo tag;
             try {
                 while (((HelpInfo)n3.Tag).level >= level) {
                     n3 = n3.Parent;
                 }
-                string name = title;
-                n = n3.Nodes.Add(name);
+                n = n3.Nodes.Add(title);
                 n.ImageIndex = 1;
                 n.SelectedImageIndex = 2;
                 tag.RealName = path;
