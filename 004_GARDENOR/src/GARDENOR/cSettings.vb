@@ -5,8 +5,8 @@ Imports System.Windows.Forms
 
 Namespace GARDENOR
 ''' <summary>
-''' Wraps cIni behind a store type. mType starts as Ini, the first enum member, so INI storage is
-''' the default. Every call builds a new cIni on Path, so a changed Path applies from the next call
+''' Wraps Settings.Ini behind a store type. mType starts as Ini, the first enum member, so INI storage is
+''' the default. Every call builds a new Settings.Ini on Path, so a changed Path applies from the next call
 ''' on.
 ''' </summary>
 Public Class cSettings
@@ -63,7 +63,7 @@ Public Class cSettings
     Public Function WriteString(ByVal sSection As String, ByVal sParameter As String, ByVal sValue As String) As Boolean
         Select Case mType
             Case SettingsType.Ini
-                Dim iSetting = New cIni(mPath)
+                Dim iSetting = New Settings.Ini(mPath)
                 iSetting.WriteString(sSection, sParameter, sValue)
                 Exit Select
         End Select
@@ -74,7 +74,7 @@ Public Class cSettings
     Public Function WriteInteger(ByVal sSection As String, ByVal sParameter As String, sValue As Integer) As Boolean
         Select Case mType
             Case SettingsType.Ini
-                Dim iSetting = New cIni(mPath)
+                Dim iSetting = New Settings.Ini(mPath)
                 iSetting.WriteInteger(sSection, sParameter, sValue)
                 Exit Select
 
@@ -86,7 +86,7 @@ Public Class cSettings
     Public Function WriteBool(ByVal sSection As String, ByVal sParameter As String, sValue As Boolean) As Boolean
         Select Case mType
             Case SettingsType.Ini
-                Dim iSetting = New cIni(mPath)
+                Dim iSetting = New Settings.Ini(mPath)
                 iSetting.WriteBool(sSection, sParameter, sValue)
                 Exit Select
 
@@ -103,8 +103,8 @@ Public Class cSettings
         Dim sOut As String
         Select Case mType
             Case SettingsType.Ini
-                ' The Unicode flag is passed to cIni only for string and section reads.
-                Dim iSetting = New cIni(mPath) With {
+                ' The Unicode flag is passed to Settings.Ini only for string and section reads.
+                Dim iSetting = New Settings.Ini(mPath) With {
                     .UniCode = Unicode
                 }
                 sOut = iSetting.GetString(sSection, sParameter, sDefault)
@@ -126,7 +126,7 @@ Public Class cSettings
         Dim IntOut As Integer
         Select Case mType
             Case SettingsType.Ini
-                Dim iSetting = New cIni(mPath)
+                Dim iSetting = New Settings.Ini(mPath)
                 IntOut = iSetting.ReadInteger(sSection, sParameter, iDefault)
                 Exit Select
 
@@ -142,7 +142,7 @@ Public Class cSettings
         Dim bOut As Boolean
         Select Case mType
             Case SettingsType.Ini
-                Dim iSetting = New cIni(mPath)
+                Dim iSetting = New Settings.Ini(mPath)
                 ' Booleans are stored as integers. CInt(True) is -1 and CInt(False) is 0, and
                 ' CBool turns any nonzero value into True, so a stored "1" or "-1" both read back
                 ' as checked.
@@ -162,7 +162,7 @@ Public Class cSettings
     ''' </summary>
     Public Function ReadSection(ByVal sSection As String) As String(,)
         Dim sOut As Array
-        Dim iSec = New cIni(mPath) With {
+        Dim iSec = New Settings.Ini(mPath) With {
             .UniCode = Unicode
         }
         sOut = iSec.GetSection(sSection)
@@ -172,7 +172,7 @@ Public Class cSettings
     End Function
 
     Public Function ReadSections() As String()
-        Dim iSec = New cIni(mPath) With {
+        Dim iSec = New Settings.Ini(mPath) With {
             .UniCode = Unicode
         }
         Dim aList As ArrayList = New ArrayList(iSec.GetSections())
@@ -288,8 +288,7 @@ Public Class cSettings
                 ' A stored value that matches an item, ignoring case, selects that item. Otherwise
                 ' it is shown as free text.
                 If Not SelectInCombo(c, s) Then
-                    Dim cb As ComboBox = oControl
-                    cb.Text = ReadString(sSection, sSetting, sDefault)
+                    c.Text = ReadString(sSection, sSetting, sDefault)
                 End If
             ElseIf TypeOf oControl Is ToolStripMenuItem Then
                 Dim tsmi As ToolStripMenuItem = oControl
