@@ -42,8 +42,8 @@ namespace Settings
             if (encoding == null)
                 encoding = Encoding.UTF8;
 
-            using (var csv = new FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
-            using (var sr = new StreamReader(csv, encoding))
+            using (var stream = new FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            using (var sr = new StreamReader(stream, encoding))
             {
                 List<string> file = new List<string>();
                 while (!sr.EndOfStream)
