@@ -5,7 +5,6 @@ Option Strict On
 Imports System
 Imports System.Xml
 Imports System.Drawing
-Imports Item = GARDENOR.cLanguage.CLanguage.Item
 
 
 #End Region
