@@ -10,7 +10,7 @@ Partial Public Class frmMain
 
     Private Sub FileManager_Paste(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If My.Computer.Clipboard.ContainsFileDropList Then
-            Dim dao As IDataObject = My.Computer.Clipboard.GetDataObject
+            Dim clipboardData As IDataObject = My.Computer.Clipboard.GetDataObject
 
             'Get original control position
             Dim gPoint As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
@@ -20,14 +20,14 @@ Partial Public Class frmMain
 
             Dim filePath As String = String.Empty
 
-            If dao.GetDataPresent(DataFormats.FileDrop) Then
+            If clipboardData.GetDataPresent(DataFormats.FileDrop) Then
                 Dim i As Integer
                 ' The trailing separator lets each file name be appended directly, e.g. "D:\Prog"
                 ' becomes "D:\Prog\P1.prg".
                 Dim DropPath As String = wb.CurrentPath() & Path.DirectorySeparatorChar
 
                 ' Copy is the default until the clipboard drop effect is read.
-                ScanType = DropMode.Copy
+                PasteMode = DropMode.Copy
 
                 'retrieve the mode of drop
                 Dim bt(3) As Byte
@@ -41,10 +41,10 @@ Partial Public Class frmMain
                 Select Case bt(0)
                     'Move=2
                     Case 2
-                        ScanType = DropMode.Move
+                        PasteMode = DropMode.Move
                         'Copy=5
                     Case 5
-                        ScanType = DropMode.Copy
+                        PasteMode = DropMode.Copy
                     Case Else
                         ' Any other drop effect ends the paste and no file is touched.
                         Exit Sub
@@ -53,14 +53,14 @@ Partial Public Class frmMain
                 Try
                     If DropPath <> String.Empty Then
 
-                        Dim filesPasted() As String = CType(dao.GetData(DataFormats.FileDrop), String())
+                        Dim filesPasted() As String = CType(clipboardData.GetData(DataFormats.FileDrop), String())
                         For i = 0 To filesPasted.Length - 1
                             filePath = filesPasted(i)
                             ' Files whose target path equals their source are skipped, compared
                             ' case-insensitively. Pasting into the folder they came from would
                             ' otherwise copy a file onto itself.
                             If Not filesPasted(i).ToLower = (DropPath & Path.GetFileName(filesPasted(i))).ToLower Then
-                                Select Case ScanType
+                                Select Case PasteMode
                                     Case DropMode.Move
                                         ' AllDialogs shows the shell progress and overwrite
                                         ' prompts. DoNothing means a user cancel returns quietly
@@ -81,7 +81,7 @@ Partial Public Class frmMain
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
 
-                Select Case ScanType
+                Select Case PasteMode
                     Case DropMode.Copy
                         wb.RefreshList(False)
                         ' filePath holds the last path in the clipboard list, so only that file is
@@ -113,7 +113,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub FileManager_PasteVersion(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If My.Computer.Clipboard.ContainsFileDropList Then
-            Dim dao As IDataObject = My.Computer.Clipboard.GetDataObject
+            Dim clipboardData As IDataObject = My.Computer.Clipboard.GetDataObject
 
             'Get original control position
             Dim gPoint As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
@@ -121,11 +121,11 @@ Partial Public Class frmMain
             'Convert it to client location
             wb.PointToClient(gPoint)
 
-            If dao.GetDataPresent(DataFormats.FileDrop) Then
+            If clipboardData.GetDataPresent(DataFormats.FileDrop) Then
                 Dim i As Integer
                 Dim DropPath As String = wb.CurrentPath() & Path.DirectorySeparatorChar
 
-                ScanType = DropMode.Copy
+                PasteMode = DropMode.Copy
 
                 'retrieve the mode of drop
                 Dim bt(3) As Byte
@@ -136,21 +136,21 @@ Partial Public Class frmMain
                 Select Case bt(0)
                     'Move=2
                     Case 2
-                        ScanType = DropMode.Move
+                        PasteMode = DropMode.Move
                         'Copy=5
                     Case 5
-                        ScanType = DropMode.Copy
+                        PasteMode = DropMode.Copy
                     Case Else
                         Exit Sub
                 End Select
 
                 If DropPath <> String.Empty Then
 
-                    Dim filesPasted() As String = CType(dao.GetData(DataFormats.FileDrop), String())
+                    Dim filesPasted() As String = CType(clipboardData.GetData(DataFormats.FileDrop), String())
                     For i = 0 To filesPasted.Length - 1
                         ' As in FileManager_Paste, a file is not pasted onto itself.
                         If Not filesPasted(i).ToLower = (DropPath & Path.GetFileName(filesPasted(i))).ToLower Then
-                            Select Case ScanType
+                            Select Case PasteMode
                                 Case DropMode.Move
                                     My.Computer.FileSystem.MoveFile(filesPasted(i), DropPath & Path.GetFileName(filesPasted(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
 
@@ -162,7 +162,7 @@ Partial Public Class frmMain
                     Next
                 End If
 
-                Select Case ScanType
+                Select Case PasteMode
                     Case DropMode.Copy
                         wb.RefreshList(False)
                     Case DropMode.Move
@@ -177,7 +177,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub FileManager_EditEx(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim SelectMazakNumber As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\CONNECT.EXE"
+        Dim connectProgram As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\CONNECT.EXE"
         ' GetTempFileName creates an empty file. It is deleted at the end whatever the tool
         ' returns.
         Dim DataFileName As String = System.IO.Path.GetTempFileName()
@@ -185,7 +185,7 @@ Partial Public Class frmMain
         Dim proc As Process = Nothing
         ' Describe the program to run: filename and arguments.
         start_info = New ProcessStartInfo()
-        start_info.FileName = SelectMazakNumber
+        start_info.FileName = connectProgram
         ' The "runas" verb asks for elevation and only takes effect with UseShellExecute set to
         ' True. If the user declines, Process.Start throws and proc stays Nothing.
         start_info.Verb = "runas"
@@ -196,10 +196,10 @@ Partial Public Class frmMain
         start_info.WindowStyle = ProcessWindowStyle.Normal
         start_info.UseShellExecute = True
 
-        Dim Frm As frmSelectMazak = New frmSelectMazak
+        Dim machineDialog As frmSelectMazak = New frmSelectMazak
         ' The machine choice is made before the tool starts. Its value is later passed to the
         ' converter as the third parameter.
-        Dim IRetValue As Integer = Frm.ShowDialog2()
+        Dim machineType As Integer = machineDialog.ShowDialog2()
 
         Try
             proc = Process.Start(start_info)
@@ -226,14 +226,14 @@ Partial Public Class frmMain
                 ' not set.
                 OutDataFileName.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
                 If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    Dim DF As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
+                    Dim exportJob As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
                     Me.Cursor = Cursors.WaitCursor
-                    DF.AddParameter(DataFileName)
-                    DF.SetTargetFile(OutDataFileName.FileName)
-                    DF.AddParameter(IRetValue)
-                    DF.SetExtension(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
+                    exportJob.AddParameter(DataFileName)
+                    exportJob.SetTargetFile(OutDataFileName.FileName)
+                    exportJob.AddParameter(machineType)
+                    exportJob.SetExtension(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
                     ' DoWork runs on the UI thread, so the wait cursor stays until it returns.
-                    DF.Show()
+                    exportJob.Show()
                     Me.Cursor = Cursors.Default
                 End If
             End If
@@ -251,13 +251,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ButtonItemReceiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim SelectMazakNumber As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\CONNECT.EXE"
+        Dim connectProgram As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\CONNECT.EXE"
         Dim DataFileName As String = System.IO.Path.GetTempFileName()
         Dim start_info As ProcessStartInfo
         Dim proc As Process = Nothing
         ' Describe the program to run: filename and arguments.
         start_info = New ProcessStartInfo()
-        start_info.FileName = SelectMazakNumber
+        start_info.FileName = connectProgram
         start_info.Verb = "runas"
         start_info.Arguments = """" & DataFileName & """"
 
@@ -309,10 +309,10 @@ Partial Public Class frmMain
     Private Sub ButtonItemEditSCRIPTConverter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim OutDataFileName As New OpenFileDialog
 
-        Dim Frm As frmSelectMazak = New frmSelectMazak
+        Dim machineDialog As frmSelectMazak = New frmSelectMazak
         ' The machine choice is asked before the input file, and its value goes to the converter
         ' as the third parameter.
-        Dim IRetValue As Integer = Frm.ShowDialog2()
+        Dim machineType As Integer = machineDialog.ShowDialog2()
         OutDataFileName.FileName = String.Empty
         OutDataFileName.Filter = "InDataFile|*.pin"
         OutDataFileName.DefaultExt = ".pin"
@@ -325,13 +325,13 @@ Partial Public Class frmMain
             OutDataFileName2.Filter = "OutDataFile|*" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
             OutDataFileName2.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
             If OutDataFileName2.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim DF As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
+                Dim exportJob As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
                 Me.Cursor = Cursors.WaitCursor
-                DF.AddParameter(OutDataFileName.FileName)
-                DF.SetTargetFile(OutDataFileName2.FileName)
-                DF.AddParameter(IRetValue)
-                DF.SetExtension(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
-                DF.Show()
+                exportJob.AddParameter(OutDataFileName.FileName)
+                exportJob.SetTargetFile(OutDataFileName2.FileName)
+                exportJob.AddParameter(machineType)
+                exportJob.SetExtension(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
+                exportJob.Show()
                 Me.Cursor = Cursors.Default
             End If
         End If
@@ -402,7 +402,7 @@ Partial Public Class frmMain
             MainLanguage.Translate(Me, Me)
             MainLanguage.Translate(MenuStrip1, Me)
             MainLanguage.Translate(ribbon, Me)
-            m_VCR.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Settings.ReadString("CONFIG", "Language", "") & ".lng")
+            m_FileConverter.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Settings.ReadString("CONFIG", "Language", "") & ".lng")
 
             icFetch.Text = MainLanguage.GetText("SELECT_TOOLS", "PEN", "Pen")
             ribbon.SystemText.MaximizeRibbonText = MainLanguage.GetText("SELECT_TOOLS", "MaximizeRibbon", "Maximize the Ribbon")

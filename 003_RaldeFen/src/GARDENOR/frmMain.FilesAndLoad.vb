@@ -38,8 +38,8 @@ Partial Public Class frmMain
             If DetectedFormat = LocalizedText.MachineType.Unknown Then DetectedFormat = LocalizedText.GetMachineType(CurrentMachine.ReadString(StringPool.Decode(-1020368039), StringPool.Decode(-1020370502), StringPool.Decode(-1020392754)))
             ' The lister gets the current language file before listing, so its column texts match
             ' the interface. This is skipped when no translator exists.
-            If MainLanguage IsNot Nothing Then m_VCR.LanguageFile(MainLanguage.GetLanguageFile())
-            m_VCR.LoadData(tmpPath, DetectedFormat, arrName, arrAttributes, arrSize, arrFileTime, arrRatio)
+            If MainLanguage IsNot Nothing Then m_FileConverter.LanguageFile(MainLanguage.GetLanguageFile())
+            m_FileConverter.LoadData(tmpPath, DetectedFormat, arrName, arrAttributes, arrSize, arrFileTime, arrRatio)
             Extension = System.IO.Path.GetExtension(filename)
             ' For this one extension, the attribute column of the first row is replaced by a
             ' preview of the temp copy.
@@ -107,9 +107,9 @@ Partial Public Class frmMain
                     'Demoversion
                     If Demo = True Then MsgBox(StringPool.Decode(-1020366684), MsgBoxStyle.Information)
 
-                    Dim Check As New RaldeFen.ExportForm(RaldeFen.frmMain.SettingsPath() & StringPool.Decode(-1020388232) & cmbMachines.Text & StringPool.Decode(-1020366794), Nothing)
+                    Dim exportForm As New RaldeFen.ExportForm(RaldeFen.frmMain.SettingsPath() & StringPool.Decode(-1020388232) & cmbMachines.Text & StringPool.Decode(-1020366794), Nothing)
 
-                    If Check.DialogResult <> System.Windows.Forms.DialogResult.Abort Then
+                    If exportForm.DialogResult <> System.Windows.Forms.DialogResult.Abort Then
                         Dim bintmpFile As String = IO.Path.GetTempFileName
                         Dim FileName As String = wb.CurrentFile()
                         ' In demo mode the selected file is always replaced by one fixed file in
@@ -120,24 +120,24 @@ Partial Public Class frmMain
                         LocalizedText.CreateUtf8File(FileName, bintmpFile)
 
                         'Testen, ob Datei geöffnet werden darf
-                        If m_VCR.IsValid(bintmpFile, DetectedFormat) = False Then
+                        If m_FileConverter.IsValid(bintmpFile, DetectedFormat) = False Then
                             ' A failed test is not final: Yes goes on with the same temp copy, No
                             ' cancels the open.
                             If MsgBox(MainLanguage.GetText(StringPool.Decode(-1020366831), StringPool.Decode(-1020366738)), MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
                                 File.Delete(bintmpFile)
-                                Check.Dispose()
+                                exportForm.Dispose()
                                 Exit Sub
                             End If
                         End If
                         ' The dialog is shown only when ReplaceFile reports success.
-                        If Check.PrepareExport(bintmpFile, FileName) = True Then Check.ShowDialog()
+                        If exportForm.PrepareExport(bintmpFile, FileName) = True Then exportForm.ShowDialog()
                         Try
                             If File.Exists(bintmpFile) Then File.Delete(bintmpFile)
                         Catch ex As Exception
                             CleanupList.Add(bintmpFile)
                         End Try
                     End If
-                    Check.Dispose()
+                    exportForm.Dispose()
             End Select
         End If
     End Sub
@@ -179,14 +179,14 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            Dim Check As New RaldeFen.ExportForm(RaldeFen.frmMain.SettingsPath() & StringPool.Decode(-1020388232) & cmbMachines.Text & StringPool.Decode(-1020366794), Nothing)
+            Dim exportForm As New RaldeFen.ExportForm(RaldeFen.frmMain.SettingsPath() & StringPool.Decode(-1020388232) & cmbMachines.Text & StringPool.Decode(-1020366794), Nothing)
 
             If Demo = True Then MsgBox(StringPool.Decode(-1020366553), MsgBoxStyle.Information)
             Dim tmpPath As String = IO.Path.GetTempFileName
-            If Check.Mount(tmpPath, MainLanguage.GetText(StringPool.Decode(-1020366151), StringPool.Decode(-1020366201))) = True Then
-                If Check.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If exportForm.Mount(tmpPath, MainLanguage.GetText(StringPool.Decode(-1020366151), StringPool.Decode(-1020366201))) = True Then
+                If exportForm.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Dim newInfo As frmInfo
-                    Dim TextStr As String = Check.GetFileName()
+                    Dim newName As String = exportForm.GetFileName()
                     Dim newFormat As LocalizedText.MachineType = LocalizedText.DetectMachineType(tmpPath)
                     ' A mismatch between the expected and the produced format only warns. The new
                     ' archive is still offered for saving.
@@ -194,11 +194,11 @@ Partial Public Class frmMain
                         MsgBox(MainLanguage.GetText(StringPool.Decode(-1020366188), StringPool.Decode(-1020366102) & LocalizedText.MachineTypeName(format) & StringPool.Decode(-1020366288) & LocalizedText.MachineTypeName(newFormat) & StringPool.Decode(-1020366280)), MsgBoxStyle.Exclamation, StringPool.Decode(-1020366225))
                     End If
                     ' Numeric names are normalised through CLng, for example "0042" becomes "42".
-                    If CurrentMachine.Setting(StringPool.Decode(-1020366211), True) AndAlso IsNumeric(TextStr) Then TextStr = CStr(CLng(TextStr))
+                    If CurrentMachine.Setting(StringPool.Decode(-1020366211), True) AndAlso IsNumeric(newName) Then newName = CStr(CLng(newName))
                     ' A date-based name replaces the typed one when the setting and the dialog's
                     ' date option are both on. An empty name also falls back to it.
-                    If CurrentMachine.Setting(StringPool.Decode(-1020366250), True) AndAlso Check.NeedsNewName() Then TextStr = LocalizedText.GetNewNameForFile(cmbMachines.Text, #1/1/1974#)
-                    If TextStr = String.Empty Then TextStr = LocalizedText.GetNewNameForFile(cmbMachines.Text, #1/1/1974#)
+                    If CurrentMachine.Setting(StringPool.Decode(-1020366250), True) AndAlso exportForm.NeedsNewName() Then newName = LocalizedText.GetNewNameForFile(cmbMachines.Text, #1/1/1974#)
+                    If newName = String.Empty Then newName = LocalizedText.GetNewNameForFile(cmbMachines.Text, #1/1/1974#)
                     newInfo = New frmInfo
                     newInfo.btnBrowse.Enabled = True
                     newInfo.TempFileName = tmpPath
@@ -210,7 +210,7 @@ Partial Public Class frmMain
                         newInfo.txtFilename.Enabled = False
                         newInfo.txtLocation.Enabled = False
                     Else
-                        newInfo.txtFilename.Text = TextStr
+                        newInfo.txtFilename.Text = newName
                         newInfo.txtLocation.Text = expTree.SelectPath
                     End If
                     ' Size and date shown are those of the temp archive.
@@ -264,9 +264,9 @@ Partial Public Class frmMain
             Catch ex As Exception
                 CleanupList.Add(tmpPath)
             End Try
-            ' Check is disposed on every path that reaches here. The early exits above return
+            ' exportForm is disposed on every path that reaches here. The early exits above return
             ' before it is created.
-            Check.Dispose()
+            exportForm.Dispose()
         End If
 
     End Sub
@@ -306,9 +306,9 @@ Partial Public Class frmMain
 #Region " Application settings "
 
     Private Sub ShowSettings(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim newEinstell As New frmSettings
-        newEinstell.SelectedMachine = cmbMachines.Text
-        newEinstell.ShowDialog()
+        Dim settingsForm As New frmSettings
+        settingsForm.SelectedMachine = cmbMachines.Text
+        settingsForm.ShowDialog()
         ' FillMenu runs again after the dialog closes, so the menu reflects any settings changed
         ' there.
         AddMachines()
@@ -396,7 +396,7 @@ Partial Public Class frmMain
             MainLanguage.Translate(Me.mnuLst, Me)
             MainLanguage.Translate(Me.EditToolStripMenuItem, Me)
             MainLanguage.Translate(Me.mnuOpen, Me)
-            m_VCR.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & StringPool.Decode(-1020388232) & Settings.ReadString(StringPool.Decode(-1020368039), StringPool.Decode(-1020367705), String.Empty) & StringPool.Decode(-1020367740))
+            m_FileConverter.LanguageFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & StringPool.Decode(-1020388232) & Settings.ReadString(StringPool.Decode(-1020368039), StringPool.Decode(-1020367705), String.Empty) & StringPool.Decode(-1020367740))
             icFetch.Text = MainLanguage.GetText(StringPool.Decode(-1020365969), StringPool.Decode(-1020365955), StringPool.Decode(-1020366004))
             ribbon.SystemText.MaximizeRibbonText = MainLanguage.GetText(StringPool.Decode(-1020365969), StringPool.Decode(-1020365990), StringPool.Decode(-1020365645))
             ribbon.SystemText.MinimizeRibbonText = MainLanguage.GetText(StringPool.Decode(-1020365969), StringPool.Decode(-1020365676), StringPool.Decode(-1020365587))

@@ -11,7 +11,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Holds the mode of the last paste, taken from the clipboard drop effect.
     ''' </summary>
-    Private ScanType As DropMode = DropMode.DataGet
+    Private PasteMode As DropMode = DropMode.DataGet
     Public Demo As Boolean = False
     Public DemoWeb As Boolean = False
     Public Settings As cSettings
@@ -20,7 +20,7 @@ Partial Public Class frmMain
     Private MainLanguage As cLanguage.CLanguage = New cLanguage.CLanguage
     Dim bIsUnzipped As Boolean = False
     Dim bIsDisker As Boolean = False
-    Dim m_VCR As LocalizedText = New LocalizedText(String.Empty)
+    Dim m_FileConverter As LocalizedText = New LocalizedText(String.Empty)
     Dim m_bIsFilterSet As Boolean = False
 
 #End Region
