@@ -114,7 +114,7 @@ Public Class frmInfo
     ''' </summary>
     Private Sub frmInfo_Saving(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If TempFileName = String.Empty Then
-            Dim FNE As String = String.Empty
+            Dim renamedFile As String = String.Empty
 
             If Not MovedFrom = String.Empty AndAlso File.Exists(MovedFrom & "\" & txtFileName.Text & System.IO.Path.GetExtension(OrgFileName)) Then
                 MsgBox(oLeng.GetText("FileAlreadyExistShort", "File already exists"), MsgBoxStyle.Exclamation)
@@ -126,14 +126,14 @@ Public Class frmInfo
                 Dim Ext As String = System.IO.Path.GetExtension(OrgFileName)
                 ' The original extension is kept, so "C:\Jobs\a.log" renamed to "b" becomes
                 ' "C:\Jobs\b.log", not the ".xml" path that Filename reports.
-                FNE = System.IO.Path.GetDirectoryName(OrgFileName) & "\" & txtFileName.Text & Ext
-                If File.Exists(FNE) Then
+                renamedFile = System.IO.Path.GetDirectoryName(OrgFileName) & "\" & txtFileName.Text & Ext
+                If File.Exists(renamedFile) Then
                     MsgBox(oLeng.GetText("FileAlreadyExistShort", "File already exists"), MsgBoxStyle.Exclamation)
                     HasChanged = False
                     Exit Sub
                 Else
-                    File.Move(OrgFileName, FNE)
-                    OrgFileName = FNE
+                    File.Move(OrgFileName, renamedFile)
+                    OrgFileName = renamedFile
                     HasChanged = True
                 End If
             End If
@@ -141,8 +141,8 @@ Public Class frmInfo
             ' The move takes the renamed path when a rename ran; otherwise the unchanged name with
             ' the original extension.
             If Not MovedFrom = String.Empty Then
-                If Not FNE = String.Empty Then
-                    File.Move(FNE, MovedFrom & "\" & System.IO.Path.GetFileName(FNE))
+                If Not renamedFile = String.Empty Then
+                    File.Move(renamedFile, MovedFrom & "\" & System.IO.Path.GetFileName(renamedFile))
                 Else
                     Dim Ext As String = System.IO.Path.GetExtension(OrgFileName)
                     File.Move(OrgFileName, MovedFrom & "\" & txtFileName.Text & Ext)
@@ -232,11 +232,11 @@ Public Class frmInfo
     End Sub
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
-        Dim Frm As New frmBrowse
-        Frm.Path = txtLocation.Text
-        Frm.Filename = txtFileName.Text & ".xml"
-        If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtFileName.Text = IO.Path.GetFileNameWithoutExtension(Frm.Filename)
+        Dim browseForm As New frmBrowse
+        browseForm.Path = txtLocation.Text
+        browseForm.Filename = txtFileName.Text & ".xml"
+        If browseForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            txtFileName.Text = IO.Path.GetFileNameWithoutExtension(browseForm.Filename)
             UpdateInfo()
         End If
     End Sub
@@ -264,7 +264,7 @@ Public Class frmInfo
     ''' standard-format temp copy.
     ''' </summary>
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click, lvDetails.DoubleClick
-        Dim Frm As New frmView
+        Dim viewForm As New frmView
         Dim sFile As String
         Dim tFile As String = IO.Path.GetTempFileName
 
@@ -275,7 +275,7 @@ Public Class frmInfo
         End If
 
         If Program.ShowSplash Then
-            Frm.Chop = True
+            viewForm.Chop = True
         End If
 
         LocalizedText.CreateUtf8File(sFile, tFile)
@@ -284,17 +284,17 @@ Public Class frmInfo
         LocalizedText.GetFileComment(tFile, LocalizedText.MachineType.Unknown)
 
         If iNewFileType = LocalizedText.MachineType.MATRIXMILL Or iNewFileType = LocalizedText.MachineType.SMART Or iNewFileType = LocalizedText.MachineType.Model32Bin Then
-            Frm.Filename = sFile
+            viewForm.Filename = sFile
         Else
-            Frm.Filename = tFile
+            viewForm.Filename = tFile
         End If
 
-        Frm.OrgFilename = txtLocation.Text & "\" & txtFileName.Text & ".xml"
-        Frm.MazakType = LocalizedText.MachineTypeName(iNewFileType)
-        Frm.FileComment = LocalizedText.GetFileComment(sFile, LocalizedText.MachineType.Unknown)
-        Frm.PreviewLanguage = CurrentMachine.Setting("Preview.Language", String.Empty)
-        Frm.Inch = CurrentMachine.Setting("Preview.Inch", False)
-        Frm.Show()
+        viewForm.OrgFilename = txtLocation.Text & "\" & txtFileName.Text & ".xml"
+        viewForm.MazakType = LocalizedText.MachineTypeName(iNewFileType)
+        viewForm.FileComment = LocalizedText.GetFileComment(sFile, LocalizedText.MachineType.Unknown)
+        viewForm.PreviewLanguage = CurrentMachine.Setting("Preview.Language", String.Empty)
+        viewForm.Inch = CurrentMachine.Setting("Preview.Inch", False)
+        viewForm.Show()
         ' The temp file is queued for cleanup, not deleted, because the preview window stays open
         ' after Show returns.
         Program.OpenForms.Add(tFile)
@@ -306,8 +306,8 @@ Public Class frmInfo
             fbdMove.SelectedPath = System.IO.Path.GetDirectoryName(OrgFileName) & "\"
 
             If fbdMove.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim SelPath1 As String = System.IO.Path.GetDirectoryName(System.IO.Path.Combine(fbdMove.SelectedPath, txtFileName.Text))
-                If Not System.IO.Path.GetDirectoryName(OrgFileName).ToLower = SelPath1.ToLower Then
+                Dim selectedFolder As String = System.IO.Path.GetDirectoryName(System.IO.Path.Combine(fbdMove.SelectedPath, txtFileName.Text))
+                If Not System.IO.Path.GetDirectoryName(OrgFileName).ToLower = selectedFolder.ToLower Then
                     ' Choosing a folder moves nothing yet; the move happens in frmInfo_Saving.
                     MovedFrom = fbdMove.SelectedPath
                     txtLocation.Text = fbdMove.SelectedPath
