@@ -132,23 +132,23 @@ Public Class frmSettings
         Next
     End Sub
 
-    Private Sub LoadMsnFile(ByVal cmb As ComboBox, ByVal mID As String)
+    Private Sub LoadMsnFile(ByVal cmb As ComboBox, ByVal iniPath As String)
         cmb.Items.Clear()
         Dim xSim As New SimItem
         cmb.Items.Add(xSim)
 
 
-        If Not Path.GetFileName(mID).ToLower = "defaults.ini" Then
-            mID &= "Defaults.ini"
+        If Not Path.GetFileName(iniPath).ToLower = "defaults.ini" Then
+            iniPath &= "Defaults.ini"
         End If
 
 
-        Dim tmp As New Global.Settings.Ini(mID)
+        Dim defaultsIni As New Global.Settings.Ini(iniPath)
         Dim i As Integer = 1
         Do
-            Dim xSect As String = tmp.GetString("list", i.ToString, String.Empty)
+            Dim xSect As String = defaultsIni.GetString("list", i.ToString, String.Empty)
             If xSect <> String.Empty Then
-                Dim xValue As String = tmp.GetString(xSect, "caption", String.Empty)
+                Dim xValue As String = defaultsIni.GetString(xSect, "caption", String.Empty)
                 xSim = New SimItem
                 xSim.item = xValue
                 xSim.section = xSect

@@ -27,13 +27,13 @@ Public Class frmSplash
         PictureBox2.Image = CType(My.Resources.ResourceManager.GetObject("syledor.de logo 102 erase.gif"), System.Drawing.Bitmap)
         ' The settings file is named after the executable, e.g. app.exe reads
         ' SettingsPath\app.ini.
-        Dim set1 As New cSettings(RaldeFen.frmMain.SettingsPath & "\" & System.IO.Path.GetFileNameWithoutExtension(System.Windows.Forms.Application.ExecutablePath) & ".ini")
+        Dim appSettings As New cSettings(RaldeFen.frmMain.SettingsPath & "\" & System.IO.Path.GetFileNameWithoutExtension(System.Windows.Forms.Application.ExecutablePath) & ".ini")
         wLanguage = New cLanguage.CLanguage
-        Dim file As String = set1.ReadString("Options", "Language", String.Empty)
+        Dim language As String = appSettings.ReadString("Options", "Language", String.Empty)
         ' Translate only when a language is set and differs from the default; an empty entry keeps
         ' the designer texts.
-        If (file <> String.Empty) And (file.ToLower <> "english") Then
-            wLanguage.LanguageFile = (System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & file & ".lng")
+        If (language <> String.Empty) And (language.ToLower <> "english") Then
+            wLanguage.LanguageFile = (System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\" & language & ".lng")
             wLanguage.Translate(Me)
         End If
     End Sub

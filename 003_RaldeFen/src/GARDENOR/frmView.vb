@@ -14,13 +14,13 @@ Public Class frmView
     Public Chop As Boolean = False
 
     Private Sub frmView_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim L As String = AppSettings.ReadString("Options", "Language", String.Empty)
+        Dim language As String = AppSettings.ReadString("Options", "Language", String.Empty)
         ' Translation is skipped when no language is set or it is "none". The language file is
         ' passed on to the view either way.
-        If (L <> String.Empty) And (L.ToLower <> "none") Then
-            myLang.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & L & ".lng"
+        If (language <> String.Empty) And (language.ToLower <> "none") Then
+            myLang.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & language & ".lng"
             myLang.Translate(Me)
-            L = AppSettings.ReadString("Startup", "LANGUAGE_GCODEPRINTHELPER", String.Empty)
+            language = AppSettings.ReadString("Startup", "LANGUAGE_GCODEPRINTHELPER", String.Empty)
         End If
         ' Only view options are set here. The file itself is handed over in Shown, once the wait
         ' label can be painted.
