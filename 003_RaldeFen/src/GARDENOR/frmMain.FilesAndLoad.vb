@@ -382,7 +382,7 @@ Partial Public Class frmMain
         ' path until ChooseFolder assigns one.
         Settings = New cSettings(RaldeFen.frmMain.SettingsPath() & StringPool.Decode(-1020388232) & System.IO.Path.GetFileNameWithoutExtension(System.Windows.Forms.Application.ExecutablePath) & StringPool.Decode(-1020365980))
         CurrentMachine = New cSettings(String.Empty)
-        Settings.SetType = 0
+        Settings.SetType = cSettings.SettingsType.Ini
 
         wb.SetShowCheckBoxes(True)
 
@@ -528,7 +528,7 @@ Partial Public Class frmMain
             Dim DefaultDestination As String = CurrentMachine.ReadString(StringPool.Decode(-1020368039), StringPool.Decode(-1020360549), StringPool.Decode(-1020360470))
             'Hier Destination neuer BrowsePath auswählen
             expTree.RootItem = RootFolder
-            expTree.SelectPath = DefaultDestination.ToString
+            expTree.SelectPath = DefaultDestination
             wb.SetShowHidden(CurrentMachine.ReadString(StringPool.Decode(-1020368039), StringPool.Decode(-1020360453), StringPool.Decode(-1020388643)))
             wb.SetSortColumn(CurrentMachine.ReadString(StringPool.Decode(-1020368039), StringPool.Decode(-1020360497), StringPool.Decode(-1020360668)))
         Catch ex As Exception

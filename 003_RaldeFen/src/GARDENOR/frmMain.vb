@@ -258,7 +258,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ChangeFolder(ByVal Folder As String, ByVal shitem As ExpTreeLib.CShItem)
         ' The cursor is put back to Default at the end, not to whatever it was before.
-        Dim c As Cursor = Cursors.Default
         Cursor.Current = Cursors.WaitCursor
         wb.ClearItems()
         ' Forces a repaint before the possibly slow extraction below. Otherwise stale content
@@ -316,7 +315,7 @@ Partial Public Class frmMain
         lvDetails.Items.Clear()
 
 
-        Cursor.Current = c
+        Cursor.Current = Cursors.Default
 
         ' Runs last so the info section reflects the final enabled state and folder.
         UpdateUI()
