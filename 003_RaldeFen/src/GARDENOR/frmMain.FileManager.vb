@@ -217,19 +217,19 @@ Partial Public Class frmMain
             ' Only exit code 1 leads to saving. Any other code, or a failed start, skips straight
             ' to cleanup.
             If proc.ExitCode = 1 Then
-                Dim OutDataFileName As New SaveFileDialog
-                OutDataFileName.InitialDirectory = expTree.SelectPath
+                Dim saveDialog As New SaveFileDialog
+                saveDialog.InitialDirectory = expTree.SelectPath
 
-                OutDataFileName.FileName = "Pugin_List"
-                OutDataFileName.Filter = "OutDataFile|*" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+                saveDialog.FileName = "Pugin_List"
+                saveDialog.Filter = "OutDataFile|*" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
                 ' DataFileType comes from the CONFIG section and falls back to ".dat" when it is
                 ' not set.
-                OutDataFileName.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
-                If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                saveDialog.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+                If saveDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     Dim exportJob As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
                     Me.Cursor = Cursors.WaitCursor
                     exportJob.AddParameter(DataFileName)
-                    exportJob.SetTargetFile(OutDataFileName.FileName)
+                    exportJob.SetTargetFile(saveDialog.FileName)
                     exportJob.AddParameter(machineType)
                     exportJob.SetExtension(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
                     ' DoWork runs on the UI thread, so the wait cursor stays until it returns.
@@ -279,22 +279,22 @@ Partial Public Class frmMain
             ' Exit code 1 saves the data as Pugin_List. Any other exit code still offers the same
             ' temp file as Log_List.
             If proc.ExitCode = 1 Then
-                Dim OutDataFileName As New SaveFileDialog
-                OutDataFileName.FileName = "Pugin_List"
-                OutDataFileName.Filter = "InDataFile|*.pin"
-                OutDataFileName.DefaultExt = ".pin"
-                If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                Dim saveDialog As New SaveFileDialog
+                saveDialog.FileName = "Pugin_List"
+                saveDialog.Filter = "InDataFile|*.pin"
+                saveDialog.DefaultExt = ".pin"
+                If saveDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     ' This copies the raw tool output unchanged, unlike FileManager_EditEx, which
                     ' converts it.
-                    FileCopy(DataFileName, OutDataFileName.FileName)
+                    FileCopy(DataFileName, saveDialog.FileName)
                 End If
             Else
-                Dim OutDataFileName2 As New SaveFileDialog
-                OutDataFileName2.FileName = "Log_List"
-                OutDataFileName2.Filter = "InDataFile|*.pin"
-                OutDataFileName2.DefaultExt = ".pin"
-                If OutDataFileName2.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    FileCopy(DataFileName, OutDataFileName2.FileName)
+                Dim saveLogDialog As New SaveFileDialog
+                saveLogDialog.FileName = "Log_List"
+                saveLogDialog.Filter = "InDataFile|*.pin"
+                saveLogDialog.DefaultExt = ".pin"
+                If saveLogDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    FileCopy(DataFileName, saveLogDialog.FileName)
                 End If
             End If
         End If
@@ -307,28 +307,28 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ButtonItemEditSCRIPTConverter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim OutDataFileName As New OpenFileDialog
+        Dim openDialog As New OpenFileDialog
 
         Dim machineDialog As frmSelectMazak = New frmSelectMazak
         ' The machine choice is asked before the input file, and its value goes to the converter
         ' as the third parameter.
         Dim machineType As Integer = machineDialog.ShowDialog2()
-        OutDataFileName.FileName = String.Empty
-        OutDataFileName.Filter = "InDataFile|*.pin"
-        OutDataFileName.DefaultExt = ".pin"
+        openDialog.FileName = String.Empty
+        openDialog.Filter = "InDataFile|*.pin"
+        openDialog.DefaultExt = ".pin"
 
-        If OutDataFileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim OutDataFileName2 As New SaveFileDialog
-            OutDataFileName2.InitialDirectory = expTree.SelectPath
+        If openDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            Dim saveDialog As New SaveFileDialog
+            saveDialog.InitialDirectory = expTree.SelectPath
             ' The suggested output name keeps the input base name, e.g. "P1.pin" gives "P1".
-            OutDataFileName2.FileName = System.IO.Path.GetFileNameWithoutExtension(OutDataFileName.FileName)
-            OutDataFileName2.Filter = "OutDataFile|*" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
-            OutDataFileName2.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
-            If OutDataFileName2.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            saveDialog.FileName = System.IO.Path.GetFileNameWithoutExtension(openDialog.FileName)
+            saveDialog.Filter = "OutDataFile|*" & CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+            saveDialog.DefaultExt = CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat")
+            If saveDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim exportJob As RaldeFen.ExportJob = New RaldeFen.ExportJob("DB")
                 Me.Cursor = Cursors.WaitCursor
-                exportJob.AddParameter(OutDataFileName.FileName)
-                exportJob.SetTargetFile(OutDataFileName2.FileName)
+                exportJob.AddParameter(openDialog.FileName)
+                exportJob.SetTargetFile(saveDialog.FileName)
                 exportJob.AddParameter(machineType)
                 exportJob.SetExtension(CurrentMachine.ReadString("CONFIG", "DataFileType", ".dat"))
                 exportJob.Show()
