@@ -6,7 +6,7 @@ Imports System.IO
 
 Namespace GARDENOR
 Public Class frmSettings
-    Private xSelected As String
+    Private _selectedMachine As String
     Private MySettings As cSettings
     Private HasChanged As Boolean = False
     Private OldIndex As Integer = -1
@@ -23,7 +23,7 @@ Public Class frmSettings
 
     Public WriteOnly Property SelectedMachine() As Object
         Set(ByVal Value As Object)
-            xSelected = Value
+            _selectedMachine = Value
         End Set
     End Property
     Private Function SelectValue(ByRef cmb As ComboBox, ByVal search As String) As Boolean
@@ -110,7 +110,7 @@ Public Class frmSettings
 
         'wählt den Eintrag, der durch die Anwendung übergeben wurde, aus
         ReloadMachines()
-        SelectValue(cmbMachines, xSelected)
+        SelectValue(cmbMachines, _selectedMachine)
 
         If cmbMachines.Text = String.Empty Then
             Me.tcTabControl.Enabled = False
@@ -211,7 +211,7 @@ Public Class frmSettings
     End Sub
 
     Private Sub btnNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNew.Click
-        Dim xSet As String = InputBox(Lang.GetText("frmSettings_messageMachine", "Neue Maschine"), Lang.GetText("frmSettings_messageMachine_Headline", "Maschinenbezeichnung"))
+        Dim newMachine As String = InputBox(Lang.GetText("frmSettings_messageMachine", "Neue Maschine"), Lang.GetText("frmSettings_messageMachine_Headline", "Maschinenbezeichnung"))
 
         If HasChanged Then
             If MsgBox(Lang.GetText("SaveChanges", _
@@ -223,23 +223,23 @@ Public Class frmSettings
             End If
         End If
 
-        If xSet <> String.Empty Then
+        If newMachine <> String.Empty Then
             'Datei anlegen
-            File.WriteAllText(RaldeFen.frmMain.SettingsPath & "\" & xSet & ".ini", "[Options]")
+            File.WriteAllText(RaldeFen.frmMain.SettingsPath & "\" & newMachine & ".ini", "[Options]")
         End If
 
         'neu laden
         ReloadMachines()
 
         'markieren
-        SelectValue(cmbMachines, xSet)
+        SelectValue(cmbMachines, newMachine)
         HasChanged = True
         Me.tcTabControl.Enabled = True
         btnSave.Enabled = True
     End Sub
 
-    Private Sub SaveSettings(ByVal xFile As String)
-        MySettings.Path = RaldeFen.frmMain.SettingsPath & "\" & xFile & ".ini"
+    Private Sub SaveSettings(ByVal machineName As String)
+        MySettings.Path = RaldeFen.frmMain.SettingsPath & "\" & machineName & ".ini"
         MySettings.SaveSetting(StringResolver.Resolve(1285870046), cmbPort, StringResolver.Resolve(1285868246))
         MySettings.SaveSetting(StringResolver.Resolve(1285870068), cmbBaud, StringResolver.Resolve(1285868246))
         MySettings.SaveSetting(StringResolver.Resolve(1285870032), cmbControl, StringResolver.Resolve(1285868246))
