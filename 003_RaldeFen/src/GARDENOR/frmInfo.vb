@@ -11,8 +11,8 @@ Public Class frmInfo
     ''' Snapshots taken in frmInfo_Shown; frmInfo_Saving compares against them to decide whether to
     ''' rename or re-export.
     ''' </summary>
-    Private NewFile As String = String.Empty
-    Private NewFileEx As String = String.Empty
+    Private ShownComment As String = String.Empty
+    Private ShownName As String = String.Empty
     Private OrgFile As String = String.Empty
     Private _hasChanged As Boolean = False
 
@@ -58,8 +58,8 @@ Public Class frmInfo
     Private Sub frmInfo_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Filling the fields before Shown raised TextChanged, so the flag is reset here.
         Modifying = False
-        NewFile = txtFileComment.Text
-        NewFileEx = txtFileName.Text
+        ShownComment = txtFileComment.Text
+        ShownName = txtFileName.Text
         OrgFile = txtFileName.Text
 
         If TempFileName = String.Empty Then
@@ -122,7 +122,7 @@ Public Class frmInfo
                 Exit Sub
             End If
 
-            If Not NewFileEx = txtFileName.Text Then
+            If Not ShownName = txtFileName.Text Then
                 Dim Ext As String = System.IO.Path.GetExtension(OrgFileName)
                 ' The original extension is kept, so "C:\Jobs\a.log" renamed to "b" becomes
                 ' "C:\Jobs\b.log", not the ".xml" path that Filename reports.
@@ -150,7 +150,7 @@ Public Class frmInfo
                 OrgFileName = MovedFrom & "\" & txtFileName.Text & System.IO.Path.GetExtension(OrgFileName)
             End If
 
-            If Not NewFile = txtFileComment.Text Then
+            If Not ShownComment = txtFileComment.Text Then
                 Select Case LocalizedText.GetFileKind(OrgFileName)
                     Case LocalizedText.FileKind.M32Standard, LocalizedText.FileKind.Funuc400, LocalizedText.FileKind.FANUC20, LocalizedText.FileKind.Heidenhain
                         ' An Information box offers only OK, so the back-up and in-place export
