@@ -132,7 +132,7 @@ Public Class frmSettings
         Next
     End Sub
 
-    Private Sub LoadMsnFile(ByVal cmb As ComboBox, ByVal iniPath As String)
+    Private Sub LoadMachineList(ByVal cmb As ComboBox, ByVal iniPath As String)
         cmb.Items.Clear()
         Dim xSim As New SimItem
         cmb.Items.Add(xSim)
@@ -176,7 +176,7 @@ Public Class frmSettings
         If cmbMachines.Text <> String.Empty Then
             txtCncNetIni.Text = AppSettings.ReadString(Global.ac.oe(-1020363186), "UserInterface.RootPath", String.Empty)
             If txtCncNetIni.Text <> String.Empty Then
-                LoadMsnFile(cmbCncNetMaskin, txtCncNetIni.Text)
+                LoadMachineList(cmbCncNetMaskin, txtCncNetIni.Text)
             End If
 
             MySettings.Path = RaldeFen.frmMain.SettingsPath & "\" & cmbMachines.Text & ".ini"
