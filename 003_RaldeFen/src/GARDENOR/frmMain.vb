@@ -11,7 +11,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Holds the mode of the last paste, taken from the clipboard drop effect.
     ''' </summary>
-    Private ScanType As DropMode = DropMode.DataGet
+    Private PasteMode As DropMode = DropMode.DataGet
     Public Demo As Boolean = False
     Public DemoWeb As Boolean = False
     Public Settings As cSettings
@@ -20,7 +20,7 @@ Partial Public Class frmMain
     Private MainLanguage As cLanguage.CLanguage = New cLanguage.CLanguage
     Dim bIsUnzipped As Boolean = False
     Dim bIsDisker As Boolean = False
-    Dim m_VCR As LocalizedText = New LocalizedText(String.Empty)
+    Dim m_FileConverter As LocalizedText = New LocalizedText(String.Empty)
     Dim m_bIsFilterSet As Boolean = False
 
 #End Region
@@ -258,7 +258,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ChangeFolder(ByVal Folder As String, ByVal shitem As ExpTreeLib.CShItem)
         ' The cursor is put back to Default at the end, not to whatever it was before.
-        Dim c As Cursor = Cursors.Default
         Cursor.Current = Cursors.WaitCursor
         wb.ClearItems()
         ' Forces a repaint before the possibly slow extraction below. Otherwise stale content
@@ -316,7 +315,7 @@ Partial Public Class frmMain
         lvDetails.Items.Clear()
 
 
-        Cursor.Current = c
+        Cursor.Current = Cursors.Default
 
         ' Runs last so the info section reflects the final enabled state and folder.
         UpdateUI()
