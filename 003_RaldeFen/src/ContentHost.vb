@@ -3,7 +3,7 @@ Imports System.IO
 ''' <summary>
 ''' The file list of the main window and of the browse dialog: the files of a folder (name, size,
 ''' type, date), one folder per tab, filtered and sorted as set. Each tab keeps the file selected
-''' in it. The short-named setters are the designers' (their readable names are in the summaries).
+''' in it.
 ''' </summary>
 Public Class ContentHost
     Inherits UserControl
@@ -257,51 +257,51 @@ Public Class ContentHost
     ''' fileFilter: the wildcard pattern of the listed files. Without a wildcard ('*' or '?') it is
     ''' no pattern, and all files are listed, as for an empty one.
     ''' </summary>
-    Public Sub rx(ByVal fileFilter As String)
+    Public Sub SetFileFilter(ByVal fileFilter As String)
         _filter = If(fileFilter IsNot Nothing AndAlso fileFilter.IndexOfAny({"*"c, "?"c}) >= 0, fileFilter, Nothing)
         RefreshList()
     End Sub
 
     ''' <summary>fileExtension: lists only the files with this extension (all for an empty one).</summary>
-    Public Sub sa(ByVal fileExtension As String)
+    Public Sub SetFileExtension(ByVal fileExtension As String)
         _extension = fileExtension
         RefreshList()
     End Sub
 
     ''' <summary>fileMask: the name of the file selected now and whenever a folder is listed.</summary>
-    Public Sub rz(ByVal fileMask As String)
+    Public Sub SetFileMask(ByVal fileMask As String)
         _mask = fileMask
         CurrentFile(fileMask)
     End Sub
 
     ''' <summary>ShowSystemFiles.</summary>
-    Public Sub sa(ByVal showSystemFiles As Boolean)
+    Public Sub SetShowSystemFiles(ByVal showSystemFiles As Boolean)
         _showSystem = showSystemFiles
         RefreshList()
     End Sub
 
     ''' <summary>DoubleClickActivation: FileListMouse comes on a double click, else on a single click.</summary>
-    Public Sub sb(ByVal doubleClickActivation As Boolean)
+    Public Sub SetDoubleClickActivation(ByVal doubleClickActivation As Boolean)
         _doubleClickActivation = doubleClickActivation
     End Sub
 
     ''' <summary>FullRowSelect.</summary>
-    Public Sub rx(ByVal fullRowSelect As Boolean)
+    Public Sub SetFullRowSelect(ByVal fullRowSelect As Boolean)
         _list.FullRowSelect = fullRowSelect
     End Sub
 
     ''' <summary>LabelWrap.</summary>
-    Public Sub ry(ByVal labelWrap As Boolean)
+    Public Sub SetLabelWrap(ByVal labelWrap As Boolean)
         _list.LabelWrap = labelWrap
     End Sub
 
     ''' <summary>MultiSelect.</summary>
-    Public Sub rw(ByVal multiSelect As Boolean)
+    Public Sub SetMultiSelect(ByVal multiSelect As Boolean)
         _list.MultiSelect = multiSelect
     End Sub
 
     ''' <summary>rootPathFont: the font of the path shown above the list.</summary>
-    Public Sub rw(ByVal rootPathFont As Font)
+    Public Sub SetRootPathFont(ByVal rootPathFont As Font)
         _pathLabel.Font = rootPathFont
     End Sub
 

@@ -121,20 +121,20 @@ Partial Class frmBrowse
         'mazFileList
         '
         Me.mazFileList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.mazFileList.sa(CType(Nothing, String))
-        Me.mazFileList.rx("*.*")
-        Me.mazFileList.rz("")
+        Me.mazFileList.SetFileExtension(CType(Nothing, String))
+        Me.mazFileList.SetFileFilter("*.*")
+        Me.mazFileList.SetFileMask("")
         Me.mazFileList.CurrentFile("")
-        Me.mazFileList.rx(True)
-        Me.mazFileList.ry(True)
+        Me.mazFileList.SetFullRowSelect(True)
+        Me.mazFileList.SetLabelWrap(True)
         Me.mazFileList.Location = New System.Drawing.Point(12, 10)
-        Me.mazFileList.rw(True)
+        Me.mazFileList.SetMultiSelect(True)
         Me.mazFileList.Name = "mazFileList"
         Me.mazFileList.LoadFolder("")
-        Me.mazFileList.rw(New System.Drawing.Font("Tahoma", 10.0!))
+        Me.mazFileList.SetRootPathFont(New System.Drawing.Font("Tahoma", 10.0!))
         Me.mazFileList.SelectedItem(CType(Nothing, System.Windows.Forms.ListViewItem))
         Me.mazFileList.SetShowHidden(True)
-        Me.mazFileList.sa(False)
+        Me.mazFileList.SetShowSystemFiles(False)
         Me.mazFileList.Size = New System.Drawing.Size(641, 250)
         Me.mazFileList.TabIndex = 0
         '

@@ -28,7 +28,7 @@ Public Class frmBrowse
         End Get
         Set(ByVal value As String)
             _filename = value
-            mazFileList.rz(_filename)
+            mazFileList.SetFileMask(_filename)
         End Set
     End Property
 
@@ -65,7 +65,7 @@ Public Class frmBrowse
 
     Private Sub txtFilename_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilename.TextChanged
         btnSelect.Enabled = True
-        mazFileList.rz(txtFilename.Text & ".xml")
+        mazFileList.SetFileMask(txtFilename.Text & ".xml")
 
         _filename = mazFileList.CurrentPath & "\" & txtFilename.Text & ".xml"
     End Sub
@@ -78,12 +78,12 @@ Public Class frmBrowse
             lang.Translate(Me)
         End If
 
-        mazFileList.sa(".xml")
+        mazFileList.SetFileExtension(".xml")
         ' Values set through Path and Filename before the form is shown are applied to the list
         ' here.
-        mazFileList.rz(_filename)
+        mazFileList.SetFileMask(_filename)
         mazFileList.LoadFolder(_path)
-        mazFileList.sb(True)
+        mazFileList.SetDoubleClickActivation(True)
     End Sub
 End Class
 End Namespace

@@ -605,20 +605,20 @@ Partial Class frmMain
         'wb
         '
         Me.wb.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.wb.sa(CType(Nothing, String))
-        Me.wb.rx("MicroWorld")
-        Me.wb.rz("")
+        Me.wb.SetFileExtension(CType(Nothing, String))
+        Me.wb.SetFileFilter("MicroWorld")
+        Me.wb.SetFileMask("")
         Me.wb.CurrentFile(CType(Nothing, String))
-        Me.wb.rx(False)
-        Me.wb.ry(True)
+        Me.wb.SetFullRowSelect(False)
+        Me.wb.SetLabelWrap(True)
         Me.wb.Location = New System.Drawing.Point(0, 0)
-        Me.wb.rw(False)
+        Me.wb.SetMultiSelect(False)
         Me.wb.Name = "wb"
         Me.wb.LoadFolder("")
-        Me.wb.rw(New System.Drawing.Font("Arial", 10.0!))
+        Me.wb.SetRootPathFont(New System.Drawing.Font("Arial", 10.0!))
         Me.wb.SelectedItem(CType(Nothing, System.Windows.Forms.ListViewItem))
         Me.wb.SetShowHidden(True)
-        Me.wb.sa(False)
+        Me.wb.SetShowSystemFiles(False)
         Me.wb.Size = New System.Drawing.Size(796, 217)
         Me.wb.TabIndex = 0
         Me.wb.UseWaitCursor = True

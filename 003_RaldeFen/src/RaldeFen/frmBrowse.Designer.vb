@@ -120,20 +120,20 @@ Partial Class frmBrowse
         'FileList
         '
         Me.FileList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.FileList.sa(CType(Nothing, String))
-        Me.FileList.rx(StringResolver.jy(1285831139))
-        Me.FileList.rz(String.Empty)
+        Me.FileList.SetFileExtension(CType(Nothing, String))
+        Me.FileList.SetFileFilter(StringResolver.jy(1285831139))
+        Me.FileList.SetFileMask(String.Empty)
         Me.FileList.CurrentFile(String.Empty)
-        Me.FileList.rx(True)
-        Me.FileList.ry(True)
+        Me.FileList.SetFullRowSelect(True)
+        Me.FileList.SetLabelWrap(True)
         Me.FileList.Location = New System.Drawing.Point(12, 10)
-        Me.FileList.rw(True)
+        Me.FileList.SetMultiSelect(True)
         Me.FileList.Name = "FileList"
         Me.FileList.LoadFolder(String.Empty)
-        Me.FileList.rw(New System.Drawing.Font("SimHei", 10.0!))
+        Me.FileList.SetRootPathFont(New System.Drawing.Font("SimHei", 10.0!))
         Me.FileList.SelectedItem(CType(Nothing, System.Windows.Forms.ListViewItem))
         Me.FileList.SetShowHidden(True)
-        Me.FileList.sa(False)
+        Me.FileList.SetShowSystemFiles(False)
         Me.FileList.Size = New System.Drawing.Size(641, 250)
         Me.FileList.TabIndex = 0
         '

@@ -33,7 +33,7 @@ Public Class frmBrowse
         End Get
         Set(ByVal value As String)
             _filename = value
-            FileList.rz(_filename)
+            FileList.SetFileMask(_filename)
         End Set
     End Property
 
@@ -72,7 +72,7 @@ Public Class frmBrowse
     Private Sub FileNameTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileNameTextBox.TextChanged
 
         OkButton.Enabled = True
-        FileList.rz(FileNameTextBox.Text + ".flm")
+        FileList.SetFileMask(FileNameTextBox.Text + ".flm")
         _filename = FileList.CurrentPath() + "\" + FileNameTextBox.Text + ".flm"
 
     End Sub
@@ -83,10 +83,10 @@ Public Class frmBrowse
         ' this call throws.
         Dim languageFile As String = settingsIni.ReadString("Options", "Language", String.Empty)
         If languageFile <> String.Empty And languageFile.ToLower <> "english" Then translator.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) + "\" + languageFile + ".lng" : translator.Translate(Me)
-        FileList.sa(".flm")
-        FileList.rz(_filename)
+        FileList.SetFileExtension(".flm")
+        FileList.SetFileMask(_filename)
         FileList.LoadFolder(_path)
-        FileList.sb(True)
+        FileList.SetDoubleClickActivation(True)
 
     End Sub
 

@@ -642,20 +642,20 @@ Partial Class frmMain
         'InteractiveControl
         '
         Me.InteractiveControl.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.InteractiveControl.sa(CType(Nothing, String))
-        Me.InteractiveControl.rx(StringResolver.jy(1285831139))
-        Me.InteractiveControl.rz("")
+        Me.InteractiveControl.SetFileExtension(CType(Nothing, String))
+        Me.InteractiveControl.SetFileFilter(StringResolver.jy(1285831139))
+        Me.InteractiveControl.SetFileMask("")
         Me.InteractiveControl.CurrentFile(CType(Nothing, String))
-        Me.InteractiveControl.rx(False)
-        Me.InteractiveControl.ry(True)
+        Me.InteractiveControl.SetFullRowSelect(False)
+        Me.InteractiveControl.SetLabelWrap(True)
         Me.InteractiveControl.Location = New System.Drawing.Point(0, 0)
-        Me.InteractiveControl.rw(True)
+        Me.InteractiveControl.SetMultiSelect(True)
         Me.InteractiveControl.Name = StringResolver.jy(1285850130)
         Me.InteractiveControl.LoadFolder("")
-        Me.InteractiveControl.rw(New System.Drawing.Font(StringResolver.jy(1285833596), 10.0!))
+        Me.InteractiveControl.SetRootPathFont(New System.Drawing.Font(StringResolver.jy(1285833596), 10.0!))
         Me.InteractiveControl.SelectedItem(CType(Nothing, System.Windows.Forms.ListViewItem))
         Me.InteractiveControl.SetShowHidden(True)
-        Me.InteractiveControl.sa(False)
+        Me.InteractiveControl.SetShowSystemFiles(False)
         Me.InteractiveControl.Size = New System.Drawing.Size(848, 217)
         Me.InteractiveControl.TabIndex = 0
         Me.InteractiveControl.UseWaitCursor = True
