@@ -48,7 +48,7 @@ Public Class LocalizedTextTests
         Assert.Equal("PLATE", LocalizedText.GetFileComment(file, found))
         Assert.Equal(LocalizedText.MachineType.MPLUS, found)
         Assert.Equal({"PLATE", "O2000"}, LocalizedText.GetLongProgrammName(file))
-        Assert.Equal({"O1000", "O2000"}, LocalizedText.awx(file))
+        Assert.Equal({"O1000", "O2000"}, LocalizedText.GetProgramNumbers(file))
         LocalizedText.SetFileDateModify(file, "BRACKET")
         Assert.Equal(TwoPrograms.Replace("PLATE", "BRACKET"), IO.File.ReadAllText(file))
         LocalizedText.SetFileDateModify(file, "")
@@ -76,15 +76,15 @@ Public Class LocalizedTextTests
 
     <Fact>
     Public Sub SplitsAMultiProgramFile()
-        Assert.Equal(2, New LocalizedText.LineList(TwoPrograms).axu())
-        Dim parts = LocalizedText.pk(TwoPrograms, LocalizedText.MachineType.Unknown, New Language.Language())
+        Assert.Equal(2, New LocalizedText.LineList(TwoPrograms).ProgramCount())
+        Dim parts = LocalizedText.SplitPrograms(TwoPrograms, LocalizedText.MachineType.Unknown, New Language.Language())
         Dim header = "%" & vbCrLf & "(MPLUS)" & vbCrLf
         Assert.Equal({header & "O1000(PLATE)" & vbCrLf & "G21" & vbCrLf & "T01 M06" & vbCrLf & "T02 M06" & vbCrLf & "M30" & vbCrLf,
                       header & "O2000" & vbCrLf & "G20" & vbCrLf & "T01" & vbCrLf & "M30" & vbCrLf & "%" & vbCrLf}, parts)
-        Assert.Equal({"PLATE", "O2000"}, parts.Select(Function(p) New LocalizedText.LineList(p).qd(0)))
+        Assert.Equal({"PLATE", "O2000"}, parts.Select(Function(p) New LocalizedText.LineList(p).GetProgramName(0)))
         Assert.Equal(LocalizedText.MachineType.MPLUS, LocalizedText.DetectMachineType(parts(1), False))
-        Assert.Null(LocalizedText.pk("notes", LocalizedText.MachineType.Unknown, Nothing))
-        Assert.Null(LocalizedText.pk(TwoPrograms, LocalizedText.MachineType.MAZBIN, Nothing))
+        Assert.Null(LocalizedText.SplitPrograms("notes", LocalizedText.MachineType.Unknown, Nothing))
+        Assert.Null(LocalizedText.SplitPrograms(TwoPrograms, LocalizedText.MachineType.MAZBIN, Nothing))
     End Sub
 
     <Fact>

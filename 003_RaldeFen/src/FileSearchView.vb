@@ -388,7 +388,7 @@ Public NotInheritable Class FileSearchView
 							End If
 
 							If lookInfoStream AndAlso isMatch = False Then
-								Dim streams() As String = LocalizedText.awx(folderPath & "\" & fileName)
+								Dim streams() As String = LocalizedText.GetProgramNumbers(folderPath & "\" & fileName)
 								Dim streamIndex As Integer
 								For streamIndex = 0 To streams.Length - 1
 									Dim streamName As String = streams(streamIndex)

@@ -67,7 +67,7 @@ Partial Public NotInheritable Class LocalizedText
         ''' <summary>
         ''' The number of programs.
         ''' </summary>
-        Public Function axu() As Integer
+        Public Function ProgramCount() As Integer
             Return Programs().Count
         End Function
 
@@ -75,7 +75,7 @@ Partial Public NotInheritable Class LocalizedText
         ''' The name of the program at an index, or its number when it has none. Past the last
         ''' program it is the language's "NoName" text.
         ''' </summary>
-        Public Function qd(index As Integer) As String
+        Public Function GetProgramName(index As Integer) As String
             Dim found As List(Of Match) = Programs()
             If index >= found.Count Then Return If(_language Is Nothing, String.Empty, _language.GetText("NoName", "NoName"))
             Return ProgramName(found(index))
@@ -84,9 +84,9 @@ Partial Public NotInheritable Class LocalizedText
         ''' <summary>
         ''' Takes the language for the text above and gives the first program's name.
         ''' </summary>
-        Public Function qd(lang As Language.Language) As String
+        Public Function GetProgramName(lang As Language.Language) As String
             _language = lang
-            Return qd(0)
+            Return GetProgramName(0)
         End Function
 
     End Class
@@ -247,7 +247,7 @@ Partial Public NotInheritable Class LocalizedText
     ''' <summary>
     ''' The numbers of a file's programs in order, e.g. {"O1000", "O2000"}.
     ''' </summary>
-    Public Shared Function awx(path As String) As String()
+    Public Shared Function GetProgramNumbers(path As String) As String()
         Return ProgramLine.Matches(ReadText(path)).Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToArray()
     End Function
 
@@ -256,7 +256,7 @@ Partial Public NotInheritable Class LocalizedText
     ''' "%/(MPLUS)/O1/…/O2/…" gives "%/(MPLUS)/O1/…" and "%/(MPLUS)/O2/…". An Unknown machine type is read
     ''' from the text. A binary type, or a text with no program, gives Nothing.
     ''' </summary>
-    Public Shared Function pk(text As String, machine As MachineType, lang As Language.Language) As List(Of String)
+    Public Shared Function SplitPrograms(text As String, machine As MachineType, lang As Language.Language) As List(Of String)
         If machine = MachineType.Unknown Then machine = DetectMachineType(text, False)
         Dim programs As List(Of String) = ProgramTexts(text)
         If IsBinaryType(machine) OrElse programs.Count = 0 Then Return Nothing

@@ -65,10 +65,10 @@ Public NotInheritable Class NullHost
     End Sub
 
     ''' <summary>
-    ''' Writes the PP3: each program of programsFile with the header in front (see LocalizedText.pk).
+    ''' Writes the PP3: each program of programsFile with the header in front (see LocalizedText.SplitPrograms).
     ''' </summary>
     Public Shared Sub TextFilesKombinator(programsFile As String, header As String, target As String)
-        Dim parts As List(Of String) = LocalizedText.pk(header & File.ReadAllText(programsFile), LocalizedText.MachineType.Unknown, Nothing)
+        Dim parts As List(Of String) = LocalizedText.SplitPrograms(header & File.ReadAllText(programsFile), LocalizedText.MachineType.Unknown, Nothing)
         File.WriteAllText(target, String.Concat(If(parts, New List(Of String))))
     End Sub
 

@@ -75,7 +75,7 @@ Public Class frmInfo
             ' The whole file is read only to count machinings; splitting is offered only for more
             ' than one.
             Dim _mcf As New LocalizedText.LineList(File.ReadAllText(OrgFileName))
-            If _mcf.axu() > 1 Then
+            If _mcf.ProgramCount() > 1 Then
                 btnSplitSave.Enabled = True
             Else
                 btnSplitSave.Enabled = False
@@ -87,7 +87,7 @@ Public Class frmInfo
             txtFileName.Focus()
             Dim _mc As New LocalizedText.LineList(IO.File.ReadAllText(TempFileName))
 
-            If _mc.axu() > 1 Then
+            If _mc.ProgramCount() > 1 Then
                 btnSplitSave.Enabled = True
             Else
                 btnSplitSave.Enabled = False
@@ -330,7 +330,7 @@ Public Class frmInfo
     ''' </summary>
     Private Sub btnSplitSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSplitSave.Click
         If Not TempFileName = String.Empty Then
-            Dim listOfFiles As List(Of String) = LocalizedText.pk(File.ReadAllText(TempFileName), LocalizedText.MachineType.Unknown, oLeng)
+            Dim listOfFiles As List(Of String) = LocalizedText.SplitPrograms(File.ReadAllText(TempFileName), LocalizedText.MachineType.Unknown, oLeng)
 
             ' Nothing means the split failed; the dialog stays open.
             If listOfFiles Is Nothing Then
@@ -340,13 +340,13 @@ Public Class frmInfo
 
             For Each strItem As String In listOfFiles
                 Dim mcs As New LocalizedText.LineList(strItem)
-                Call mcs.qd(oLeng)
+                Call mcs.GetProgramName(oLeng)
                 ' OrElse means the overwrite prompt appears only when the target file already
                 ' exists, and a No skips just that piece.
-                If Not File.Exists(txtLocation.Text & "\" & mcs.qd(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), mcs.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If Not File.Exists(txtLocation.Text & "\" & mcs.GetProgramName(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), mcs.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     ' Each piece is named after its first machining name, so two pieces with the
                     ' same name ask again for the same file.
-                    File.WriteAllText(txtLocation.Text & "\" & mcs.qd(0) & ".xml", strItem)
+                    File.WriteAllText(txtLocation.Text & "\" & mcs.GetProgramName(0) & ".xml", strItem)
                     HasChanged = True
                 End If
             Next

@@ -100,7 +100,7 @@ Public Class frmInfo
 
             Dim Times As New LocalizedText.LineList(System.IO.File.ReadAllText(TempFileName))
 
-            If Times.axu() > 1 Then
+            If Times.ProgramCount() > 1 Then
                 SaveAllButton.Enabled = True
 
             Else
@@ -407,13 +407,13 @@ Public Class frmInfo
 
     ''' <summary>
     ''' Splits one file holding several programs into separate ".cnc" files. Each part is named by
-    ''' its own qd(0). Closing with Retry lets the caller tell a split apart from OK.
+    ''' its own GetProgramName(0). Closing with Retry lets the caller tell a split apart from OK.
     ''' </summary>
     Private Sub SaveAllButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllButton.Click
         If TempFileName = String.Empty Then
             Dim Machine As LocalizedText.MachineType = LocalizedText.DetectMachineType(OrgFileName)
 
-            Dim nFiles As List(Of String) = LocalizedText.pk(System.IO.File.ReadAllText(OrgFileName), LocalizedText.MachineType.Unknown, mLanguage)
+            Dim nFiles As List(Of String) = LocalizedText.SplitPrograms(System.IO.File.ReadAllText(OrgFileName), LocalizedText.MachineType.Unknown, mLanguage)
 
             If nFiles Is Nothing Then
                 MessageBox.Show(mLanguage.GetText("ConvertFileError", "An error occured when converting file. Abort save."), mLanguage.GetText("Save", "Save"), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
@@ -430,20 +430,20 @@ Public Class frmInfo
 
             For Each FF As String In nFiles
                 Dim nparse As New LocalizedText.LineList(FF, Machine)
-                nparse.qd(mLanguage)
+                nparse.GetProgramName(mLanguage)
                 ' OrElse short-circuits, so the overwrite prompt appears only for files that
                 ' already exist. Answering No skips just that part.
-                If Not System.IO.File.Exists(cFilename & "\" & nparse.qd(0) & ".cnc") OrElse _
-                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If Not System.IO.File.Exists(cFilename & "\" & nparse.GetProgramName(0) & ".cnc") OrElse _
+                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 
-                    System.IO.File.WriteAllText(cFilename & "\" & nparse.qd(0) & ".cnc", FF)
+                    System.IO.File.WriteAllText(cFilename & "\" & nparse.GetProgramName(0) & ".cnc", FF)
                     HasChanged = True
                 End If
             Next
 
         Else
 
-            Dim nFiles As List(Of String) = LocalizedText.pk(System.IO.File.ReadAllText(TempFileName), LocalizedText.MachineType.Unknown, mLanguage)
+            Dim nFiles As List(Of String) = LocalizedText.SplitPrograms(System.IO.File.ReadAllText(TempFileName), LocalizedText.MachineType.Unknown, mLanguage)
 
             If nFiles Is Nothing Then
                 MessageBox.Show(mLanguage.GetText("ConvertFileError", "An error occured when converting file. Abort save."), mLanguage.GetText("Save", "Save"), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
@@ -453,10 +453,10 @@ Public Class frmInfo
             ' In temp mode the parts go straight into the DirectoryBox folder, with no subfolder.
             For Each FF As String In nFiles
                 Dim nparse As New LocalizedText.LineList(FF)
-                nparse.qd(mLanguage)
-                If Not System.IO.File.Exists(Me.DirectoryBox.Text & "\" & nparse.qd(0) & ".cnc") OrElse _
-                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.qd(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                    System.IO.File.WriteAllText(Me.DirectoryBox.Text & "\" & nparse.qd(0) & ".cnc", FF)
+                nparse.GetProgramName(mLanguage)
+                If Not System.IO.File.Exists(Me.DirectoryBox.Text & "\" & nparse.GetProgramName(0) & ".cnc") OrElse _
+                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                    System.IO.File.WriteAllText(Me.DirectoryBox.Text & "\" & nparse.GetProgramName(0) & ".cnc", FF)
                     HasChanged = True
                 End If
             Next
