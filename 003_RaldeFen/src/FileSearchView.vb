@@ -94,8 +94,8 @@ Public NotInheritable Class FileSearchView
 
 	Private isFiltered As Boolean = False
 
-	Private rootPath As String
-	Private sortIndex As Integer
+	Private selectedPath As String
+	Private resultCount As Integer
 
 #End Region
 
@@ -111,20 +111,20 @@ Public NotInheritable Class FileSearchView
 
 #Region " フィールド "
 
-	Public Function GetRootPath() As String
-		Return Me.rootPath
+	Public Function GetSelectedPath() As String
+		Return Me.selectedPath
 	End Function
 
-	Public Sub SetRootPath(ByVal value As String)
-		Me.rootPath = value
+	Public Sub SetSelectedPath(ByVal value As String)
+		Me.selectedPath = value
 	End Sub
 
-	Public Function GetSortIndex() As Integer
-		Return Me.sortIndex
+	Public Function GetResultCount() As Integer
+		Return Me.resultCount
 	End Function
 
-	Public Sub SetSortIndex(ByVal value As Integer)
-		Me.sortIndex = value
+	Public Sub SetResultCount(ByVal value As Integer)
+		Me.resultCount = value
 	End Sub
 
 	Public Function GetStopRequested() As Boolean
@@ -472,7 +472,7 @@ Public NotInheritable Class FileSearchView
 
 			Me.DoneButton.Text = Me.Localizer.GetText("d1520.3", "btn_Open", "Close")
 
-			Me.SetSortIndex(Me.ResultList.Items.Count)
+			Me.SetResultCount(Me.ResultList.Items.Count)
 
 			With ResultList
 				'カラム幅自動調節
@@ -697,7 +697,7 @@ Public NotInheritable Class FileSearchView
 
 		If ResultList.SelectedItems IsNot Nothing AndAlso ResultList.SelectedItems.Count > 0 Then
 			' Tag is the full path stored when the item was added.
-			Me.SetRootPath(DirectCast(ResultList.SelectedItems(0).Tag, System.String))
+			Me.SetSelectedPath(DirectCast(ResultList.SelectedItems(0).Tag, System.String))
 			RaiseEvent SelectionChanged(sender, e)
 			RaiseEvent PathSelected(DirectCast(ResultList.SelectedItems(0).Tag, System.String))
 		End If

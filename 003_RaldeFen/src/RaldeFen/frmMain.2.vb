@@ -104,7 +104,7 @@ Partial Public Class frmMain
         If InteractiveControl.Visible Then
             selectfile = InteractiveControl.CurrentFile()
         ElseIf SearchView.Visible Then
-            selectfile = SearchView.GetRootPath()
+            selectfile = SearchView.GetSelectedPath()
         End If
         If Not selectfile = String.Empty Then
             If IO.File.Exists(selectfile) Then
@@ -158,7 +158,7 @@ Partial Public Class frmMain
             pInfo.FileName = "Dopus.exe"
             ' Two arguments, the first quoted whole, so a path with spaces arrives as one; the file
             ' is the one selected in the view that is shown, as for the viewer below.
-            pInfo.Arguments = """FRONTDIR=" & If(InteractiveControl.Visible, InteractiveControl.CurrentFile(), SearchView.GetRootPath()) & """ REVEAL=SELECTED"
+            pInfo.Arguments = """FRONTDIR=" & If(InteractiveControl.Visible, InteractiveControl.CurrentFile(), SearchView.GetSelectedPath()) & """ REVEAL=SELECTED"
             prc.StartInfo = pInfo
             prc.Start()
         Else
@@ -167,7 +167,7 @@ Partial Public Class frmMain
             If InteractiveControl.Visible Then
                 Filename = InteractiveControl.CurrentFile()
             ElseIf SearchView.Visible Then
-                Filename = SearchView.GetRootPath()
+                Filename = SearchView.GetSelectedPath()
             End If
             OpenViewer(Filename, _appSettings.ReadString("Options", "Language", String.Empty), False)
         End If
@@ -310,7 +310,7 @@ Partial Public Class frmMain
             End If
         Else
             ' In the workspace an empty selected filename means nothing is selected.
-            If SearchView.GetRootPath() = String.Empty Then
+            If SearchView.GetSelectedPath() = String.Empty Then
                 OpenButtonItem.Enabled = False
                 PrintButtonItem.Enabled = False
                 ExitButtonItem.Enabled = False

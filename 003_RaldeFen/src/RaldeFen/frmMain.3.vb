@@ -34,14 +34,14 @@ Partial Public Class frmMain
             ' The file view takes precedence. The parameter view is used only when the file view
             ' is hidden, and it contributes its single selected file.
             If SearchView.Visible Then
-                If SearchView.GetRootPath() = String.Empty = False Then
+                If SearchView.GetSelectedPath() = String.Empty = False Then
                     Dim dataObj As New DataObject
                     Dim Bytes3 As Byte() = {2, 0, 0, 0}
                     Dim audioData As New IO.MemoryStream()
                     audioData.Write(Bytes3, 0, Bytes3.Length)
 
                     Dim DropList As New Specialized.StringCollection
-                    DropList.Add(SearchView.GetRootPath())
+                    DropList.Add(SearchView.GetSelectedPath())
                     dataObj.SetFileDropList(DropList)
                     dataObj.SetData("Preferred DropEffect", audioData)
                     My.Computer.Clipboard.SetDataObject(dataObj)
@@ -70,14 +70,14 @@ Partial Public Class frmMain
             End If
         Else
             If SearchView.Visible Then
-                If SearchView.GetRootPath() = String.Empty = False Then
+                If SearchView.GetSelectedPath() = String.Empty = False Then
                     Dim dataObj As New DataObject
                     Dim Bytes3 As Byte() = {5, 0, 0, 0}
                     Dim audioData As New IO.MemoryStream()
                     audioData.Write(Bytes3, 0, Bytes3.Length)
 
                     Dim DropList As New Specialized.StringCollection
-                    DropList.Add(SearchView.GetRootPath())
+                    DropList.Add(SearchView.GetSelectedPath())
                     dataObj.SetFileDropList(DropList)
                     dataObj.SetData("Preferred DropEffect", audioData)
                     My.Computer.Clipboard.SetDataObject(dataObj)

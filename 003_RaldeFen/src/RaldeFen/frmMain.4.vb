@@ -74,7 +74,7 @@ Partial Public Class frmMain
 
         With SearchView : .SetStopRequested(True)
 
-            If .GetSortIndex() = 0 OrElse .Visible Then
+            If .GetResultCount() = 0 OrElse .Visible Then
                 Dim dlg As New frmSearch
                 dlg.Settings = _appSettings
                 dlg.FindWhat = _appSettings.ReadString("Search", "FindWhat", String.Empty)
@@ -121,7 +121,7 @@ Partial Public Class frmMain
     Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Only enables items when a file is selected. An empty selection leaves them as they were,
         ' and UpdateMenuState runs either way.
-        If SearchView.GetRootPath() <> String.Empty Then
+        If SearchView.GetSelectedPath() <> String.Empty Then
             PrimaryButton.Enabled = True
             MenuItemEighth.Enabled = True
             MenuItemNinth.Enabled = True
@@ -140,8 +140,8 @@ Partial Public Class frmMain
 
         ' The folder is set before the file name, which names a file inside that folder.
         SearchView.Hide()
-        ExplorerTree.SelectPath = Path.GetDirectoryName(SearchView.GetRootPath())
-        InteractiveControl.SelectedFileName = Path.GetFileName(SearchView.GetRootPath())
+        ExplorerTree.SelectPath = Path.GetDirectoryName(SearchView.GetSelectedPath())
+        InteractiveControl.SelectedFileName = Path.GetFileName(SearchView.GetSelectedPath())
         InteractiveControl.Show()
         InteractiveControl.Focus()
 
@@ -422,7 +422,7 @@ Partial Public Class frmMain
 
         ElseIf SearchView.Visible Then
 
-            myProg = SearchView.GetRootPath()
+            myProg = SearchView.GetSelectedPath()
 
         End If
 

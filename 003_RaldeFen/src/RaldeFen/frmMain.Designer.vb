@@ -665,8 +665,8 @@ Partial Class frmMain
         Me.SearchView.SetStopRequested(False)
         Me.SearchView.ContextMenuStrip = Me.TreeContextMenu
         Me.SearchView.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.SearchView.SetRootPath(Nothing)
-        Me.SearchView.SetSortIndex(0)
+        Me.SearchView.SetSelectedPath(Nothing)
+        Me.SearchView.SetResultCount(0)
         Me.SearchView.Location = New System.Drawing.Point(0, 0)
         Me.SearchView.Name = StringResolver.jy(1285850150)
         Me.SearchView.Size = New System.Drawing.Size(848, 217)

@@ -584,7 +584,7 @@ Partial Public Class frmMain
         If (InteractiveControl.Visible) Then
             sFilename = InteractiveControl.CurrentFile()
         ElseIf (SearchView.Visible) Then
-            sFilename = SearchView.GetRootPath()
+            sFilename = SearchView.GetSelectedPath()
         End If
 
         ' A machine setting, False by default, decides whether the selected file is sent over the
