@@ -307,7 +307,7 @@ Public NotInheritable Class FileSearchView
 	''' <summary>
 	''' 再帰ディレクトリ検索
 	''' </summary>
-	Public Sub ScanFolder(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal lookInfoOnly As Boolean, ByVal lookInfoLabel As Boolean, ByVal lookInfoStream As Boolean)
+	Public Sub ScanFolder(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal searchComments As Boolean, ByVal searchProgramNames As Boolean, ByVal searchProgramNumbers As Boolean)
 		Dim fileName As String
 		Dim findData As NativeFindData
 		Dim fileCount As Integer = 0
@@ -347,7 +347,7 @@ Public NotInheritable Class FileSearchView
 						End If
 						lastItemCount = ResultList.Items.Count
 						TitleLabel.Text = String.Format(Me.Localizer.GetText("d1520.1", "{0} ..."), fileName)
-						Me.ScanFolder(folderPath & "\" & fileName, keyword, extension, lookSubDir, lookInfoOnly, lookInfoLabel, lookInfoStream)
+						Me.ScanFolder(folderPath & "\" & fileName, keyword, extension, lookSubDir, searchComments, searchProgramNames, searchProgramNumbers)
 					End If
 
 					' Not anchored and case is ignored, so the name matches when the pattern occurs
@@ -373,12 +373,12 @@ Public NotInheritable Class FileSearchView
 								isMatch = MatchText(fileName, keyword)
 							End If
 
-							If lookInfoOnly AndAlso isMatch = False Then
+							If searchComments AndAlso isMatch = False Then
 								infoText = LocalizedText.GetFileComment(folderPath & "\" & fileName, fileType)
 								isMatch = MatchText(infoText, keyword)
 							End If
 
-							If lookInfoLabel AndAlso isMatch = False Then
+							If searchProgramNames AndAlso isMatch = False Then
 								Dim labels() As String = LocalizedText.GetLongProgrammName(folderPath & "\" & fileName)
 								For labelIndex As Integer = 0 To labels.Length - 1
 									Dim labelText As String = labels(labelIndex)
@@ -387,12 +387,12 @@ Public NotInheritable Class FileSearchView
 								Next
 							End If
 
-							If lookInfoStream AndAlso isMatch = False Then
-								Dim streams() As String = LocalizedText.GetProgramNumbers(folderPath & "\" & fileName)
-								Dim streamIndex As Integer
-								For streamIndex = 0 To streams.Length - 1
-									Dim streamName As String = streams(streamIndex)
-									isMatch = MatchText(streamName, keyword)
+							If searchProgramNumbers AndAlso isMatch = False Then
+								Dim programNumbers() As String = LocalizedText.GetProgramNumbers(folderPath & "\" & fileName)
+								Dim numberIndex As Integer
+								For numberIndex = 0 To programNumbers.Length - 1
+									Dim programNumber As String = programNumbers(numberIndex)
+									isMatch = MatchText(programNumber, keyword)
 									If isMatch Then Exit For
 								Next
 							End If
@@ -437,7 +437,7 @@ Public NotInheritable Class FileSearchView
 	''' <summary>
 	''' フォルダー内を検索して結果を一覧に表示します
 	''' </summary>
-	Public Sub StartSearch(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal lookInfoOnly As Boolean, ByVal lookInfoLabel As Boolean, ByVal lookInfoStream As Boolean, ByVal lr As Boolean)
+	Public Sub StartSearch(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal searchComments As Boolean, ByVal searchProgramNames As Boolean, ByVal searchProgramNumbers As Boolean, ByVal lr As Boolean)
 		Dim _sw As Integer = System.Environment.TickCount
 		Try
 			Me.StopButton.Enabled = False
@@ -466,7 +466,7 @@ Public NotInheritable Class FileSearchView
 			' ScanFolder return at once.
 			Me.stopRequested = False
 
-			Me.ScanFolder(folderPath, keyword, extension, lookSubDir, lookInfoOnly, lookInfoLabel, lookInfoStream)
+			Me.ScanFolder(folderPath, keyword, extension, lookSubDir, searchComments, searchProgramNames, searchProgramNumbers)
 
 			Me.isSearching = False
 
