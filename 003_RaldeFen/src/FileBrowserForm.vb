@@ -148,9 +148,7 @@ Public NotInheritable Class FileBrowserForm
                 ' Lines are name!key!type!path; the limit of 4 keeps any "!" inside the path.
                 ' Lines with fewer fields are skipped.
                 valores = Split(temp, "!", 4)
-                Dim nn As Integer
-                nn = valores.Length
-                If nn = 4 Then
+                If valores.Length = 4 Then
                     If valores(1) = _sectionKey Then
                         Dim itemX As ListViewItem = FileListView.Items.Add(String.Empty)
                         itemX.Text = valores(0)
@@ -195,9 +193,7 @@ Public NotInheritable Class FileBrowserForm
                 Dim valores() As String
                 ' Lines are name!text; the limit of 2 keeps any "!" in the text.
                 valores = Split(temp, "!", 2)
-                Dim nn As Integer
-                nn = valores.Length
-                If nn = 2 Then
+                If valores.Length = 2 Then
                     Dim itemX As ListViewItem = PageListView.Items.Add(String.Empty)
                     itemX.Text = valores(0)
                     itemX.SubItems.Add(valores(1))
@@ -219,10 +215,9 @@ Public NotInheritable Class FileBrowserForm
         Dim lineas As New ArrayList
         Try
             Dim n As Integer
-            Dim ruta As String = fileName
-            If File.Exists(ruta) Then
+            If File.Exists(fileName) Then
                 Dim fs As FileStream
-                fs = New FileStream(ruta, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                fs = New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 ' A file shorter than count is read from its start, and the unused end of the
                 ' buffer stays zero-filled.
                 If fs.Length >= count Then

@@ -438,7 +438,6 @@ Public NotInheritable Class FileSearchView
 	''' フォルダー内を検索して結果を一覧に表示します
 	''' </summary>
 	Public Sub StartSearch(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal searchComments As Boolean, ByVal searchProgramNames As Boolean, ByVal searchProgramNumbers As Boolean, ByVal lr As Boolean)
-		Dim _sw As Integer = System.Environment.TickCount
 		Try
 			Me.StopButton.Enabled = False
 			Me.DoneButton.Text = String.Format(Me.Localizer.GetText("d1520.2", "btn_Search", "Search {0} ..."), keyword)
