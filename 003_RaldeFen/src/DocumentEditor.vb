@@ -38,7 +38,7 @@ Partial Friend NotInheritable Class DocumentEditor
     ''' </summary>
     Public NotInheritable Class CharCell
         Public Flags As Byte = 0
-        Public Character As Char = ChrW(0)
+        Public Character As Char = ControlChars.NullChar
         Public Level As Byte = 0
     End Class
 End Class

@@ -402,7 +402,7 @@ Public NotInheritable Class FileSearchView
 						If isMatch AndAlso (findData.Attributes And FileAttributes.Directory) <> FileAttributes.Directory Then
 
 							' When the file info step left the type unset, it is looked up on its own.
-							If fileType = 0 Then fileType = LocalizedText.DetectMachineType(folderPath & "\" & fileName)
+							If fileType = LocalizedText.MachineType.Unknown Then fileType = LocalizedText.DetectMachineType(folderPath & "\" & fileName)
 
 							' Subitem order sets the column indexes used by ItemComparer (0 name, 1
 							' size, 2 folder, 3 info, 4 type, 5 date) and by FilterItems (2 folder).

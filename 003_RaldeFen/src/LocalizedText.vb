@@ -136,7 +136,7 @@ Partial Public NotInheritable Class LocalizedText
     ''' The header line that names a machine type, or Nothing.
     ''' </summary>
     Private Shared Function FindTypeTag(text As String) As Match
-        Dim nul As Integer = text.IndexOf(ChrW(0))
+        Dim nul As Integer = text.IndexOf(ControlChars.NullChar)
         If nul >= 0 Then text = text.Substring(0, nul)
         Dim first As Match = ProgramLine.Match(text)
         If first.Success Then text = text.Substring(0, first.Index)
@@ -178,7 +178,7 @@ Partial Public NotInheritable Class LocalizedText
         Dim text As String = If(isFile, ReadText(source), source)
         Dim tag As Match = FindTypeTag(text)
         If tag IsNot Nothing Then Return GetMachineType(tag.Groups(1).Value)
-        If text.IndexOf(ChrW(0)) >= 0 Then Return MachineType.MAZBIN
+        If text.IndexOf(ControlChars.NullChar) >= 0 Then Return MachineType.MAZBIN
         If ProgramLine.IsMatch(text) Then Return MachineType.Eia
         Return MachineType.Unknown
     End Function
