@@ -121,7 +121,7 @@ Partial Class frmBrowse
         'mazFileList
         '
         Me.mazFileList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.mazFileList.SetFileExtension(CType(Nothing, String))
+        Me.mazFileList.SetFileExtension(Nothing)
         Me.mazFileList.SetFileFilter("*.*")
         Me.mazFileList.SetFileMask("")
         Me.mazFileList.CurrentFile("")

@@ -605,7 +605,7 @@ Partial Class frmMain
         'wb
         '
         Me.wb.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.wb.SetFileExtension(CType(Nothing, String))
+        Me.wb.SetFileExtension(Nothing)
         Me.wb.SetFileFilter("MicroWorld")
         Me.wb.SetFileMask("")
         Me.wb.CurrentFile(CType(Nothing, String))

@@ -120,7 +120,7 @@ Partial Class frmBrowse
         'FileList
         '
         Me.FileList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.FileList.SetFileExtension(CType(Nothing, String))
+        Me.FileList.SetFileExtension(Nothing)
         Me.FileList.SetFileFilter(StringResolver.jy(1285831139))
         Me.FileList.SetFileMask(String.Empty)
         Me.FileList.CurrentFile(String.Empty)

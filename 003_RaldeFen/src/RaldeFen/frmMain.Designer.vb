@@ -642,7 +642,7 @@ Partial Class frmMain
         'InteractiveControl
         '
         Me.InteractiveControl.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.InteractiveControl.SetFileExtension(CType(Nothing, String))
+        Me.InteractiveControl.SetFileExtension(Nothing)
         Me.InteractiveControl.SetFileFilter(StringResolver.jy(1285831139))
         Me.InteractiveControl.SetFileMask("")
         Me.InteractiveControl.CurrentFile(CType(Nothing, String))
