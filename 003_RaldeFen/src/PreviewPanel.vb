@@ -210,7 +210,7 @@ Public Class PreviewPanel
     ''' <summary>
     ''' The document Print prints, for a host's own print and page setup dialogs.
     ''' </summary>
-    Public ReadOnly Property GetPriDoc As PrintDocument
+    Public ReadOnly Property PrintDocument As PrintDocument
         Get
             Return _document
         End Get

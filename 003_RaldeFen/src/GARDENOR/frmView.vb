@@ -56,14 +56,14 @@ Public Class frmView
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         ' The dialog edits the printer settings of the view's document, which PrintDocument then
         ' prints.
-        PrintDialog1.Document = MazFileView.GetPriDoc
+        PrintDialog1.Document = MazFileView.PrintDocument
         If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             MazFileView.Print()
         End If
     End Sub
 
     Private Sub btnPrintSetup_Click(sender As Object, e As EventArgs) Handles btnPrintSetup.Click
-        PageSetupDialog1.Document = MazFileView.GetPriDoc
+        PageSetupDialog1.Document = MazFileView.PrintDocument
         PageSetupDialog1.ShowDialog()
     End Sub
 End Class
