@@ -5,8 +5,8 @@ Imports Settings
 Public NotInheritable Partial Class ProgressForm
     Public CurrentTask As DownloadTask
     Dim m_File As String
-    Public ResolvedUrl As String
-    Public Version As String
+    Public ServerVersion As String
+    Public UserPassword As String
     Private m_sLatestversion As String
     Private m_sApplication As String
     Private mUserName As String
@@ -23,14 +23,13 @@ Public NotInheritable Partial Class ProgressForm
         Dim iniFile As New Ini(sIniFile)
         m_File = sIniFile
 
-        ' Version holds the password, which GetVersion receives below.
-        Version = sPassword
+        UserPassword = sPassword
 
         m_sLatestversion = iniFile.GetString(StringResolver.Resolve(1285868209), StringResolver.Resolve(1285868220), String.Empty)
         m_sApplication = iniFile.GetString(StringResolver.Resolve(1285868209), StringResolver.Resolve(1285870933), String.Empty)
-        ResolvedUrl = GetVersion(m_File, Version)
+        ServerVersion = GetVersion(m_File, UserPassword)
 
-        ' Enabled last, so ticks see the loaded settings and ResolvedUrl.
+        ' Enabled last, so ticks see the loaded settings and ServerVersion.
         Timer1.Enabled = True
 
 
