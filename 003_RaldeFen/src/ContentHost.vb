@@ -154,14 +154,14 @@ Public Class ContentHost
     End Sub
 
     ''' <summary>Adds a file of the shown folder to the list, or renews its item.</summary>
-    Public Sub ExtendPath(ByVal fileName As String)
+    Public Sub AddFile(ByVal fileName As String)
         Dim fi As New FileInfo(fileName)
         _list.Items.RemoveByKey(fi.Name)
         _list.Items.Add(MakeItem(fi))
     End Sub
 
     ''' <summary>Sorts the list again, after items were added.</summary>
-    Public Sub UpdateViews()
+    Public Sub SortList()
         _list.Sort()
     End Sub
 

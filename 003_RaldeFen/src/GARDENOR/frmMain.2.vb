@@ -250,7 +250,7 @@ Partial Public Class frmMain
                             ' The archive is reloaded only when the new file lies in the folder
                             ' shown. The comparison ignores case.
                             If wb.CurrentPath().ToLower = System.IO.Path.GetDirectoryName(newInfo.Filename).ToLower Then
-                                wb.ExtendPath(newInfo.Filename)
+                                wb.AddFile(newInfo.Filename)
                             End If
                             wb.RefreshList()
                             wb.CurrentFile(IO.Path.GetFileName(newInfo.Filename))

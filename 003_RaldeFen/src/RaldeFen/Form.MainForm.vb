@@ -108,10 +108,10 @@ Partial Public Class frmMain
                     End Try
 
                     InteractiveControl.Focus()
-                    ' The path is compared case-insensitively. ExtendPath is called only when the
+                    ' The path is compared case-insensitively. AddFile is called only when the
                     ' file was saved into the folder currently shown.
-                    If InteractiveControl.CurrentPath().ToLower = Path.GetDirectoryName(ic.Filename).ToLower Then InteractiveControl.ExtendPath(ic.Filename)
-                    InteractiveControl.UpdateViews()
+                    If InteractiveControl.CurrentPath().ToLower = Path.GetDirectoryName(ic.Filename).ToLower Then InteractiveControl.AddFile(ic.Filename)
+                    InteractiveControl.SortList()
                     InteractiveControl.CurrentFile(Path.GetFileName(ic.Filename))
                 End If
             End If
