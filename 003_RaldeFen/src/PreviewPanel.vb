@@ -3,7 +3,7 @@ Imports System.Globalization
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' The program's own table view of an NC program file (ShownFilename). FillDb makes one row per
+''' The program's own table view of an NC program file (ShownFilename). FillGrid makes one row per
 ''' line: its number, its codes (G, M and O words), what they mean in the chosen dialect, the other
 ''' words as values and the text in brackets as comment. A binary file shows 16 bytes a row, as
 ''' hex and as text. Print prints the rows shown, on the page that PageSetup sets.
@@ -82,13 +82,13 @@ Public Class PreviewPanel
     ''' <summary>
     ''' The index of the dialect chosen in frmView2's list; a change shows the file anew.
     ''' </summary>
-    Public Property Language As Integer
+    Public Property Dialect As Integer
         Get
             Return _dialect
         End Get
         Set(value As Integer)
             _dialect = value
-            If Grid.Columns.Count > 0 Then FillDb()
+            If Grid.Columns.Count > 0 Then FillGrid()
         End Set
     End Property
 
@@ -115,7 +115,7 @@ Public Class PreviewPanel
     ''' (X Y Z U V W I J K R F) convert; numbers without a decimal point count as written. Chop
     ''' shows only the first 20 rows, and a notice.
     ''' </summary>
-    Public Sub FillDb()
+    Public Sub FillGrid()
         Dim view As String = If(Inch, "G20", "G21")
         Dim rows As New List(Of Object())
         Dim meanings As New Dictionary(Of String, String)

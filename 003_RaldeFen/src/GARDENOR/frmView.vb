@@ -49,7 +49,7 @@ Public Class frmView
                                             CurrentMachine.ReadInteger("Preview", "CellFontSize", 8))
         End If
         ' This runs only after every view option above is set.
-        MazFileView.FillDb()
+        MazFileView.FillGrid()
         lblPleaseWait.Hide()
     End Sub
 

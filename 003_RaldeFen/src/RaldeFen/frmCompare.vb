@@ -61,7 +61,7 @@ Public Class frmCompare
         If MachineSettings.ReadBool("Preview", "UseFont", False) Then
             panel.CellFont = New Font(MachineSettings.ReadString("Preview", "CellFontName", "Courier New"), MachineSettings.ReadInteger("Preview", "CellFontSize", 8))
         End If
-        panel.FillDb()
+        panel.FillGrid()
     End Sub
 
     ''' <summary>

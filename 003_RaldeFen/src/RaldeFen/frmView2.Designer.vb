@@ -123,7 +123,7 @@ Partial Class frmView2
         Me.PreviewPanel.Inch = False
         Me.PreviewPanel.Location = New System.Drawing.Point(0, 44)
         Me.PreviewPanel.MazakType = ""
-        Me.PreviewPanel.Language = 0
+        Me.PreviewPanel.Dialect = 0
         Me.PreviewPanel.Name = "DbView"
         Me.PreviewPanel.ShowItemCode = True
         Me.PreviewPanel.CellFont = New System.Drawing.Font("", 10.0!)

@@ -88,7 +88,7 @@ Public Class frmView2
     End Sub
 
     ''' <summary>
-    ''' _settings must be assigned before the form is shown. FillDb runs only after the file name
+    ''' _settings must be assigned before the form is shown. FillGrid runs only after the file name
     ''' and options are set.
     ''' </summary>
     Private Sub frmView3_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
@@ -105,7 +105,7 @@ Public Class frmView2
         If _settings.ReadBool("Preview", "UseFont", False) Then
             PreviewPanel.CellFont = New Font(_settings.ReadString("Preview", "CellFontName", "Courier New"), _settings.ReadInteger("Preview", "CellFontSize", 8))
         End If
-        PreviewPanel.FillDb()
+        PreviewPanel.FillGrid()
         ' The panel takes the selected index as its Language, so the order of each list decides
         ' which dialect is used.
         Select Case MazakType
@@ -162,7 +162,7 @@ Public Class frmView2
     End Sub
 
     Private Sub PaperSizeCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PaperSizeCombo.SelectedIndexChanged
-        PreviewPanel.Language = PaperSizeCombo.SelectedIndex
+        PreviewPanel.Dialect = PaperSizeCombo.SelectedIndex
     End Sub
 End Class
 End Namespace
