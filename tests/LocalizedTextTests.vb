@@ -47,16 +47,16 @@ Public Class LocalizedTextTests
         Dim found As LocalizedText.MachineType = LocalizedText.MachineType.Unknown
         Assert.Equal("PLATE", LocalizedText.GetFileComment(file, found))
         Assert.Equal(LocalizedText.MachineType.MPLUS, found)
-        Assert.Equal({"PLATE", "O2000"}, LocalizedText.GetLongProgrammName(file))
+        Assert.Equal({"PLATE", "O2000"}, LocalizedText.GetProgramNames(file))
         Assert.Equal({"O1000", "O2000"}, LocalizedText.GetProgramNumbers(file))
-        LocalizedText.SetFileDateModify(file, "BRACKET")
+        LocalizedText.SetFileComment(file, "BRACKET")
         Assert.Equal(TwoPrograms.Replace("PLATE", "BRACKET"), IO.File.ReadAllText(file))
-        LocalizedText.SetFileDateModify(file, "")
+        LocalizedText.SetFileComment(file, "")
         Assert.Equal("", LocalizedText.GetFileComment(file))
         Assert.Contains(vbCrLf & "O1000" & vbCrLf, IO.File.ReadAllText(file))
         Dim binary = Make("b.cnc", "O1(X)" & ChrW(0))
         Assert.Equal("", LocalizedText.GetFileComment(binary, LocalizedText.MachineType.Unknown))
-        LocalizedText.SetFileDateModify(binary, "Y")
+        LocalizedText.SetFileComment(binary, "Y")
         Assert.Equal("O1(X)" & ChrW(0), IO.File.ReadAllText(binary))
     End Sub
 

@@ -379,7 +379,7 @@ Public NotInheritable Class FileSearchView
 							End If
 
 							If searchProgramNames AndAlso isMatch = False Then
-								Dim labels() As String = LocalizedText.GetLongProgrammName(folderPath & "\" & fileName)
+								Dim labels() As String = LocalizedText.GetProgramNames(folderPath & "\" & fileName)
 								For labelIndex As Integer = 0 To labels.Length - 1
 									Dim labelText As String = labels(labelIndex)
 									isMatch = MatchText(labelText, keyword)

@@ -231,7 +231,7 @@ Partial Public NotInheritable Class LocalizedText
     ''' Writes the program name into a file as its first program's name (see SetProgramName) and saves
     ''' it as UTF-8, which dates the file now. A binary file stays as it is.
     ''' </summary>
-    Public Shared Sub SetFileDateModify(path As String, name As String)
+    Public Shared Sub SetFileComment(path As String, name As String)
         If IsBinaryType(DetectMachineType(path)) Then Return
         IO.File.WriteAllText(path, SetProgramName(ReadText(path), name), New UTF8Encoding(False))
     End Sub
@@ -240,7 +240,7 @@ Partial Public NotInheritable Class LocalizedText
     ''' The names of a file's programs in order, a program without one giving its number, e.g.
     ''' {"PLATE", "O2000"}.
     ''' </summary>
-    Public Shared Function GetLongProgrammName(path As String) As String()
+    Public Shared Function GetProgramNames(path As String) As String()
         Return ProgramLine.Matches(ReadText(path)).Cast(Of Match)().Select(Function(m) ProgramName(m)).ToArray()
     End Function
 

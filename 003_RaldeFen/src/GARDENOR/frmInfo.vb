@@ -169,7 +169,7 @@ Public Class frmInfo
 
                 ' This runs for every file type once the comment text differs from the snapshot,
                 ' whether or not the export above succeeded.
-                Call LocalizedText.SetFileDateModify(OrgFileName, txtFileComment.Text)
+                Call LocalizedText.SetFileComment(OrgFileName, txtFileComment.Text)
             End If
 
         Else

@@ -229,7 +229,7 @@ Partial Public Class frmMain
                                     If LocalizedText.CanOverwrite(newInfo.Filename, 5) = True Then
                                         File.Delete(newInfo.Filename)
                                         File.Move(tmpPath, newInfo.Filename)
-                                        LocalizedText.SetFileDateModify(newInfo.Filename, newInfo.txtFileComment.Text) '                                      Datei kommentieren o.ä.
+                                        LocalizedText.SetFileComment(newInfo.Filename, newInfo.txtFileComment.Text) '                                      Datei kommentieren o.ä.
                                     Else
                                         MsgBox(MainLanguage.GetText(StringPool.Decode(-1020365930), StringPool.Decode(-1020365839)), MsgBoxStyle.Critical)
                                     End If
@@ -239,7 +239,7 @@ Partial Public Class frmMain
                                     ' the cleanup below.
                                     File.Delete(newInfo.Filename)
                                     File.Copy(tmpPath, newInfo.Filename, True)
-                                    LocalizedText.SetFileDateModify(newInfo.Filename, newInfo.txtFileComment.Text) '                                      Datei kommentieren o.ä.
+                                    LocalizedText.SetFileComment(newInfo.Filename, newInfo.txtFileComment.Text) '                                      Datei kommentieren o.ä.
                                 End If
                             Catch ex As Exception
                                 ' Any failure while replacing is only reported. The refresh below

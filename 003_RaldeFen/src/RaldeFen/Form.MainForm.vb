@@ -91,7 +91,7 @@ Partial Public Class frmMain
                                 ' deleted first. Deleting a missing file does not throw.
                                 File.Delete(ic.Filename)
                                 File.Move(FileCrc, ic.Filename)
-                                LocalizedText.SetFileDateModify(ic.Filename, ic.ProgramNameBox.Text)
+                                LocalizedText.SetFileComment(ic.Filename, ic.ProgramNameBox.Text)
                             Else
                                 MsgBox(_language.GetText(23, 0), MsgBoxStyle.Critical)
                             End If
@@ -99,7 +99,7 @@ Partial Public Class frmMain
                             ' Copy keeps the temp file, and the cleanup below removes it.
                             File.Delete(ic.Filename)
                             File.Copy(FileCrc, ic.Filename, True)
-                            LocalizedText.SetFileDateModify(ic.Filename, ic.ProgramNameBox.Text)
+                            LocalizedText.SetFileComment(ic.Filename, ic.ProgramNameBox.Text)
                         End If
                     Catch ex As Exception
                         ' Errors are only reported, and the view below is still refreshed and the

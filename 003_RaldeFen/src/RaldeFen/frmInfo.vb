@@ -181,7 +181,7 @@ Public Class frmInfo
                 End Select
                 ' This runs whenever the name text still differs, including when the file kind is
                 ' not listed above; a cancelled warning has put the old name back.
-                If mOldRaldeFenName <> ProgramNameBox.Text Then LocalizedText.SetFileDateModify(OrgFileName, ProgramNameBox.Text)
+                If mOldRaldeFenName <> ProgramNameBox.Text Then LocalizedText.SetFileComment(OrgFileName, ProgramNameBox.Text)
             End If
 
         Else

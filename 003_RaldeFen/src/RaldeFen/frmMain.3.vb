@@ -656,7 +656,7 @@ Partial Public Class frmMain
                     Dim deviceType As LocalizedText.FileKind = LocalizedText.GetFileKind(item)
 
 
-                    ppp = LocalizedText.GetLongProgrammName(item)
+                    ppp = LocalizedText.GetProgramNames(item)
                     ' The program name falls back to "O1001" when the file yields no long name.
                     ' Trailing NUL characters are trimmed from the name.
                     pp = "O1001"
