@@ -331,15 +331,15 @@ Partial Public NotInheritable Class LocalizedText
     ''' "O1000", "PLATE", "4", "G21", "T01 T02". An Unknown machine type is read from the file. A
     ''' binary type, or a file with no program, gives one empty row.
     ''' </summary>
-    Public Sub LoadData(path As String, machine As MachineType, ByRef names As String(), ByRef values As String(), ByRef infos As String(), ByRef units As String(), ByRef periods As String())
+    Public Sub LoadData(path As String, machine As MachineType, ByRef numbers As String(), ByRef names As String(), ByRef blocks As String(), ByRef units As String(), ByRef tools As String())
         If machine = MachineType.Unknown Then machine = DetectMachineType(path)
         Dim programs As List(Of String) = If(IsBinaryType(machine), New List(Of String), ProgramTexts(ReadText(path)))
         If programs.Count = 0 Then programs.Add(String.Empty)
-        names = programs.Select(Function(p) ProgramLine.Match(p).Groups(1).Value).ToArray()
-        values = programs.Select(Function(p) ProgramLine.Match(p).Groups(2).Value).ToArray()
-        infos = programs.Select(Function(p) p.Split(ControlChars.Lf).Count(Function(l) l.Trim() <> String.Empty AndAlso l.Trim() <> "%").ToString()).ToArray()
+        numbers = programs.Select(Function(p) ProgramLine.Match(p).Groups(1).Value).ToArray()
+        names = programs.Select(Function(p) ProgramLine.Match(p).Groups(2).Value).ToArray()
+        blocks = programs.Select(Function(p) p.Split(ControlChars.Lf).Count(Function(l) l.Trim() <> String.Empty AndAlso l.Trim() <> "%").ToString()).ToArray()
         units = programs.Select(Function(p) UnitWord.Match(p).Value).ToArray()
-        periods = programs.Select(Function(p) String.Join(" ", ToolWord.Matches(p).Cast(Of Match)().Select(Function(m) m.Value).Distinct())).ToArray()
+        tools = programs.Select(Function(p) String.Join(" ", ToolWord.Matches(p).Cast(Of Match)().Select(Function(m) m.Value).Distinct())).ToArray()
     End Sub
 
     ''' <summary>
