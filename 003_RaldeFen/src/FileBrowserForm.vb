@@ -13,7 +13,7 @@ Public NotInheritable Class FileBrowserForm
     Private ReadOnly _CarpetaCuentaActual As String
     Private ReadOnly _CarpetaExternos As String
     Private ReadOnly _CarpetaPC As String
-    Private _ThisDateTime As DateTime 'para detectar cambios de la fecha de los archivos' 
+    Private _listFileTime As DateTime 'para detectar cambios de la fecha de los archivos' 
     Public Function GetSelectedPath() As String
         Return _DocFileName
     End Function
@@ -171,7 +171,7 @@ Public NotInheritable Class FileBrowserForm
         Next
 
         ' Storing the write time makes the timer skip reloading until zdocum.car changes again.
-        Me._ThisDateTime = fileInfo.LastWriteTime
+        Me._listFileTime = fileInfo.LastWriteTime
     End Sub
     Private Sub CargaMemos()
 
@@ -205,7 +205,7 @@ Public NotInheritable Class FileBrowserForm
             End If
         Next
         ' This is the memo file's time, which the timer compares while the memo tab is shown.
-        Me._ThisDateTime = fileInfo.LastWriteTime
+        Me._listFileTime = fileInfo.LastWriteTime
     End Sub
 
     'lee el final de un archivo y devuelve sus líneas de la última a la primera'
@@ -282,11 +282,11 @@ Public NotInheritable Class FileBrowserForm
             'docs'
             OkButton.Visible = True
             ' The loader overwrites this with the list file's write time.
-            Me._ThisDateTime = Now
+            Me._listFileTime = Now
             CargaDocumentos()
         Else
             OkButton.Visible = False
-            Me._ThisDateTime = Now
+            Me._listFileTime = Now
             CargaMemos()
         End If
     End Sub
@@ -301,7 +301,7 @@ Public NotInheritable Class FileBrowserForm
         If TabControl.SelectedTab.Name <> FirstTab.Name Then fileInfo = New FileInfo(_CarpetaDocumentos & "\zMemo_" & _sectionKey & ".lst")
         ' si ha cambiado la fecha de modificación del archivo de la pestaña activa (documentos o memos) entonces lo actualiza'
 
-        If fileInfo.LastWriteTime <> Me._ThisDateTime Then
+        If fileInfo.LastWriteTime <> Me._listFileTime Then
             'doc -0
             If TabControl.SelectedTab.Name = FirstTab.Name Then
                 OkButton.Visible = True
@@ -312,7 +312,7 @@ Public NotInheritable Class FileBrowserForm
                 CargaMemos()
             End If
             ' This resyncs to the active tab's list file.
-            Me._ThisDateTime = fileInfo.LastWriteTime
+            Me._listFileTime = fileInfo.LastWriteTime
         End If
     End Sub
 
@@ -321,7 +321,7 @@ Public NotInheritable Class FileBrowserForm
         Dim fileInfo As FileInfo
         fileInfo = New FileInfo(_CarpetaDocumentos & "\zdocum.car")
         ' CargaDocumentos sets the same time again after loading.
-        Me._ThisDateTime = fileInfo.LastWriteTime
+        Me._listFileTime = fileInfo.LastWriteTime
         CargaDocumentos()
         RefreshTimer.Enabled = True
 
