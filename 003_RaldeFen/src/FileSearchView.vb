@@ -625,22 +625,22 @@ Public NotInheritable Class FileSearchView
 			Handles ResultList.ColumnClick
 		'クリックされた列を取得する
 		Dim clmHead As ColumnHeader = ResultList.Columns(e.Column)
-		Dim sor As SortOrder
+		Dim order As SortOrder
 		If Me.lastColumn Is Nothing Then
-			sor = SortOrder.Ascending
+			order = SortOrder.Ascending
 		Else
 			' Clicking the same header again flips the order only when it currently shows the
 			' ascending arrow; another header always starts ascending.
 			If clmHead.Equals(Me.lastColumn) Then
 				'今までクリックされた列と同じ場合は、昇順降順を入れ替える
 				If Me.lastColumn.Text.StartsWith("↑") Then
-					sor = SortOrder.Descending
+					order = SortOrder.Descending
 				Else
-					sor = SortOrder.Ascending
+					order = SortOrder.Ascending
 				End If
 			Else
 				'今までクリックされていた列と違っていればソートしていない状態だった
-				sor = SortOrder.Ascending
+				order = SortOrder.Ascending
 			End If
 			'クリックされた列から矢印を削除する
 			Me.lastColumn.Text = Me.lastColumn.Text.Substring(1)
@@ -648,14 +648,14 @@ Public NotInheritable Class FileSearchView
 		Me.lastColumn = clmHead
 
 		'SortOrderに従ってクリックされた列から矢印を付ける
-		If sor = SortOrder.Ascending Then
+		If order = SortOrder.Ascending Then
 			Me.lastColumn.Text = "↑" & Me.lastColumn.Text
 		Else
 			Me.lastColumn.Text = "↓" & Me.lastColumn.Text
 		End If
 
 		'ListViewItemSorterに設定してから並び替える
-		ResultList.ListViewItemSorter = New ItemComparer(e.Column, sor, True)
+		ResultList.ListViewItemSorter = New ItemComparer(e.Column, order, True)
 		ResultList.BeginUpdate()
 		ResultList.Sort()
 		ResultList.EndUpdate()
