@@ -13,7 +13,7 @@ Public NotInheritable Class FileBrowserForm
     Private ReadOnly _CarpetaCuentaActual As String
     Private ReadOnly _CarpetaExternos As String
     Private ReadOnly _CarpetaPC As String
-    Private _ThisDateTime As DateTime 'para detectar cambios de la fecha de los archivos' 
+    Private _listFileTime As DateTime 'para detectar cambios de la fecha de los archivos' 
     Public Function GetSelectedPath() As String
         Return _DocFileName
     End Function
@@ -148,9 +148,7 @@ Public NotInheritable Class FileBrowserForm
                 ' Lines are name!key!type!path; the limit of 4 keeps any "!" inside the path.
                 ' Lines with fewer fields are skipped.
                 valores = Split(temp, "!", 4)
-                Dim nn As Integer
-                nn = valores.Length
-                If nn = 4 Then
+                If valores.Length = 4 Then
                     If valores(1) = _sectionKey Then
                         Dim itemX As ListViewItem = FileListView.Items.Add(String.Empty)
                         itemX.Text = valores(0)
@@ -173,7 +171,7 @@ Public NotInheritable Class FileBrowserForm
         Next
 
         ' Storing the write time makes the timer skip reloading until zdocum.car changes again.
-        Me._ThisDateTime = fileInfo.LastWriteTime
+        Me._listFileTime = fileInfo.LastWriteTime
     End Sub
     Private Sub CargaMemos()
 
@@ -195,9 +193,7 @@ Public NotInheritable Class FileBrowserForm
                 Dim valores() As String
                 ' Lines are name!text; the limit of 2 keeps any "!" in the text.
                 valores = Split(temp, "!", 2)
-                Dim nn As Integer
-                nn = valores.Length
-                If nn = 2 Then
+                If valores.Length = 2 Then
                     Dim itemX As ListViewItem = PageListView.Items.Add(String.Empty)
                     itemX.Text = valores(0)
                     itemX.SubItems.Add(valores(1))
@@ -209,7 +205,7 @@ Public NotInheritable Class FileBrowserForm
             End If
         Next
         ' This is the memo file's time, which the timer compares while the memo tab is shown.
-        Me._ThisDateTime = fileInfo.LastWriteTime
+        Me._listFileTime = fileInfo.LastWriteTime
     End Sub
 
     'lee el final de un archivo y devuelve sus líneas de la última a la primera'
@@ -219,10 +215,9 @@ Public NotInheritable Class FileBrowserForm
         Dim lineas As New ArrayList
         Try
             Dim n As Integer
-            Dim ruta As String = fileName
-            If File.Exists(ruta) Then
+            If File.Exists(fileName) Then
                 Dim fs As FileStream
-                fs = New FileStream(ruta, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                fs = New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 ' A file shorter than count is read from its start, and the unused end of the
                 ' buffer stays zero-filled.
                 If fs.Length >= count Then
@@ -287,11 +282,11 @@ Public NotInheritable Class FileBrowserForm
             'docs'
             OkButton.Visible = True
             ' The loader overwrites this with the list file's write time.
-            Me._ThisDateTime = Now
+            Me._listFileTime = Now
             CargaDocumentos()
         Else
             OkButton.Visible = False
-            Me._ThisDateTime = Now
+            Me._listFileTime = Now
             CargaMemos()
         End If
     End Sub
@@ -306,7 +301,7 @@ Public NotInheritable Class FileBrowserForm
         If TabControl.SelectedTab.Name <> FirstTab.Name Then fileInfo = New FileInfo(_CarpetaDocumentos & "\zMemo_" & _sectionKey & ".lst")
         ' si ha cambiado la fecha de modificación del archivo de la pestaña activa (documentos o memos) entonces lo actualiza'
 
-        If fileInfo.LastWriteTime <> Me._ThisDateTime Then
+        If fileInfo.LastWriteTime <> Me._listFileTime Then
             'doc -0
             If TabControl.SelectedTab.Name = FirstTab.Name Then
                 OkButton.Visible = True
@@ -317,7 +312,7 @@ Public NotInheritable Class FileBrowserForm
                 CargaMemos()
             End If
             ' This resyncs to the active tab's list file.
-            Me._ThisDateTime = fileInfo.LastWriteTime
+            Me._listFileTime = fileInfo.LastWriteTime
         End If
     End Sub
 
@@ -326,7 +321,7 @@ Public NotInheritable Class FileBrowserForm
         Dim fileInfo As FileInfo
         fileInfo = New FileInfo(_CarpetaDocumentos & "\zdocum.car")
         ' CargaDocumentos sets the same time again after loading.
-        Me._ThisDateTime = fileInfo.LastWriteTime
+        Me._listFileTime = fileInfo.LastWriteTime
         CargaDocumentos()
         RefreshTimer.Enabled = True
 

@@ -94,8 +94,8 @@ Public NotInheritable Class FileSearchView
 
 	Private isFiltered As Boolean = False
 
-	Private rootPath As String
-	Private sortIndex As Integer
+	Private selectedPath As String
+	Private resultCount As Integer
 
 #End Region
 
@@ -111,20 +111,20 @@ Public NotInheritable Class FileSearchView
 
 #Region " フィールド "
 
-	Public Function GetRootPath() As String
-		Return Me.rootPath
+	Public Function GetSelectedPath() As String
+		Return Me.selectedPath
 	End Function
 
-	Public Sub SetRootPath(ByVal value As String)
-		Me.rootPath = value
+	Public Sub SetSelectedPath(ByVal value As String)
+		Me.selectedPath = value
 	End Sub
 
-	Public Function GetSortIndex() As Integer
-		Return Me.sortIndex
+	Public Function GetResultCount() As Integer
+		Return Me.resultCount
 	End Function
 
-	Public Sub SetSortIndex(ByVal value As Integer)
-		Me.sortIndex = value
+	Public Sub SetResultCount(ByVal value As Integer)
+		Me.resultCount = value
 	End Sub
 
 	Public Function GetStopRequested() As Boolean
@@ -307,7 +307,7 @@ Public NotInheritable Class FileSearchView
 	''' <summary>
 	''' 再帰ディレクトリ検索
 	''' </summary>
-	Public Sub ScanFolder(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal lookInfoOnly As Boolean, ByVal lookInfoLabel As Boolean, ByVal lookInfoStream As Boolean)
+	Public Sub ScanFolder(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal searchComments As Boolean, ByVal searchProgramNames As Boolean, ByVal searchProgramNumbers As Boolean)
 		Dim fileName As String
 		Dim findData As NativeFindData
 		Dim fileCount As Integer = 0
@@ -347,7 +347,7 @@ Public NotInheritable Class FileSearchView
 						End If
 						lastItemCount = ResultList.Items.Count
 						TitleLabel.Text = String.Format(Me.Localizer.GetText("d1520.1", "{0} ..."), fileName)
-						Me.ScanFolder(folderPath & "\" & fileName, keyword, extension, lookSubDir, lookInfoOnly, lookInfoLabel, lookInfoStream)
+						Me.ScanFolder(folderPath & "\" & fileName, keyword, extension, lookSubDir, searchComments, searchProgramNames, searchProgramNumbers)
 					End If
 
 					' Not anchored and case is ignored, so the name matches when the pattern occurs
@@ -373,13 +373,13 @@ Public NotInheritable Class FileSearchView
 								isMatch = MatchText(fileName, keyword)
 							End If
 
-							If lookInfoOnly AndAlso isMatch = False Then
+							If searchComments AndAlso isMatch = False Then
 								infoText = LocalizedText.GetFileComment(folderPath & "\" & fileName, fileType)
 								isMatch = MatchText(infoText, keyword)
 							End If
 
-							If lookInfoLabel AndAlso isMatch = False Then
-								Dim labels() As String = LocalizedText.GetLongProgrammName(folderPath & "\" & fileName)
+							If searchProgramNames AndAlso isMatch = False Then
+								Dim labels() As String = LocalizedText.GetProgramNames(folderPath & "\" & fileName)
 								For labelIndex As Integer = 0 To labels.Length - 1
 									Dim labelText As String = labels(labelIndex)
 									isMatch = MatchText(labelText, keyword)
@@ -387,12 +387,12 @@ Public NotInheritable Class FileSearchView
 								Next
 							End If
 
-							If lookInfoStream AndAlso isMatch = False Then
-								Dim streams() As String = LocalizedText.awx(folderPath & "\" & fileName)
-								Dim streamIndex As Integer
-								For streamIndex = 0 To streams.Length - 1
-									Dim streamName As String = streams(streamIndex)
-									isMatch = MatchText(streamName, keyword)
+							If searchProgramNumbers AndAlso isMatch = False Then
+								Dim programNumbers() As String = LocalizedText.GetProgramNumbers(folderPath & "\" & fileName)
+								Dim numberIndex As Integer
+								For numberIndex = 0 To programNumbers.Length - 1
+									Dim programNumber As String = programNumbers(numberIndex)
+									isMatch = MatchText(programNumber, keyword)
 									If isMatch Then Exit For
 								Next
 							End If
@@ -402,7 +402,7 @@ Public NotInheritable Class FileSearchView
 						If isMatch AndAlso (findData.Attributes And FileAttributes.Directory) <> FileAttributes.Directory Then
 
 							' When the file info step left the type unset, it is looked up on its own.
-							If fileType = 0 Then fileType = LocalizedText.DetectMachineType(folderPath & "\" & fileName)
+							If fileType = LocalizedText.MachineType.Unknown Then fileType = LocalizedText.DetectMachineType(folderPath & "\" & fileName)
 
 							' Subitem order sets the column indexes used by ItemComparer (0 name, 1
 							' size, 2 folder, 3 info, 4 type, 5 date) and by FilterItems (2 folder).
@@ -437,8 +437,7 @@ Public NotInheritable Class FileSearchView
 	''' <summary>
 	''' フォルダー内を検索して結果を一覧に表示します
 	''' </summary>
-	Public Sub StartSearch(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal lookInfoOnly As Boolean, ByVal lookInfoLabel As Boolean, ByVal lookInfoStream As Boolean, ByVal lr As Boolean)
-		Dim _sw As Integer = System.Environment.TickCount
+	Public Sub StartSearch(ByVal folderPath As String, ByVal keyword As String, ByVal extension As String, ByVal lookSubDir As Boolean, ByVal searchComments As Boolean, ByVal searchProgramNames As Boolean, ByVal searchProgramNumbers As Boolean, ByVal lr As Boolean)
 		Try
 			Me.StopButton.Enabled = False
 			Me.DoneButton.Text = String.Format(Me.Localizer.GetText("d1520.2", "btn_Search", "Search {0} ..."), keyword)
@@ -466,13 +465,13 @@ Public NotInheritable Class FileSearchView
 			' ScanFolder return at once.
 			Me.stopRequested = False
 
-			Me.ScanFolder(folderPath, keyword, extension, lookSubDir, lookInfoOnly, lookInfoLabel, lookInfoStream)
+			Me.ScanFolder(folderPath, keyword, extension, lookSubDir, searchComments, searchProgramNames, searchProgramNumbers)
 
 			Me.isSearching = False
 
 			Me.DoneButton.Text = Me.Localizer.GetText("d1520.3", "btn_Open", "Close")
 
-			Me.SetSortIndex(Me.ResultList.Items.Count)
+			Me.SetResultCount(Me.ResultList.Items.Count)
 
 			With ResultList
 				'カラム幅自動調節
@@ -626,22 +625,22 @@ Public NotInheritable Class FileSearchView
 			Handles ResultList.ColumnClick
 		'クリックされた列を取得する
 		Dim clmHead As ColumnHeader = ResultList.Columns(e.Column)
-		Dim sor As SortOrder
+		Dim order As SortOrder
 		If Me.lastColumn Is Nothing Then
-			sor = SortOrder.Ascending
+			order = SortOrder.Ascending
 		Else
 			' Clicking the same header again flips the order only when it currently shows the
 			' ascending arrow; another header always starts ascending.
 			If clmHead.Equals(Me.lastColumn) Then
 				'今までクリックされた列と同じ場合は、昇順降順を入れ替える
 				If Me.lastColumn.Text.StartsWith("↑") Then
-					sor = SortOrder.Descending
+					order = SortOrder.Descending
 				Else
-					sor = SortOrder.Ascending
+					order = SortOrder.Ascending
 				End If
 			Else
 				'今までクリックされていた列と違っていればソートしていない状態だった
-				sor = SortOrder.Ascending
+				order = SortOrder.Ascending
 			End If
 			'クリックされた列から矢印を削除する
 			Me.lastColumn.Text = Me.lastColumn.Text.Substring(1)
@@ -649,14 +648,14 @@ Public NotInheritable Class FileSearchView
 		Me.lastColumn = clmHead
 
 		'SortOrderに従ってクリックされた列から矢印を付ける
-		If sor = SortOrder.Ascending Then
+		If order = SortOrder.Ascending Then
 			Me.lastColumn.Text = "↑" & Me.lastColumn.Text
 		Else
 			Me.lastColumn.Text = "↓" & Me.lastColumn.Text
 		End If
 
 		'ListViewItemSorterに設定してから並び替える
-		ResultList.ListViewItemSorter = New ItemComparer(e.Column, sor, True)
+		ResultList.ListViewItemSorter = New ItemComparer(e.Column, order, True)
 		ResultList.BeginUpdate()
 		ResultList.Sort()
 		ResultList.EndUpdate()
@@ -697,7 +696,7 @@ Public NotInheritable Class FileSearchView
 
 		If ResultList.SelectedItems IsNot Nothing AndAlso ResultList.SelectedItems.Count > 0 Then
 			' Tag is the full path stored when the item was added.
-			Me.SetRootPath(DirectCast(ResultList.SelectedItems(0).Tag, System.String))
+			Me.SetSelectedPath(DirectCast(ResultList.SelectedItems(0).Tag, System.String))
 			RaiseEvent SelectionChanged(sender, e)
 			RaiseEvent PathSelected(DirectCast(ResultList.SelectedItems(0).Tag, System.String))
 		End If

@@ -67,7 +67,7 @@ Partial Public NotInheritable Class LocalizedText
         ''' <summary>
         ''' The number of programs.
         ''' </summary>
-        Public Function axu() As Integer
+        Public Function ProgramCount() As Integer
             Return Programs().Count
         End Function
 
@@ -75,7 +75,7 @@ Partial Public NotInheritable Class LocalizedText
         ''' The name of the program at an index, or its number when it has none. Past the last
         ''' program it is the language's "NoName" text.
         ''' </summary>
-        Public Function qd(index As Integer) As String
+        Public Function GetProgramName(index As Integer) As String
             Dim found As List(Of Match) = Programs()
             If index >= found.Count Then Return If(_language Is Nothing, String.Empty, _language.GetText("NoName", "NoName"))
             Return ProgramName(found(index))
@@ -84,9 +84,9 @@ Partial Public NotInheritable Class LocalizedText
         ''' <summary>
         ''' Takes the language for the text above and gives the first program's name.
         ''' </summary>
-        Public Function qd(lang As Language.Language) As String
+        Public Function GetProgramName(lang As Language.Language) As String
             _language = lang
-            Return qd(0)
+            Return GetProgramName(0)
         End Function
 
     End Class
@@ -136,7 +136,7 @@ Partial Public NotInheritable Class LocalizedText
     ''' The header line that names a machine type, or Nothing.
     ''' </summary>
     Private Shared Function FindTypeTag(text As String) As Match
-        Dim nul As Integer = text.IndexOf(ChrW(0))
+        Dim nul As Integer = text.IndexOf(ControlChars.NullChar)
         If nul >= 0 Then text = text.Substring(0, nul)
         Dim first As Match = ProgramLine.Match(text)
         If first.Success Then text = text.Substring(0, first.Index)
@@ -178,7 +178,7 @@ Partial Public NotInheritable Class LocalizedText
         Dim text As String = If(isFile, ReadText(source), source)
         Dim tag As Match = FindTypeTag(text)
         If tag IsNot Nothing Then Return GetMachineType(tag.Groups(1).Value)
-        If text.IndexOf(ChrW(0)) >= 0 Then Return MachineType.MAZBIN
+        If text.IndexOf(ControlChars.NullChar) >= 0 Then Return MachineType.MAZBIN
         If ProgramLine.IsMatch(text) Then Return MachineType.Eia
         Return MachineType.Unknown
     End Function
@@ -231,7 +231,7 @@ Partial Public NotInheritable Class LocalizedText
     ''' Writes the program name into a file as its first program's name (see SetProgramName) and saves
     ''' it as UTF-8, which dates the file now. A binary file stays as it is.
     ''' </summary>
-    Public Shared Sub SetFileDateModify(path As String, name As String)
+    Public Shared Sub SetFileComment(path As String, name As String)
         If IsBinaryType(DetectMachineType(path)) Then Return
         IO.File.WriteAllText(path, SetProgramName(ReadText(path), name), New UTF8Encoding(False))
     End Sub
@@ -240,14 +240,14 @@ Partial Public NotInheritable Class LocalizedText
     ''' The names of a file's programs in order, a program without one giving its number, e.g.
     ''' {"PLATE", "O2000"}.
     ''' </summary>
-    Public Shared Function GetLongProgrammName(path As String) As String()
+    Public Shared Function GetProgramNames(path As String) As String()
         Return ProgramLine.Matches(ReadText(path)).Cast(Of Match)().Select(Function(m) ProgramName(m)).ToArray()
     End Function
 
     ''' <summary>
     ''' The numbers of a file's programs in order, e.g. {"O1000", "O2000"}.
     ''' </summary>
-    Public Shared Function awx(path As String) As String()
+    Public Shared Function GetProgramNumbers(path As String) As String()
         Return ProgramLine.Matches(ReadText(path)).Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToArray()
     End Function
 
@@ -256,7 +256,7 @@ Partial Public NotInheritable Class LocalizedText
     ''' "%/(MPLUS)/O1/…/O2/…" gives "%/(MPLUS)/O1/…" and "%/(MPLUS)/O2/…". An Unknown machine type is read
     ''' from the text. A binary type, or a text with no program, gives Nothing.
     ''' </summary>
-    Public Shared Function pk(text As String, machine As MachineType, lang As Language.Language) As List(Of String)
+    Public Shared Function SplitPrograms(text As String, machine As MachineType, lang As Language.Language) As List(Of String)
         If machine = MachineType.Unknown Then machine = DetectMachineType(text, False)
         Dim programs As List(Of String) = ProgramTexts(text)
         If IsBinaryType(machine) OrElse programs.Count = 0 Then Return Nothing
@@ -331,15 +331,15 @@ Partial Public NotInheritable Class LocalizedText
     ''' "O1000", "PLATE", "4", "G21", "T01 T02". An Unknown machine type is read from the file. A
     ''' binary type, or a file with no program, gives one empty row.
     ''' </summary>
-    Public Sub LoadData(path As String, machine As MachineType, ByRef names As String(), ByRef values As String(), ByRef infos As String(), ByRef units As String(), ByRef periods As String())
+    Public Sub LoadData(path As String, machine As MachineType, ByRef numbers As String(), ByRef names As String(), ByRef blocks As String(), ByRef units As String(), ByRef tools As String())
         If machine = MachineType.Unknown Then machine = DetectMachineType(path)
         Dim programs As List(Of String) = If(IsBinaryType(machine), New List(Of String), ProgramTexts(ReadText(path)))
         If programs.Count = 0 Then programs.Add(String.Empty)
-        names = programs.Select(Function(p) ProgramLine.Match(p).Groups(1).Value).ToArray()
-        values = programs.Select(Function(p) ProgramLine.Match(p).Groups(2).Value).ToArray()
-        infos = programs.Select(Function(p) p.Split(ControlChars.Lf).Count(Function(l) l.Trim() <> String.Empty AndAlso l.Trim() <> "%").ToString()).ToArray()
+        numbers = programs.Select(Function(p) ProgramLine.Match(p).Groups(1).Value).ToArray()
+        names = programs.Select(Function(p) ProgramLine.Match(p).Groups(2).Value).ToArray()
+        blocks = programs.Select(Function(p) p.Split(ControlChars.Lf).Count(Function(l) l.Trim() <> String.Empty AndAlso l.Trim() <> "%").ToString()).ToArray()
         units = programs.Select(Function(p) UnitWord.Match(p).Value).ToArray()
-        periods = programs.Select(Function(p) String.Join(" ", ToolWord.Matches(p).Cast(Of Match)().Select(Function(m) m.Value).Distinct())).ToArray()
+        tools = programs.Select(Function(p) String.Join(" ", ToolWord.Matches(p).Cast(Of Match)().Select(Function(m) m.Value).Distinct())).ToArray()
     End Sub
 
     ''' <summary>
