@@ -2,7 +2,6 @@
 
 Imports System.Windows.Forms
 Imports System.Drawing
-Imports Cysaza.Language
 Imports DevComponents.DotNetBar
 
 #End Region
