@@ -13,7 +13,7 @@ Partial Public Class frmMain
     ''' handlers read a first byte of 2 as move. With nothing selected, the clipboard is left
     ''' untouched.
     ''' </summary>
-    Private Sub CutFilesToClipboard(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemNineteenth.Click
+    Private Sub CutFilesToClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNineteenth.Click
         If InteractiveControl.Visible Then
             If InteractiveControl.SelectedFiles Is Nothing = False Then
                 Dim dataObj As New DataObject
@@ -53,7 +53,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Same as cutting except that the effect value is 5, which the paste handlers treat as copy.
     ''' </summary>
-    Private Sub CopyFilesToClipboard(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemTwentieth.Click
+    Private Sub CopyFilesToClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentieth.Click
         If InteractiveControl.Visible Then
             If InteractiveControl.SelectedFiles Is Nothing = False Then
                 Dim dataObj As New DataObject
@@ -90,7 +90,7 @@ Partial Public Class frmMain
     ''' Copies or moves the clipboard files into the current folder of the file view, with the
     ''' shell's progress and overwrite dialogs.
     ''' </summary>
-    Private Sub PasteFiles(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemTwentyFirst.Click, PasteMenuItem.Click, ExportButtonItem.Click
+    Private Sub PasteFiles(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFirst.Click, PasteMenuItem.Click, ExportButtonItem.Click
         If My.Computer.Clipboard.ContainsFileDropList Then
             Dim formatobj As IDataObject = My.Computer.Clipboard.GetDataObject()
             Dim Pos As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
@@ -162,7 +162,7 @@ Partial Public Class frmMain
     ''' The tree's root can be neither removed nor opened. Paste is enabled only while the clipboard
     ''' holds a file drop list.
     ''' </summary>
-    Private Sub UpdateMenuState(ByVal e As Object, ByVal as1 As System.ComponentModel.CancelEventArgs) Handles ContextMenuMain.Opening
+    Private Sub UpdateMenuState(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuMain.Opening
         If ExplorerTree.SelectedItem.Path = ExplorerTree.RootItem.Path Then
             MenuItemTwentySixth.Enabled = False
             MenuItemTwentyFifth.Enabled = False
@@ -182,7 +182,7 @@ Partial Public Class frmMain
     ''' Same paste, but without catching errors, so a failure reaches the caller. The view is not
     ''' reopened afterwards.
     ''' </summary>
-    Private Sub PasteFilesQuiet(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemTwentySecond.Click
+    Private Sub PasteFilesQuiet(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentySecond.Click
         If My.Computer.Clipboard.ContainsFileDropList Then
             Dim formatobj As IDataObject = My.Computer.Clipboard.GetDataObject()
             Dim Pos As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
@@ -237,7 +237,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub RefreshView(ByVal e As Object, ByVal as1 As EventArgs) Handles ContextMenuItemSeventh.Click, MenuItemTwentyFourth.Click
+    Private Sub RefreshView(ByVal sender As Object, ByVal e As EventArgs) Handles ContextMenuItemSeventh.Click, MenuItemTwentyFourth.Click
         InteractiveControl.RefreshList()
     End Sub
 
@@ -245,7 +245,7 @@ Partial Public Class frmMain
     ''' Runs NcTrace.exe elevated to write trace data into a temp file, then hands that file to
     ''' ExportJob for the machine chosen beforehand. The temp file is deleted on every path.
     ''' </summary>
-    Private Sub RunExternalConverterAndSave(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemSixth.Click
+    Private Sub RunExternalConverterAndSave(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemSixth.Click
         Dim sWorkingDirectory As String = Path.GetDirectoryName(Application.ExecutablePath)
         Const _ApplicationName As String = "NcTrace.exe"
         sWorkingDirectory = sWorkingDirectory & "\" & _ApplicationName
@@ -320,7 +320,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub NoOpClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub NoOpClick(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -329,7 +329,7 @@ Partial Public Class frmMain
     ''' suggests M32TRACE.DAT and any other code MT640TRACE.DAT. If the helper cannot start, no
     ''' dialog appears.
     ''' </summary>
-    Private Sub ExportRawFile(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemSeventh.Click
+    Private Sub ExportRawFile(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemSeventh.Click
         Dim sWorkingDirectory As String = Path.GetDirectoryName(Application.ExecutablePath)
         Const _ApplicationName As String = "NcTrace.exe"
         sWorkingDirectory = sWorkingDirectory & "\" & _ApplicationName
@@ -397,7 +397,7 @@ Partial Public Class frmMain
     ''' is asked first, so it is chosen even if the file dialog is then cancelled. The source file
     ''' stays in place.
     ''' </summary>
-    Private Sub ImportFile(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemEighth.Click
+    Private Sub ImportFile(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemEighth.Click
 
         Dim ofd As New OpenFileDialog
         Dim Form As New frmSelectMazak
@@ -444,11 +444,11 @@ Partial Public Class frmMain
     ''' KeyDown fires before the pressed character is inserted, so SearchText receives the text as
     ''' it was before this key. The search itself runs only on Enter, in whichever view is visible.
     ''' </summary>
-    Private Sub OnSearchKeyDown(ByVal e As Object, ByVal as1 As System.Windows.Forms.KeyEventArgs) Handles TextBoxItemMain.KeyDown
+    Private Sub OnSearchKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxItemMain.KeyDown
 
         InteractiveControl.SearchText = TextBoxItemMain.Text
 
-        If as1.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter Then
             If InteractiveControl.Visible Then
                 InteractiveControl.SearchFiles(TextBoxItemMain.Text)
             Else
@@ -464,7 +464,7 @@ Partial Public Class frmMain
     ''' folder. For example, Options/Language=en loads "&lt;program folder&gt;\en.lng". With no language
     ''' set, only the panel title and the layout are refreshed.
     ''' </summary>
-    Private Sub ApplyLanguageSettings(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ApplyLanguageSettings(ByVal sender As Object, ByVal e As EventArgs)
         Dim Form As New frmFirstStart()
         Form.Settings = _appSettings
         Form.CurrentMachine = _machineSettings
@@ -522,7 +522,7 @@ Partial Public Class frmMain
     ''' source. Continue32 is set by an NC_TYP_WINDOWS file and stays set for the following files of
     ''' the selection. An exception stops the loop and is shown as a message.
     ''' </summary>
-    Private Sub ConvertSelectedFiles(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemSixteenth.Click
+    Private Sub ConvertSelectedFiles(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemSixteenth.Click
         If _isBusy Then
             MsgBox(_language.GetText(16086, 16182), MsgBoxStyle.Exclamation)
             Exit Sub
@@ -580,11 +580,11 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub RefreshSearch(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemTwelfth.Click
+    Private Sub RefreshSearch(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemTwelfth.Click
         InteractiveControl.SearchFiles(TextBoxItemMain.Text)
     End Sub
 
-    Private Sub OnIdlePlaceholder(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub OnIdlePlaceholder(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -593,7 +593,7 @@ Partial Public Class frmMain
     ''' extracts the text parts into a temp file and combines them into a ".PP3". Other types and
     ''' missing files are skipped.
     ''' </summary>
-    Private Sub ExtractSelectedFiles(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemSeventeenth.Click
+    Private Sub ExtractSelectedFiles(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemSeventeenth.Click
 
 
         Dim filterList As String() = InteractiveControl.SelectedFiles
@@ -631,7 +631,7 @@ Partial Public Class frmMain
     ''' Converts each selected existing file to ".m32" next to it, e.g. "D:\NC\A.PRG" becomes
     ''' "D:\NC\A.m32", using its long program name.
     ''' </summary>
-    Private Sub ConvertSelectedFilesToFormat(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemEighteenth.Click
+    Private Sub ConvertSelectedFilesToFormat(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemEighteenth.Click
         If InteractiveControl.SelectedFiles Is Nothing = False Then
             Dim filterList As String() = InteractiveControl.SelectedFiles
 
@@ -701,7 +701,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub OnShownPlaceholder(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub OnShownPlaceholder(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -710,7 +710,7 @@ Partial Public Class frmMain
     ''' language file name, e.g. "EN.lng" gives "en" and opens RaldeFen_EN.chm. Unknown codes and an
     ''' unset language fall back to RaldeFen_DE.chm.
     ''' </summary>
-    Private Sub ShowHelp(ByVal e As Object, ByVal as1 As EventArgs) Handles HelpButtonItem.Click, MenuItemEleventh.Click
+    Private Sub ShowHelp(ByVal sender As Object, ByVal e As EventArgs) Handles HelpButtonItem.Click, MenuItemEleventh.Click
         Dim helpPath As String = Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\RaldeFen.pdf"
         If File.Exists(helpPath) = True Then
             Process.Start(helpPath)

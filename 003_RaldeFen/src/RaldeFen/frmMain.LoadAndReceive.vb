@@ -128,7 +128,7 @@ Partial Public Class frmMain
         mnt.Dispose()
     End Sub
 
-    Private Sub OnLaunchClick(ByVal e As Object, ByVal d As EventArgs) Handles DeleteMenuItem.Click, SecondaryButton.Click, NewButtonItem.Click, MenuItemNinth.Click
+    Private Sub OnLaunchClick(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteMenuItem.Click, SecondaryButton.Click, NewButtonItem.Click, MenuItemNinth.Click
         ' A second start is refused while _isBusy is set.
         If _isBusy Then
             MsgBox(_language.GetText(31, 2), MsgBoxStyle.Exclamation)
@@ -231,7 +231,7 @@ Partial Public Class frmMain
         Return XorValues(Lnum, HDD_DIG) = 1435701633
     End Function
 
-    Private Sub OnMainLoad(ByVal e As Object, ByVal d As EventArgs) Handles MyBase.Load
+    Private Sub OnMainLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         'Create splash
         Dim spl As New frmSplash
 
