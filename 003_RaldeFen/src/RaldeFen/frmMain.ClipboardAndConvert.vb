@@ -21,13 +21,13 @@ Partial Public Class frmMain
                 ' layout the shell uses for "Preferred DropEffect", so Explorer also sees these
                 ' files as cut.
                 Dim Bytes1 As Byte() = {2, 0, 0, 0}
-                Dim audioData As New IO.MemoryStream()
-                audioData.Write(Bytes1, 0, Bytes1.Length)
+                Dim effectStream As New IO.MemoryStream()
+                effectStream.Write(Bytes1, 0, Bytes1.Length)
 
                 Dim DropList As New Specialized.StringCollection
                 DropList.AddRange(InteractiveControl.SelectedFiles)
                 dataObj.SetFileDropList(DropList)
-                dataObj.SetData("Preferred DropEffect", audioData)
+                dataObj.SetData("Preferred DropEffect", effectStream)
                 My.Computer.Clipboard.SetDataObject(dataObj)
             End If
         Else
@@ -37,13 +37,13 @@ Partial Public Class frmMain
                 If SearchView.GetRootPath() = String.Empty = False Then
                     Dim dataObj As New DataObject
                     Dim Bytes3 As Byte() = {2, 0, 0, 0}
-                    Dim audioData As New IO.MemoryStream()
-                    audioData.Write(Bytes3, 0, Bytes3.Length)
+                    Dim effectStream As New IO.MemoryStream()
+                    effectStream.Write(Bytes3, 0, Bytes3.Length)
 
                     Dim DropList As New Specialized.StringCollection
                     DropList.Add(SearchView.GetRootPath())
                     dataObj.SetFileDropList(DropList)
-                    dataObj.SetData("Preferred DropEffect", audioData)
+                    dataObj.SetData("Preferred DropEffect", effectStream)
                     My.Computer.Clipboard.SetDataObject(dataObj)
                 End If
             End If
@@ -58,14 +58,14 @@ Partial Public Class frmMain
             If InteractiveControl.SelectedFiles Is Nothing = False Then
                 Dim dataObj As New DataObject
                 Dim Bytes1 As Byte() = {5, 0, 0, 0}
-                Dim audioData As New IO.MemoryStream()
-                audioData.Write(Bytes1, 0, Bytes1.Length)
+                Dim effectStream As New IO.MemoryStream()
+                effectStream.Write(Bytes1, 0, Bytes1.Length)
 
                 Dim DropList As New Specialized.StringCollection
 
                 DropList.AddRange(InteractiveControl.SelectedFiles)
                 dataObj.SetFileDropList(DropList)
-                dataObj.SetData("Preferred DropEffect", audioData)
+                dataObj.SetData("Preferred DropEffect", effectStream)
                 My.Computer.Clipboard.SetDataObject(dataObj)
             End If
         Else
@@ -73,13 +73,13 @@ Partial Public Class frmMain
                 If SearchView.GetRootPath() = String.Empty = False Then
                     Dim dataObj As New DataObject
                     Dim Bytes3 As Byte() = {5, 0, 0, 0}
-                    Dim audioData As New IO.MemoryStream()
-                    audioData.Write(Bytes3, 0, Bytes3.Length)
+                    Dim effectStream As New IO.MemoryStream()
+                    effectStream.Write(Bytes3, 0, Bytes3.Length)
 
                     Dim DropList As New Specialized.StringCollection
                     DropList.Add(SearchView.GetRootPath())
                     dataObj.SetFileDropList(DropList)
-                    dataObj.SetData("Preferred DropEffect", audioData)
+                    dataObj.SetData("Preferred DropEffect", effectStream)
                     My.Computer.Clipboard.SetDataObject(dataObj)
                 End If
             End If
@@ -100,7 +100,7 @@ Partial Public Class frmMain
             If formatobj.GetDataPresent(DataFormats.FileDrop) Then
                 ' The target folder always ends with a separator, so a file name can be appended
                 ' directly.
-                Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
+                Dim targetFolder As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
                 Dim buffer() As Byte = {5, 0, 0, 0}
@@ -118,7 +118,7 @@ Partial Public Class frmMain
                 End Select
 
                 Try
-                    If Brendl <> String.Empty Then
+                    If targetFolder <> String.Empty Then
                         Dim files As String() = formatobj.GetData(DataFormats.FileDrop)
                         Dim a As Integer = files.Length - 1
                         For i = 0 To a
@@ -126,15 +126,15 @@ Partial Public Class frmMain
                             ' A file whose target equals its source, compared case-insensitively,
                             ' is skipped so that pasting into its own folder does not copy or move
                             ' it onto itself.
-                            If files(i).ToLower <> (Brendl + Path.GetFileName(files(i))).ToLower Then
+                            If files(i).ToLower <> (targetFolder + Path.GetFileName(files(i))).ToLower Then
                                 Select Case _dropMode
                                     Case DropMode.Copy
                                         ' With UICancelOption.DoNothing, cancelling the shell
                                         ' dialog does not throw. Any other failure leaves the
                                         ' loop, and the remaining files are not pasted.
-                                        My.Computer.FileSystem.CopyFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                        My.Computer.FileSystem.CopyFile(files(i), targetFolder + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
                                     Case DropMode.Move
-                                        My.Computer.FileSystem.MoveFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                        My.Computer.FileSystem.MoveFile(files(i), targetFolder + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
                                 End Select
                             End If
                         Next
@@ -192,7 +192,7 @@ Partial Public Class frmMain
             ' Diese Informationen sind wichtig für das einfügen der Dateien!!!!
             If formatobj.GetDataPresent(DataFormats.FileDrop) Then
 
-                Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
+                Dim targetFolder As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
                 Dim buffer() As Byte = {5, 0, 0, 0}
@@ -207,18 +207,18 @@ Partial Public Class frmMain
                         Return
                 End Select
 
-                If Brendl <> String.Empty Then
+                If targetFolder <> String.Empty Then
                     Dim files As String() = formatobj.GetData(DataFormats.FileDrop)
 
                     Dim a As Integer = files.Length - 1
                     For i = 0 To a
                         ' As in PasteFiles, a file is not pasted onto itself in its own folder.
-                        If files(i).ToLower = (Brendl + Path.GetFileName(files(i))).ToLower Then Continue For
+                        If files(i).ToLower = (targetFolder + Path.GetFileName(files(i))).ToLower Then Continue For
                         Select Case _dropMode
                             Case DropMode.Copy
-                                My.Computer.FileSystem.CopyFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                My.Computer.FileSystem.CopyFile(files(i), targetFolder + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
                             Case DropMode.Move
-                                My.Computer.FileSystem.MoveFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                My.Computer.FileSystem.MoveFile(files(i), targetFolder + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
                         End Select
                     Next
                 End If
@@ -293,15 +293,15 @@ Partial Public Class frmMain
                 sDialog.Filter = "*.dat|*.dat|*.*|*.*" & _machineSettings.ReadString("General", "DefaultExt", ".m32")
                 sDialog.DefaultExt = _machineSettings.ReadString("General", "DefaultExt", ".m32")
                 If sDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    Dim ring As New ExportJob("#31608")
+                    Dim job As New ExportJob("#31608")
                     Me.Cursor = Cursors.WaitCursor
-                    ring.AddParameter(tempfilePath)
-                    ring.SetTargetFile(sDialog.FileName)
-                    ring.AddParameter(index)
+                    job.AddParameter(tempfilePath)
+                    job.SetTargetFile(sDialog.FileName)
+                    job.AddParameter(index)
                     ' The target extension comes from the machine settings, or ".m32" when it is
                     ' not set.
-                    ring.SetExtension(_machineSettings.ReadString("General", "DefaultExt", ".m32"))
-                    ring.Show()
+                    job.SetExtension(_machineSettings.ReadString("General", "DefaultExt", ".m32"))
+                    job.Show()
                     Me.Cursor = Cursors.Default
                 End If
             End If
@@ -413,13 +413,13 @@ Partial Public Class frmMain
             sDialog.Filter = "*.dat|*.dat|*.*|*.*" & _machineSettings.ReadString("General", "DefaultExt", ".m32")
             sDialog.DefaultExt = _machineSettings.ReadString("General", "DefaultExt", ".m32")
             If sDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim ring As New ExportJob("#31608")
+                Dim job As New ExportJob("#31608")
                 Me.Cursor = Cursors.WaitCursor
-                ring.AddParameter(ofd.FileName)
-                ring.SetTargetFile(sDialog.FileName)
-                ring.AddParameter(index)
-                ring.SetExtension(_machineSettings.ReadString("General", "DefaultExt", ".m32"))
-                ring.Show()
+                job.AddParameter(ofd.FileName)
+                job.SetTargetFile(sDialog.FileName)
+                job.AddParameter(index)
+                job.SetExtension(_machineSettings.ReadString("General", "DefaultExt", ".m32"))
+                job.Show()
                 Me.Cursor = Cursors.Default
             End If
 
@@ -606,21 +606,21 @@ Partial Public Class frmMain
 
                 If Result = LocalizedText.MachineType.Tool640 Or Result = LocalizedText.MachineType.MillTurn640 Then
                     Dim TemP2 As String = IO.Path.GetTempFileName()
-                    Dim TemP22 As String = IO.Path.GetTempFileName()
-                    Dim TemP68 As String = IO.Path.GetTempFileName()
-                    Dim TemPpp As String = IO.Path.ChangeExtension(item, ".P68")
-                    NullHost.P68Generator(item, String.Empty, TemP68, TemP22, TemPpp)
-                    For Each sTemp As String In {TemP2, TemP22, TemP68}
+                    Dim namesFile As String = IO.Path.GetTempFileName()
+                    Dim headerFile As String = IO.Path.GetTempFileName()
+                    Dim p68File As String = IO.Path.ChangeExtension(item, ".P68")
+                    NullHost.P68Generator(item, String.Empty, headerFile, namesFile, p68File)
+                    For Each sTemp As String In {TemP2, namesFile, headerFile}
                         File.Delete(sTemp)
                     Next
                 ElseIf Result = LocalizedText.MachineType.Model640 Then
-                    Dim tempp As String = Path.GetTempFileName()
-                    Dim ppp As String = Path.ChangeExtension(item, ".PP3")
-                    Dim pp As String = String.Empty
-                    Dim P As String = String.Empty
-                    NullHost.TextFilesExtractor(item, P, pp, tempp)
-                    NullHost.TextFilesKombinator(tempp, pp, ppp)
-                    File.Delete(tempp)
+                    Dim programsFile As String = Path.GetTempFileName()
+                    Dim pp3File As String = Path.ChangeExtension(item, ".PP3")
+                    Dim header As String = String.Empty
+                    Dim typeName As String = String.Empty
+                    NullHost.TextFilesExtractor(item, typeName, header, programsFile)
+                    NullHost.TextFilesKombinator(programsFile, header, pp3File)
+                    File.Delete(programsFile)
 
                 End If
             End If
@@ -641,27 +641,27 @@ Partial Public Class frmMain
 
                 Dim item As String = filterList(index)
                 If File.Exists(item) Then
-                    Dim temp2 As String = Path.GetTempFileName
-                    Dim temppp As String = Path.GetTempFileName
-                    Dim temp68 As String = Path.GetTempFileName
+                    Dim headerFile As String = Path.GetTempFileName
+                    Dim p68File As String = Path.GetTempFileName
+                    Dim namesFile As String = Path.GetTempFileName
                     Dim tempi As String = Path.GetTempFileName
 
-                    Dim ppp As String()
-                    Dim pp As String
-                    Dim p As String = Path.ChangeExtension(item, ".m32")
-                    Dim pr As String
-                    Dim ge As String = String.Empty
+                    Dim longNames As String()
+                    Dim programName As String
+                    Dim m32File As String = Path.ChangeExtension(item, ".m32")
+                    Dim baseName As String
+                    Dim typeName As String = String.Empty
 
                     Dim Result As LocalizedText.MachineType = LocalizedText.DetectMachineType(item)
                     Dim deviceType As LocalizedText.FileKind = LocalizedText.GetFileKind(item)
 
 
-                    ppp = LocalizedText.GetLongProgrammName(item)
+                    longNames = LocalizedText.GetLongProgrammName(item)
                     ' The program name falls back to "O1001" when the file yields no long name.
                     ' Trailing NUL characters are trimmed from the name.
-                    pp = "O1001"
-                    If ppp.Length > 0 Then
-                        pp = ppp(0).TrimEnd(Chr(0))
+                    programName = "O1001"
+                    If longNames.Length > 0 Then
+                        programName = longNames(0).TrimEnd(Chr(0))
                     End If
 
                     ' The file kind decides the target machine and replaces the detected device
@@ -683,12 +683,12 @@ Partial Public Class frmMain
                             End If
                     End Select
 
-                    pr = Path.GetFileNameWithoutExtension(item)
+                    baseName = Path.GetFileNameWithoutExtension(item)
 
-                    ' Both calls share temp2, temp68 and temppp, so they must run in this order.
-                    NullHost.P68Generator(item, ge, temp2, temp68, temppp)
-                    NullHost.P68Generator(p, pr, temp68, temp2, temppp, pp, Result)
-                    For Each sTemp As String In {temp2, temppp, temp68, tempi}
+                    ' Both calls share headerFile, namesFile and p68File, so they must run in this order.
+                    NullHost.P68Generator(item, typeName, headerFile, namesFile, p68File)
+                    NullHost.P68Generator(m32File, baseName, namesFile, headerFile, p68File, programName, Result)
+                    For Each sTemp As String In {headerFile, p68File, namesFile, tempi}
                         File.Delete(sTemp)
                     Next
 

@@ -215,20 +215,20 @@ Partial Public Class frmMain
             '********************************************************************************************************
             'creat new temp filename
             '********************************************************************************************************
-            Dim oldX As String = IO.Path.GetTempFileName
+            Dim tempCopy1 As String = IO.Path.GetTempFileName
 
             'Copy file
 
-            LocalizedText.CreateUtf8File(Fn, oldX)
+            LocalizedText.CreateUtf8File(Fn, tempCopy1)
             ' GetTempFileName creates an empty file on disk, which CopyFile then fills. Each call
             ' yields a distinct name, so the two copies never overwrite each other.
-            Dim oldX2 As String = IO.Path.GetTempFileName
-            LocalizedText.CreateUtf8File(Fn2, oldX2)
+            Dim tempCopy2 As String = IO.Path.GetTempFileName
+            LocalizedText.CreateUtf8File(Fn2, tempCopy2)
 
             '********************************************************************************************************
 
-            Dim oString As LocalizedText.FileKind = LocalizedText.GetFileKind(Fn)
-            Dim oString2 As LocalizedText.FileKind = LocalizedText.GetFileKind(Fn2)
+            Dim fileKind1 As LocalizedText.FileKind = LocalizedText.GetFileKind(Fn)
+            Dim fileKind2 As LocalizedText.FileKind = LocalizedText.GetFileKind(Fn2)
 
             '********************************************************************************************************
             'for chop software 
@@ -242,57 +242,57 @@ Partial Public Class frmMain
             m_Compare.MachineSettings = _machineSettings
             m_Compare.Settings = _appSettings
 
-            If oString = LocalizedText.FileKind.MAZBIN Then m_Compare.Binary = True
+            If fileKind1 = LocalizedText.FileKind.MAZBIN Then m_Compare.Binary = True
 
             m_Compare.OrgFilename2 = Fn2
             m_Compare.Binary2 = False
 
-            If oString = LocalizedText.FileKind.MAZBIN Then m_Compare.Binary = True
-            If oString2 = LocalizedText.FileKind.MAZBIN Then m_Compare.Binary2 = True
+            If fileKind1 = LocalizedText.FileKind.MAZBIN Then m_Compare.Binary = True
+            If fileKind2 = LocalizedText.FileKind.MAZBIN Then m_Compare.Binary2 = True
 
 
 
-            Dim m_A1 As String = StringResolver.GetString(1285833378)
-            Dim m_A2 As String = StringResolver.GetString(1285833378)
-            m_A1 = LocalizedText.MachineTypeName(LocalizedText.DetectMachineType(Fn, True))
-            m_A2 = LocalizedText.MachineTypeName(LocalizedText.DetectMachineType(Fn2, True))
+            Dim machineType1 As String = StringResolver.GetString(1285833378)
+            Dim machineType2 As String = StringResolver.GetString(1285833378)
+            machineType1 = LocalizedText.MachineTypeName(LocalizedText.DetectMachineType(Fn, True))
+            machineType2 = LocalizedText.MachineTypeName(LocalizedText.DetectMachineType(Fn2, True))
 
             ' An Unknown or MAZBIN detection forces binary mode and takes the Mazak type from the
             ' "Mazak" entry in the machine settings. So Binary can end up True here even when the
             ' file kind was not MAZBIN.
-            If m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MAZBIN) Then
+            If machineType1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown) Or machineType1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MAZBIN) Then
                 m_Compare.MazakType = _machineSettings.Setting("Mazak", LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown))
                 m_Compare.Binary = True
             Else
-                m_Compare.MazakType = m_A1
+                m_Compare.MazakType = machineType1
             End If
 
-            If m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MAZBIN) Then
+            If machineType2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown) Or machineType2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MAZBIN) Then
                 m_Compare.MazakType2 = _machineSettings.Setting("Mazak", LocalizedText.MachineTypeName(LocalizedText.MachineType.Unknown))
                 m_Compare.Binary2 = True
             Else
-                m_Compare.MazakType2 = m_A2
+                m_Compare.MazakType2 = machineType2
             End If
 
             ' These machine types, and any binary file, are compared from the original path. Every
             ' other file is compared from its temp copy.
-            If m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MATRIXMILL) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMART) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTH) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTHC) Or m_A1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Model32Bin) Then
+            If machineType1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MATRIXMILL) Or machineType1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMART) Or machineType1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTH) Or machineType1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTHC) Or machineType1 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Model32Bin) Then
                 m_Compare.Filename = Fn
             Else
                 If m_Compare.Binary Then
                     m_Compare.Filename = Fn
                 Else
-                    m_Compare.Filename = oldX
+                    m_Compare.Filename = tempCopy1
                 End If
             End If
 
-            If m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MATRIXMILL) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMART) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTH) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTHC) Or m_A2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Model32Bin) Then
+            If machineType2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.MATRIXMILL) Or machineType2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMART) Or machineType2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTH) Or machineType2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.SMOOTHC) Or machineType2 = LocalizedText.MachineTypeName(LocalizedText.MachineType.Model32Bin) Then
                 m_Compare.Filename2 = Fn2
             Else
                 If m_Compare.Binary2 Then
                     m_Compare.Filename2 = Fn2
                 Else
-                    m_Compare.Filename2 = oldX2
+                    m_Compare.Filename2 = tempCopy2
                 End If
             End If
 
@@ -320,8 +320,8 @@ Partial Public Class frmMain
             '********************************************************************************************************
             'for deleting the temporaly files
             '********************************************************************************************************
-            Program.OpenForms.Add(oldX)
-            Program.OpenForms.Add(oldX2)
+            Program.OpenForms.Add(tempCopy1)
+            Program.OpenForms.Add(tempCopy2)
             '********************************************************************************************************
         End If
     End Sub
@@ -352,15 +352,15 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub DeleteSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemTwentySixth.Click
-        Dim myProg As String = ExplorerTree.SelectPath
+        Dim folderPath As String = ExplorerTree.SelectPath
 
         ' Only Yes deletes; No and Cancel both do nothing.
-        If MessageBox.Show(String.Format(_language.GetText("LNG_SetRelationDisconnected", StringResolver.GetString(1285881596)), myProg), _language.GetText("LNG_File", "Delete"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show(String.Format(_language.GetText("LNG_SetRelationDisconnected", StringResolver.GetString(1285881596)), folderPath), _language.GetText("LNG_File", "Delete"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
             Try
-                If Directory.Exists(myProg) Then
+                If Directory.Exists(folderPath) Then
                     ' Sends the folder to the Recycle Bin with the shell dialogs shown. If the
                     ' user cancels in those dialogs, nothing happens and no exception is raised.
-                    My.Computer.FileSystem.DeleteDirectory(myProg, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                    My.Computer.FileSystem.DeleteDirectory(folderPath, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
                     ExplorerTree.RefreshTree(Nothing)
                 End If
 
@@ -372,23 +372,23 @@ Partial Public Class frmMain
 
     Private Sub RenameSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemTwentyFifth.Click
 
-        Dim myProg As String = ExplorerTree.SelectPath
-        Dim myDir As String = Path.GetFileName(myProg)
+        Dim folderPath As String = ExplorerTree.SelectPath
+        Dim folderName As String = Path.GetFileName(folderPath)
 
-        Dim Filename As String = InputBox(String.Format(_language.GetText("LNG_SetRelationStatementRename", StringResolver.GetString(1285880185)), myProg), _language.GetText("LNG_ProgNoChange", "Change ProgNo"), myDir)
+        Dim newName As String = InputBox(String.Format(_language.GetText("LNG_SetRelationStatementRename", StringResolver.GetString(1285880185)), folderPath), _language.GetText("LNG_ProgNoChange", "Change ProgNo"), folderName)
         ' InputBox returns an empty string on Cancel, so Cancel and empty input both skip the
         ' rename.
-        If Not String.IsNullOrEmpty(Filename) Then
+        If Not String.IsNullOrEmpty(newName) Then
 
-            If Directory.Exists(Path.GetDirectoryName(myProg) & "\" & Filename) Then
-                MessageBox.Show(String.Format(_language.GetText("LNG_MessageBoxRename2", "Message"), myDir), _language.GetText("LNG_ProgNoChange", "Change ProgNo"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If Directory.Exists(Path.GetDirectoryName(folderPath) & "\" & newName) Then
+                MessageBox.Show(String.Format(_language.GetText("LNG_MessageBoxRename2", "Message"), folderName), _language.GetText("LNG_ProgNoChange", "Change ProgNo"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
 
                 Try
-                    Dim myFolder As String = Path.GetDirectoryName(myProg)
+                    Dim myFolder As String = Path.GetDirectoryName(folderPath)
                     ' RenameDirectory expects a bare new name. Input that contains a path raises
                     ' an exception, which is shown in the message box.
-                    My.Computer.FileSystem.RenameDirectory(myProg, Filename)
+                    My.Computer.FileSystem.RenameDirectory(folderPath, newName)
                     ExplorerTree.RefreshTree(Nothing)
                 Catch ex As Exception
                     MsgBox(ex.Message, vbCritical)
@@ -399,37 +399,37 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub CopyFolderToUsb(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemFifteenth.Click
-        Dim myFolder As String = ExplorerTree.SelectPath
-        Dim myDir As String = Path.GetFileName(myFolder)
+        Dim folderPath As String = ExplorerTree.SelectPath
+        Dim folderName As String = Path.GetFileName(folderPath)
 
         With New frmUSB
             .Usbtype = frmUSB.eUsbType.Copy
             .Settings = _appSettings
-            .Directory = myFolder
+            .Directory = folderPath
             .ShowDialog()
             .Dispose()
         End With
     End Sub
 
     Private Sub CopyFileToUsb(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemTwentyThird.Click
-        Dim myProg As String = String.Empty
+        Dim filePath As String = String.Empty
 
         ' The file comes from whichever view is visible. If neither is visible, an empty name is
         ' passed on.
         If InteractiveControl.Visible Then
-            myProg = InteractiveControl.CurrentFile
+            filePath = InteractiveControl.CurrentFile
 
 
         ElseIf SearchView.Visible Then
 
-            myProg = SearchView.GetRootPath()
+            filePath = SearchView.GetRootPath()
 
         End If
 
         With New frmUSB
             .Usbtype = frmUSB.eUsbType.Copy
             .Settings = _appSettings
-            .Filename = myProg
+            .Filename = filePath
             .ShowDialog()
             .Dispose()
         End With
