@@ -13,93 +13,93 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Create view, change path
     ''' </summary>
-    Private Sub ApplyUpdate(ByVal e As Boolean)
-        Dim ic As frmInfo
-        Dim FileCrc As String
-        Dim mnt As ExportForm
-        Dim OriginalCRC As String
+    Private Sub ReceiveFromFolder(ByVal e As Boolean)
+        Dim infoDialog As frmInfo
+        Dim tempFile As String
+        Dim receiveForm As ExportForm
+        Dim receivedName As String
 
-        Dim intfc As LocalizedText.MachineType = LocalizedText.GetMachineType(_machineSettings.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870032), "Unknown"))
+        Dim configuredType As LocalizedText.MachineType = LocalizedText.GetMachineType(_machineSettings.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870032), "Unknown"))
 
         ' A known machine type and a non-empty Extension are both required before anything is
         ' received.
-        If intfc = LocalizedText.MachineType.Unknown Or _machineSettings.ReadString("Options", ac.oe(-1020360453), String.Empty) = String.Empty Then
+        If configuredType = LocalizedText.MachineType.Unknown Or _machineSettings.ReadString("Options", ac.oe(-1020360453), String.Empty) = String.Empty Then
             MsgBox(_language.GetText(68, 0), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
-        mnt = New ExportForm(_machineSettings.Path, _appSettings)
-        mnt.LoadSettings(_appSettings)
+        receiveForm = New ExportForm(_machineSettings.Path, _appSettings)
+        receiveForm.LoadSettings(_appSettings)
         If Program.ShowSplash Then MsgBox("У меня нет настроек для подключения к серверу, до следующего обновления просмотр образов не работает, как скачаю новую версию, сделаю", MsgBoxStyle.Information)
 
-        FileCrc = Path.GetTempFileName
+        tempFile = Path.GetTempFileName
 
-        If mnt.Mount(FileCrc, _language.GetText(22, 0)) Then
-            If mnt.ShowDialog = DialogResult.OK Then
-                OriginalCRC = mnt.GetFileName()
+        If receiveForm.Mount(tempFile, _language.GetText(22, 0)) Then
+            If receiveForm.ShowDialog = DialogResult.OK Then
+                receivedName = receiveForm.GetFileName()
 
                 'Save current machine data, maybe updated
-                mnt.SaveSettings(_machineSettings)
+                receiveForm.SaveSettings(_machineSettings)
 
-                Dim crc As LocalizedText.MachineType = LocalizedText.DetectMachineType(FileCrc)
+                Dim receivedType As LocalizedText.MachineType = LocalizedText.DetectMachineType(tempFile)
                 ' A type mismatch only warns; the save still goes ahead.
-                If intfc <> crc Then MsgBox(_language.GetText(21, "Machine type " & LocalizedText.MachineTypeName(intfc) & " differs from " & LocalizedText.MachineTypeName(crc) & "."), MsgBoxStyle.Exclamation, "Mazview")
+                If configuredType <> receivedType Then MsgBox(_language.GetText(21, "Machine type " & LocalizedText.MachineTypeName(configuredType) & " differs from " & LocalizedText.MachineTypeName(receivedType) & "."), MsgBoxStyle.Exclamation, "Mazview")
 
                 'Process creating new name
-                If _machineSettings.Setting("Options/CreateSequence", True) AndAlso IsNumeric(OriginalCRC) Then
+                If _machineSettings.Setting("Options/CreateSequence", True) AndAlso IsNumeric(receivedName) Then
                     ' Numeric names are normalised through CLng, so "00123" becomes "123".
-                    OriginalCRC = CStr(CLng(OriginalCRC))
+                    receivedName = CStr(CLng(receivedName))
                 End If
-                If _machineSettings.Setting("Options/UseNowDate", True) AndAlso mnt.NeedsNewName() Then
-                    OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, Now)
+                If _machineSettings.Setting("Options/UseNowDate", True) AndAlso receiveForm.NeedsNewName() Then
+                    receivedName = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, Now)
                 End If
                 ' A new name requested with UseNowDate on takes today's date; an empty name is
                 ' generated from the machine name and the fixed date.
-                If OriginalCRC = String.Empty Then OriginalCRC = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, New Date(1974, 1, 1))
+                If receivedName = String.Empty Then receivedName = LocalizedText.GetNewNameForFile(SelectionComboBox.Text, New Date(1974, 1, 1))
 
                 'Info
-                ic = New frmInfo
-                ic.Settings = _appSettings
-                ic.CurrentMachine = _machineSettings
-                ic.BrowseFileButton.Enabled = True
-                ic.TempFileName = FileCrc
+                infoDialog = New frmInfo
+                infoDialog.Settings = _appSettings
+                infoDialog.CurrentMachine = _machineSettings
+                infoDialog.BrowseFileButton.Enabled = True
+                infoDialog.TempFileName = tempFile
                 If Program.ShowSplash Then
-                    ic.FileNameBox.Text = "NEVER WORK"
-                    ic.DirectoryBox.Text = "NEVER WORK"
+                    infoDialog.FileNameBox.Text = "NEVER WORK"
+                    infoDialog.DirectoryBox.Text = "NEVER WORK"
 
-                    ic.FileNameBox.Enabled = False
-                    ic.DirectoryBox.Enabled = False
+                    infoDialog.FileNameBox.Enabled = False
+                    infoDialog.DirectoryBox.Enabled = False
                 Else
-                    ic.FileNameBox.Text = OriginalCRC
-                    ic.DirectoryBox.Text = ExplorerTree.SelectPath
+                    infoDialog.FileNameBox.Text = receivedName
+                    infoDialog.DirectoryBox.Text = ExplorerTree.SelectPath
                 End If
                 ' ExtensionBox shows the received size in bytes.
-                ic.ExtensionBox.Text = FileLen(FileCrc).ToString
-                ic.SizeBox.Text = File.GetLastWriteTime(FileCrc).ToString
-                ic.Text &= _language.GetText(22, 0)
-                mnt.SaveSettings(_machineSettings)
+                infoDialog.ExtensionBox.Text = FileLen(tempFile).ToString
+                infoDialog.SizeBox.Text = File.GetLastWriteTime(tempFile).ToString
+                infoDialog.Text &= _language.GetText(22, 0)
+                receiveForm.SaveSettings(_machineSettings)
 
-                ic.UpdateInfo()
+                infoDialog.UpdateInfo()
 
-                If ic.ShowDialog = DialogResult.OK Then
+                If infoDialog.ShowDialog = DialogResult.OK Then
                     Try
                         If _machineSettings.Setting("Options/RenameOnMoveImages", True) Then
                             ' The temp file is moved only if CanOverwrite allows the target. After
                             ' a move, the cleanup below finds nothing to delete.
-                            If LocalizedText.CanOverwrite(ic.Filename, 5) Then
+                            If LocalizedText.CanOverwrite(infoDialog.Filename, 5) Then
                                 ' File.Move fails when the destination exists, so the target is
                                 ' deleted first. Deleting a missing file does not throw.
-                                File.Delete(ic.Filename)
-                                File.Move(FileCrc, ic.Filename)
-                                LocalizedText.SetFileDateModify(ic.Filename, ic.ProgramNameBox.Text)
+                                File.Delete(infoDialog.Filename)
+                                File.Move(tempFile, infoDialog.Filename)
+                                LocalizedText.SetFileDateModify(infoDialog.Filename, infoDialog.ProgramNameBox.Text)
                             Else
                                 MsgBox(_language.GetText(23, 0), MsgBoxStyle.Critical)
                             End If
                         Else
                             ' Copy keeps the temp file, and the cleanup below removes it.
-                            File.Delete(ic.Filename)
-                            File.Copy(FileCrc, ic.Filename, True)
-                            LocalizedText.SetFileDateModify(ic.Filename, ic.ProgramNameBox.Text)
+                            File.Delete(infoDialog.Filename)
+                            File.Copy(tempFile, infoDialog.Filename, True)
+                            LocalizedText.SetFileDateModify(infoDialog.Filename, infoDialog.ProgramNameBox.Text)
                         End If
                     Catch ex As Exception
                         ' Errors are only reported, and the view below is still refreshed and the
@@ -110,9 +110,9 @@ Partial Public Class frmMain
                     InteractiveControl.Focus()
                     ' The path is compared case-insensitively. ExtendPath is called only when the
                     ' file was saved into the folder currently shown.
-                    If InteractiveControl.CurrentPath().ToLower = Path.GetDirectoryName(ic.Filename).ToLower Then InteractiveControl.ExtendPath(ic.Filename)
+                    If InteractiveControl.CurrentPath().ToLower = Path.GetDirectoryName(infoDialog.Filename).ToLower Then InteractiveControl.ExtendPath(infoDialog.Filename)
                     InteractiveControl.UpdateViews()
-                    InteractiveControl.CurrentFile(Path.GetFileName(ic.Filename))
+                    InteractiveControl.CurrentFile(Path.GetFileName(infoDialog.Filename))
                 End If
             End If
         End If
@@ -121,11 +121,11 @@ Partial Public Class frmMain
         Try
             ' The temp file is removed on every path out of the dialogs. If the delete fails, its
             ' path is added to Program.OpenForms instead.
-            If File.Exists(FileCrc) Then File.Delete(FileCrc)
+            If File.Exists(tempFile) Then File.Delete(tempFile)
         Catch
-            Program.OpenForms.Add(FileCrc)
+            Program.OpenForms.Add(tempFile)
         End Try
-        mnt.Dispose()
+        receiveForm.Dispose()
     End Sub
 
     Private Sub OnLaunchClick(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteMenuItem.Click, SecondaryButton.Click, NewButtonItem.Click, MenuItemNinth.Click
@@ -136,11 +136,11 @@ Partial Public Class frmMain
         End If
 
         ' With Terminate set, the file goes through ReceiveToFile instead of the dialogs in
-        ' ApplyUpdate.
+        ' ReceiveFromFolder.
         If _machineSettings.ReadBool("Options", "Terminate", False) Then
             ReceiveToFile(SelectionComboBox.Text, False)
         Else
-            Me.ApplyUpdate(False)
+            Me.ReceiveFromFolder(False)
         End If
     End Sub
 
@@ -183,9 +183,9 @@ Partial Public Class frmMain
     ''' Редактирование настроек
     ''' </summary>
     Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemSecond.Click, MenuItemSecond.Click
-        Dim stg As New GARDENOR.frmSettings
-        stg.SelectedMachine = SelectionComboBox.Text
-        stg.ShowDialog()
+        Dim settingsDialog As New GARDENOR.frmSettings
+        settingsDialog.SelectedMachine = SelectionComboBox.Text
+        settingsDialog.ShowDialog()
 
         'Refresh the options
         ' The screen saved through its own copies of the settings files, so they are read again.
@@ -262,7 +262,7 @@ Partial Public Class frmMain
             ' Keeps the text up to and including the first "}", so "{AB12}tail" becomes "{AB12}".
             ' With no "}", InStr returns 0 and the result is empty.
             t = Mid(t, 1, InStr(t, "}"))
-            ' ShowSplash is False only with a valid licence. When it is True, ApplyUpdate shows a
+            ' ShowSplash is False only with a valid licence. When it is True, ReceiveFromFolder shows a
             ' notice and fills the name and folder boxes with fixed text and disables them.
             Program.ShowSplash = False
         Else
