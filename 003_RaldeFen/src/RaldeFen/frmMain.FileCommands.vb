@@ -490,10 +490,10 @@ Partial Public Class frmMain
                     FilToWrite = CType(e.Data.GetData(DataFormats.FileDrop), String())
                     sSourcefile = FilToWrite(0)
 
-                    Dim i, ernu As Integer
-                    ernu = FilToWrite.Length - 1
+                    Dim i, lastIndex As Integer
+                    lastIndex = FilToWrite.Length - 1
 
-                    For i = 0 To ernu
+                    For i = 0 To lastIndex
                         Select Case _dropMode
                             Case DropMode.Copy
                                 ' With UICancelOption.DoNothing, cancelling a shell dialog skips
@@ -607,10 +607,10 @@ Partial Public Class frmMain
                     If Not TargetDir = String.Empty Then
                         FilToWrite = CType(e.Data.GetData(DataFormats.FileDrop), String())
 
-                        Dim i, ernu As Integer
-                        ernu = FilToWrite.Length - 1
+                        Dim i, lastIndex As Integer
+                        lastIndex = FilToWrite.Length - 1
 
-                        For i = 0 To ernu
+                        For i = 0 To lastIndex
                             Select Case _dropMode
                                 Case DropMode.Copy
                                     My.Computer.FileSystem.CopyFile(FilToWrite(i), TargetDir & IO.Path.GetFileName(FilToWrite(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)

@@ -213,11 +213,11 @@ Partial Public Class frmMain
     End Function
 
     Private Sub LoadSettingsFiles()
-        Dim sTempSition As String
+        Dim sPreviousText As String
 
         ' Clearing the items drops the current text, so it is saved first and restored by prefix
         ' afterwards.
-        sTempSition = SelectionComboBox.Text
+        sPreviousText = SelectionComboBox.Text
 
         SelectionComboBox.Items.Clear()
 
@@ -237,9 +237,9 @@ Partial Public Class frmMain
         Catch
             MsgBox(StringResolver.Resolve(1285876752), MsgBoxStyle.Exclamation)
         End Try
-        If (sTempSition <> String.Empty) Then
+        If (sPreviousText <> String.Empty) Then
 
-            SelectMatchingItem(SelectionComboBox, sTempSition)
+            SelectMatchingItem(SelectionComboBox, sPreviousText)
 
         End If
 
@@ -612,16 +612,16 @@ Partial Public Class frmMain
 
         ' Only a completed read produces an output file; cancelling leaves the folder untouched.
         If oMachine.ShowForm(Me, frmEIAComm.CommMode.Read) = Windows.Forms.DialogResult.OK Then
-            Dim sHex As String = oMachine.RxData
-            Dim sMeterNr As String = ParseDumpName(sHex)
+            Dim sReceived As String = oMachine.RxData
+            Dim sDumpName As String = ParseDumpName(sReceived)
             ' The received data is saved in the folder selected in the tree, under a name taken
             ' from the data itself.
-            Dim sOutputFile As String = ExplorerTree.SelectPath & StringResolver.Resolve(1285824644) & sMeterNr
+            Dim sOutputFile As String = ExplorerTree.SelectPath & StringResolver.Resolve(1285824644) & sDumpName
             Try
                 ' Code page 1252 is single-byte, so each character of the received text becomes
                 ' one byte; a failed write is shown, and the existence check below then skips
                 ' the info dialog unless an earlier file of that name is there.
-                System.IO.File.WriteAllText(sOutputFile, sHex, System.Text.Encoding.GetEncoding(1252))
+                System.IO.File.WriteAllText(sOutputFile, sReceived, System.Text.Encoding.GetEncoding(1252))
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
