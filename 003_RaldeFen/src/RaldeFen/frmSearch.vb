@@ -1,41 +1,41 @@
 Namespace RaldeFen
 Public Class frmSearch
 
-    Private s As String
-    Private w As String
-    Private f As String
+    Private _filter As String
+    Private _findWhat As String
+    Private _folder As String
     Private _subf As Boolean
     Private _comments As Boolean
-    Private _comment As Boolean
+    Private _programComments As Boolean
     Private _pnumbers As Boolean
 
-    Private l As New Language.Language
-    Private i As Settings.Ini = Nothing
+    Private _translator As New Language.Language
+    Private _settings As Settings.Ini = Nothing
 
     Public Property Filter() As String
         Get
-            Return s
+            Return _filter
         End Get
         Set(ByVal value As String)
-            s = value
+            _filter = value
         End Set
     End Property
 
     Public Property FindWhat() As String
         Get
-            Return w
+            Return _findWhat
         End Get
         Set(ByVal value As String)
-            w = value
+            _findWhat = value
         End Set
     End Property
 
     Public Property Folder() As String
         Get
-            Return f
+            Return _folder
         End Get
         Set(ByVal value As String)
-            f = value
+            _folder = value
         End Set
     End Property
 
@@ -59,10 +59,10 @@ Public Class frmSearch
 
     Public Property SearchPComments() As Boolean
         Get
-            Return _comment
+            Return _programComments
         End Get
         Set(ByVal value As Boolean)
-            _comment = value
+            _programComments = value
         End Set
     End Property
 
@@ -81,7 +81,7 @@ Public Class frmSearch
     ''' </summary>
     Public WriteOnly Property Settings() As Settings.Ini
         Set(ByVal value As Settings.Ini)
-            i = value
+            _settings = value
         End Set
     End Property
 
@@ -134,15 +134,15 @@ Public Class frmSearch
     End Sub
 
     Private Sub frmSearch_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim f As String
+        Dim languageName As String
 
         'Language
-        f = i.ReadString("Options", "Language", String.Empty)
+        languageName = _settings.ReadString("Options", "Language", String.Empty)
         ' An empty setting, or English in any letter case, keeps the designer's English texts.
-        If f <> String.Empty And f.ToLower <> "english" Then
+        If languageName <> String.Empty And languageName.ToLower <> "english" Then
             ' For a setting of German this loads German.lng from the program's folder.
-            l.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & f & ".lng"
-            l.Translate(Me)
+            _translator.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & languageName & ".lng"
+            _translator.Translate(Me)
         End If
 
     End Sub
