@@ -151,7 +151,7 @@ Public Class frmEIAComm
 					m_LastByte = DateTime.Now
 					LabelX2.Text = String.Format(m_Language.GetText("EIA_RECEIVED_BYTES", "{0} bytes received"), m_RxData.Length)
 				End If
-				Dim sTape As String = m_RxData.TrimStart(ChrW(0), ChrW(10), ChrW(13), " "c)
+				Dim sTape As String = m_RxData.TrimStart(ControlChars.NullChar, ControlChars.Lf, ControlChars.Cr, " "c)
 				If sTape.StartsWith("%") AndAlso sTape.IndexOf("%"c, 1) > 0 Then
 					m_RxData = m_RxData.Substring(0, m_RxData.Length - sTape.Length + sTape.IndexOf("%"c, 1) + 1)
 					bDone = True

@@ -661,7 +661,7 @@ Partial Public Class frmMain
                     ' Trailing NUL characters are trimmed from the name.
                     programName = "O1001"
                     If longNames.Length > 0 Then
-                        programName = longNames(0).TrimEnd(Chr(0))
+                        programName = longNames(0).TrimEnd(ControlChars.NullChar)
                     End If
 
                     ' The file kind decides the target machine and replaces the detected device

@@ -404,7 +404,7 @@ Partial Public Class frmMain
 
             ' Zero is MachineType.Unknown: when the file does not reveal its machine type, the
             ' type configured for the current machine is used instead.
-            If iPluginType = 0 Then
+            If iPluginType = LocalizedText.MachineType.Unknown Then
                 Dim sTemp As String
                 sTemp = _machineSettings.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870032), StringResolver.Resolve(1285833378))
                 iPluginType = LocalizedText.GetMachineType(sTemp)
@@ -494,7 +494,7 @@ Partial Public Class frmMain
         iPluginType = LocalizedText.GetMachineType(_machineSettings.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870032), StringResolver.Resolve(1285833378)))
 
         ' A configured machine type is required before any file is handed on.
-        If iPluginType = 0 Then
+        If iPluginType = LocalizedText.MachineType.Unknown Then
             MsgBox(_language.GetText(StringResolver.Resolve(1285876951), StringResolver.Resolve(1285876978)), MsgBoxStyle.Exclamation)
             Exit Sub
         End If

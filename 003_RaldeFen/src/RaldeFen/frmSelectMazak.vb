@@ -17,11 +17,11 @@ Public Class frmSelectMazak
         ' Matches the literal item strings from the designer, so editing those strings makes this
         ' return 0.
         If MachineComboBox.Text = "Mazak (Classic)" Then
-            Return 1
+            Return LocalizedText.MachineType.Model1
         ElseIf MachineComboBox.Text = "Mazak Mill Plus" Then
-            Return 4
+            Return LocalizedText.MachineType.MPLUS
         Else
-            Return 0
+            Return LocalizedText.MachineType.Unknown
         End If
     End Function
 
