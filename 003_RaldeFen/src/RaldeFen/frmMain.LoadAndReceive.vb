@@ -444,8 +444,7 @@ Partial Public Class frmMain
                 ButtonItemFourth.Image = Resources2.GetBitmapResource25()
             End If
         Catch ex As Exception
-            Dim oException As Exception = ex
-            Console.WriteLine(oException.Message)
+            Console.WriteLine(ex.Message)
         End Try
     End Sub
 

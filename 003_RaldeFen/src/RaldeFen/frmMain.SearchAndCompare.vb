@@ -385,7 +385,6 @@ Partial Public Class frmMain
             Else
 
                 Try
-                    Dim myFolder As String = Path.GetDirectoryName(folderPath)
                     ' RenameDirectory expects a bare new name. Input that contains a path raises
                     ' an exception, which is shown in the message box.
                     My.Computer.FileSystem.RenameDirectory(folderPath, newName)
@@ -400,7 +399,6 @@ Partial Public Class frmMain
 
     Private Sub CopyFolderToUsb(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemFifteenth.Click
         Dim folderPath As String = ExplorerTree.SelectPath
-        Dim folderName As String = Path.GetFileName(folderPath)
 
         With New frmUSB
             .Usbtype = frmUSB.eUsbType.Copy
