@@ -6,13 +6,13 @@ Namespace RaldeFen
 Public Class frmInfo
     Dim mChanged As Boolean = False
     Dim mOldRaldeFenName As String = String.Empty
-    Dim mOldComment As String = String.Empty
+    Dim mOldFileName As String = String.Empty
     Dim mCopyFilename As String = String.Empty
     Dim mHasChanged As Boolean = False
     Public TempFileName As String = String.Empty
     Public OrgFileName As String = String.Empty
     Dim mNewFolder As String = String.Empty
-    Dim mVTSetup As LocalizedText = New LocalizedText(String.Empty)
+    Dim mFileConverter As LocalizedText = New LocalizedText(String.Empty)
     Dim mLanguage As New Language.Language
     Dim mSettings As Ini = Nothing
     Dim mCurrentMachine As Ini = Nothing
@@ -71,7 +71,7 @@ Public Class frmInfo
         ' These snapshots are what ApplyButton compares against to detect a rename or a name
         ' change.
         mOldRaldeFenName = ProgramNameBox.Text
-        mOldComment = FileNameBox.Text
+        mOldFileName = FileNameBox.Text
         mCopyFilename = FileNameBox.Text
 
 
@@ -126,7 +126,7 @@ Public Class frmInfo
         ' changes.
         Dim NewFilename As String = String.Empty
         If TempFileName = String.Empty Then
-            If mOldComment <> FileNameBox.Text Then
+            If mOldFileName <> FileNameBox.Text Then
 
                 Dim ext As String = System.IO.Path.GetExtension(OrgFileName)
                 'Rename file
@@ -258,18 +258,18 @@ Public Class frmInfo
         Dim Machine As LocalizedText.MachineType = LocalizedText.DetectMachineType(tmpFilename)
 
 
-        Dim LastTimes As Integer
+        Dim iRow As Integer
         Dim ExtraInfo(0) As String
-        mVTSetup.LoadData(tmpFilename, Machine, Text, ToolNo, LastTime, RunCount, ExtraInfo)
+        mFileConverter.LoadData(tmpFilename, Machine, Text, ToolNo, LastTime, RunCount, ExtraInfo)
         System.IO.File.Delete(tmpFilename)
 
 
         InfoListView.Items.Clear()
-        For LastTimes = 0 To Text.Length - 1
-            Dim NewItem As ListViewItem = InfoListView.Items.Add(Text(LastTimes))
-            NewItem.SubItems.Add(ToolNo(LastTimes))
-            NewItem.SubItems.Add(LastTime(LastTimes))
-            NewItem.SubItems.Add(RunCount(LastTimes))
+        For iRow = 0 To Text.Length - 1
+            Dim NewItem As ListViewItem = InfoListView.Items.Add(Text(iRow))
+            NewItem.SubItems.Add(ToolNo(iRow))
+            NewItem.SubItems.Add(LastTime(iRow))
+            NewItem.SubItems.Add(RunCount(iRow))
         Next
 
     End Sub
@@ -302,7 +302,7 @@ Public Class frmInfo
             Dim txt As String = DirectoryBox.Text
             mLanguage.Translate(Me)
             DirectoryBox.Text = txt
-            mVTSetup.LanguageFile(mLanguage.LanguageFile())
+            mFileConverter.LanguageFile(mLanguage.LanguageFile())
 
 
         End If

@@ -504,12 +504,12 @@ Partial Public Class frmMain
         _appSettings.SaveSetting("MainForm", SelectionComboBox)
 
         Try
-            Dim r As New CShItem(_machineSettings.ReadString("Options", "RootPath", "0:\"))
-            Dim p As String = _machineSettings.ReadString("Options", "CurrentPath", String.Empty)
+            Dim rootItem As New CShItem(_machineSettings.ReadString("Options", "RootPath", "0:\"))
+            Dim currentPath As String = _machineSettings.ReadString("Options", "CurrentPath", String.Empty)
 
             'SaveBrowser
-            ExplorerTree.RootItem = r
-            ExplorerTree.SelectPath = p.ToString
+            ExplorerTree.RootItem = rootItem
+            ExplorerTree.SelectPath = currentPath.ToString
 
             InteractiveControl.SetShowHidden(_machineSettings.ReadString("Options", "FilesysHidden", "False"))
             InteractiveControl.SetSortColumn(_machineSettings.ReadString("Options", "SortColumn", "Name"))

@@ -38,12 +38,12 @@ Public Class frmSelectMazak
     End Function
 
     Private Sub Form_Language(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ldg As New Settings.Ini(frmMain.SettingsPath() & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
-        Dim lg As New Language.Language
+        Dim settingsIni As New Settings.Ini(frmMain.SettingsPath() & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".ini")
+        Dim translator As New Language.Language
         ' The language file is read from the executable's folder, not the settings folder.
-        lg.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & ldg.ReadString("Options", "Language", String.Empty) & ".lng"
-        lg.Unicode = True
-        lg.Translate(Me, Me)
+        translator.LanguageFile = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & settingsIni.ReadString("Options", "Language", String.Empty) & ".lng"
+        translator.Unicode = True
+        translator.Translate(Me, Me)
     End Sub
 End Class
 End Namespace
