@@ -1,7 +1,7 @@
 Namespace RaldeFen
 Public Class frmFirstStart
     Private oLanguage As New Language.Language
-    Private bSetEvent As Boolean = False
+    Private bTranslating As Boolean = False
 
     Private oIniSettings As Settings.Ini = Nothing
     Private oIniCurrentMachine As Settings.Ini = Nothing
@@ -92,27 +92,27 @@ Public Class frmFirstStart
     Private Sub cboLanguage_SelectedIndexChanged(sender As Object, e As EventArgs) Handles languageComboBox.SelectedIndexChanged
         ' The flag makes this handler ignore index changes raised while a translation here or in
         ' the flag button is running.
-        If bSetEvent = False Then
+        If bTranslating = False Then
             Dim sLanguage As String
-            bSetEvent = True
+            bTranslating = True
             sLanguage = oIniSettings.ReadString("Options", "Language", "German")
             oLanguage = New Language.Language
             oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & languageComboBox.Text & ".lng"
             oLanguage.Unicode = True
             oLanguage.Translate(Me, Me)
-            bSetEvent = False
+            bTranslating = False
         End If
     End Sub
 
     Private Sub cmdTranslateTheProgram_Click(sender As Object, e As EventArgs) Handles languageFlagButton.Click
         ' Any selection change raised during this translation is ignored, so it cannot load the
         ' selected language over language.lng.
-        bSetEvent = True
+        bTranslating = True
         oLanguage = New Language.Language
         oLanguage.LanguageFile = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\language.lng"
         oLanguage.Unicode = True
         oLanguage.Translate(Me, Me)
-        bSetEvent = False
+        bTranslating = False
     End Sub
 End Class
 End Namespace

@@ -95,7 +95,7 @@ Partial Public Class frmMain
             Dim formatobj As IDataObject = My.Computer.Clipboard.GetDataObject()
             Dim Pos As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
             InteractiveControl.PointToClient(Pos)
-            Dim filenames As String = String.Empty
+            Dim lastFile As String = String.Empty
 
             If formatobj.GetDataPresent(DataFormats.FileDrop) Then
                 ' The target folder always ends with a separator, so a file name can be appended
@@ -122,7 +122,7 @@ Partial Public Class frmMain
                         Dim files As String() = formatobj.GetData(DataFormats.FileDrop)
                         Dim a As Integer = files.Length - 1
                         For i = 0 To a
-                            filenames = files(i)
+                            lastFile = files(i)
                             ' A file whose target equals its source, compared case-insensitively,
                             ' is skipped so that pasting into its own folder does not copy or move
                             ' it onto itself.
@@ -146,9 +146,9 @@ Partial Public Class frmMain
                 Select Case _dropMode
                     Case DropMode.Copy
                         InteractiveControl.RefreshFileView = False
-                        ' filenames holds the last file attempted, so after a copy the view opens
+                        ' lastFile holds the last file attempted, so after a copy the view opens
                         ' at that name.
-                        InteractiveControl.CurrentFile(Path.GetFileName(filenames))
+                        InteractiveControl.CurrentFile(Path.GetFileName(lastFile))
                         Return
                     Case DropMode.Move
                         InteractiveControl.RefreshFileView = False

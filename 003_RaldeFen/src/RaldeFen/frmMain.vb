@@ -374,7 +374,7 @@ Partial Public Class frmMain
     Private Sub LoadFileInfo(ByVal sFilename As String) Handles InteractiveControl.Activation
 
         Dim iPluginType As LocalizedText.MachineType = LocalizedText.MachineType.Unknown
-        Dim iDevice As Integer
+        Dim iRow As Integer
         Dim sTempFile As String
 
         ' GetTempFileName already creates an empty file on disk, even when the value list is not
@@ -441,12 +441,12 @@ Partial Public Class frmMain
             ItemListView.Items.Clear()
             ' Every column array must hold at least as many entries as sColumnsName, or the
             ' indexing below throws.
-            For iDevice = 0 To sColumnsName.Length - 1
-                Dim A As ListViewItem = ItemListView.Items.Add(sColumnsName(iDevice))
-                A.SubItems.Add(sColumnsValue(iDevice))
-                A.SubItems.Add(sColumnsInfo(iDevice))
-                A.SubItems.Add(LocalizedText.GetUnitText(sColumnsUnits(iDevice), iPluginType))
-                A.SubItems.Add(sColumnsPeriodes(iDevice))
+            For iRow = 0 To sColumnsName.Length - 1
+                Dim oItem As ListViewItem = ItemListView.Items.Add(sColumnsName(iRow))
+                oItem.SubItems.Add(sColumnsValue(iRow))
+                oItem.SubItems.Add(sColumnsInfo(iRow))
+                oItem.SubItems.Add(LocalizedText.GetUnitText(sColumnsUnits(iRow), iPluginType))
+                oItem.SubItems.Add(sColumnsPeriodes(iRow))
             Next
 
 
