@@ -120,8 +120,8 @@ Partial Public Class frmMain
                 Try
                     If targetFolder <> String.Empty Then
                         Dim files As String() = formatobj.GetData(DataFormats.FileDrop)
-                        Dim a As Integer = files.Length - 1
-                        For i = 0 To a
+                        Dim lastIndex As Integer = files.Length - 1
+                        For i = 0 To lastIndex
                             lastFile = files(i)
                             ' A file whose target equals its source, compared case-insensitively,
                             ' is skipped so that pasting into its own folder does not copy or move
@@ -210,8 +210,8 @@ Partial Public Class frmMain
                 If targetFolder <> String.Empty Then
                     Dim files As String() = formatobj.GetData(DataFormats.FileDrop)
 
-                    Dim a As Integer = files.Length - 1
-                    For i = 0 To a
+                    Dim lastIndex As Integer = files.Length - 1
+                    For i = 0 To lastIndex
                         ' As in PasteFiles, a file is not pasted onto itself in its own folder.
                         If files(i).ToLower = (targetFolder + Path.GetFileName(files(i))).ToLower Then Continue For
                         Select Case _dropMode
