@@ -213,11 +213,11 @@ Partial Public Class frmMain
     End Function
 
     Private Sub LoadSettingsFiles()
-        Dim sTempSition As String
+        Dim sPreviousText As String
 
         ' Clearing the items drops the current text, so it is saved first and restored by prefix
         ' afterwards.
-        sTempSition = SelectionComboBox.Text
+        sPreviousText = SelectionComboBox.Text
 
         SelectionComboBox.Items.Clear()
 
@@ -237,9 +237,9 @@ Partial Public Class frmMain
         Catch
             MsgBox(StringResolver.Resolve(1285876752), MsgBoxStyle.Exclamation)
         End Try
-        If (sTempSition <> String.Empty) Then
+        If (sPreviousText <> String.Empty) Then
 
-            SelectMatchingItem(SelectionComboBox, sTempSition)
+            SelectMatchingItem(SelectionComboBox, sPreviousText)
 
         End If
 
@@ -374,7 +374,7 @@ Partial Public Class frmMain
     Private Sub LoadFileInfo(ByVal sFilename As String) Handles InteractiveControl.Activation
 
         Dim iPluginType As LocalizedText.MachineType = LocalizedText.MachineType.Unknown
-        Dim iDevice As Integer
+        Dim iRow As Integer
         Dim sTempFile As String
 
         ' GetTempFileName already creates an empty file on disk, even when the value list is not
@@ -404,7 +404,7 @@ Partial Public Class frmMain
 
             ' Zero is MachineType.Unknown: when the file does not reveal its machine type, the
             ' type configured for the current machine is used instead.
-            If iPluginType = 0 Then
+            If iPluginType = LocalizedText.MachineType.Unknown Then
                 Dim sTemp As String
                 sTemp = _machineSettings.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870032), StringResolver.Resolve(1285833378))
                 iPluginType = LocalizedText.GetMachineType(sTemp)
@@ -441,12 +441,12 @@ Partial Public Class frmMain
             ItemListView.Items.Clear()
             ' Every column array must hold at least as many entries as sColumnsName, or the
             ' indexing below throws.
-            For iDevice = 0 To sColumnsName.Length - 1
-                Dim A As ListViewItem = ItemListView.Items.Add(sColumnsName(iDevice))
-                A.SubItems.Add(sColumnsValue(iDevice))
-                A.SubItems.Add(sColumnsInfo(iDevice))
-                A.SubItems.Add(LocalizedText.GetUnitText(sColumnsUnits(iDevice), iPluginType))
-                A.SubItems.Add(sColumnsPeriodes(iDevice))
+            For iRow = 0 To sColumnsName.Length - 1
+                Dim oItem As ListViewItem = ItemListView.Items.Add(sColumnsName(iRow))
+                oItem.SubItems.Add(sColumnsValue(iRow))
+                oItem.SubItems.Add(sColumnsInfo(iRow))
+                oItem.SubItems.Add(LocalizedText.GetUnitText(sColumnsUnits(iRow), iPluginType))
+                oItem.SubItems.Add(sColumnsPeriodes(iRow))
             Next
 
 
@@ -494,7 +494,7 @@ Partial Public Class frmMain
         iPluginType = LocalizedText.GetMachineType(_machineSettings.ReadString(StringResolver.Resolve(1285868246), StringResolver.Resolve(1285870032), StringResolver.Resolve(1285833378)))
 
         ' A configured machine type is required before any file is handed on.
-        If iPluginType = 0 Then
+        If iPluginType = LocalizedText.MachineType.Unknown Then
             MsgBox(_language.GetText(StringResolver.Resolve(1285876951), StringResolver.Resolve(1285876978)), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -612,16 +612,16 @@ Partial Public Class frmMain
 
         ' Only a completed read produces an output file; cancelling leaves the folder untouched.
         If oMachine.ShowForm(Me, frmEIAComm.CommMode.Read) = Windows.Forms.DialogResult.OK Then
-            Dim sHex As String = oMachine.RxData
-            Dim sMeterNr As String = ParseDumpName(sHex)
+            Dim sReceived As String = oMachine.RxData
+            Dim sDumpName As String = ParseDumpName(sReceived)
             ' The received data is saved in the folder selected in the tree, under a name taken
             ' from the data itself.
-            Dim sOutputFile As String = ExplorerTree.SelectPath & StringResolver.Resolve(1285824644) & sMeterNr
+            Dim sOutputFile As String = ExplorerTree.SelectPath & StringResolver.Resolve(1285824644) & sDumpName
             Try
                 ' Code page 1252 is single-byte, so each character of the received text becomes
                 ' one byte; a failed write is shown, and the existence check below then skips
                 ' the info dialog unless an earlier file of that name is there.
-                System.IO.File.WriteAllText(sOutputFile, sHex, System.Text.Encoding.GetEncoding(1252))
+                System.IO.File.WriteAllText(sOutputFile, sReceived, System.Text.Encoding.GetEncoding(1252))
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try

@@ -13,7 +13,7 @@ Partial Public Class frmMain
     ''' handlers read a first byte of 2 as move. With nothing selected, the clipboard is left
     ''' untouched.
     ''' </summary>
-    Private Sub CutFilesToClipboard(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemNineteenth.Click
+    Private Sub CutFilesToClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNineteenth.Click
         If InteractiveControl.Visible Then
             If InteractiveControl.SelectedFiles Is Nothing = False Then
                 Dim dataObj As New DataObject
@@ -21,13 +21,13 @@ Partial Public Class frmMain
                 ' layout the shell uses for "Preferred DropEffect", so Explorer also sees these
                 ' files as cut.
                 Dim Bytes1 As Byte() = {2, 0, 0, 0}
-                Dim audioData As New IO.MemoryStream()
-                audioData.Write(Bytes1, 0, Bytes1.Length)
+                Dim effectStream As New IO.MemoryStream()
+                effectStream.Write(Bytes1, 0, Bytes1.Length)
 
                 Dim DropList As New Specialized.StringCollection
                 DropList.AddRange(InteractiveControl.SelectedFiles)
                 dataObj.SetFileDropList(DropList)
-                dataObj.SetData("Preferred DropEffect", audioData)
+                dataObj.SetData("Preferred DropEffect", effectStream)
                 My.Computer.Clipboard.SetDataObject(dataObj)
             End If
         Else
@@ -37,13 +37,13 @@ Partial Public Class frmMain
                 If SearchView.GetSelectedPath() = String.Empty = False Then
                     Dim dataObj As New DataObject
                     Dim Bytes3 As Byte() = {2, 0, 0, 0}
-                    Dim audioData As New IO.MemoryStream()
-                    audioData.Write(Bytes3, 0, Bytes3.Length)
+                    Dim effectStream As New IO.MemoryStream()
+                    effectStream.Write(Bytes3, 0, Bytes3.Length)
 
                     Dim DropList As New Specialized.StringCollection
                     DropList.Add(SearchView.GetSelectedPath())
                     dataObj.SetFileDropList(DropList)
-                    dataObj.SetData("Preferred DropEffect", audioData)
+                    dataObj.SetData("Preferred DropEffect", effectStream)
                     My.Computer.Clipboard.SetDataObject(dataObj)
                 End If
             End If
@@ -53,19 +53,19 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Same as cutting except that the effect value is 5, which the paste handlers treat as copy.
     ''' </summary>
-    Private Sub CopyFilesToClipboard(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemTwentieth.Click
+    Private Sub CopyFilesToClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentieth.Click
         If InteractiveControl.Visible Then
             If InteractiveControl.SelectedFiles Is Nothing = False Then
                 Dim dataObj As New DataObject
                 Dim Bytes1 As Byte() = {5, 0, 0, 0}
-                Dim audioData As New IO.MemoryStream()
-                audioData.Write(Bytes1, 0, Bytes1.Length)
+                Dim effectStream As New IO.MemoryStream()
+                effectStream.Write(Bytes1, 0, Bytes1.Length)
 
                 Dim DropList As New Specialized.StringCollection
 
                 DropList.AddRange(InteractiveControl.SelectedFiles)
                 dataObj.SetFileDropList(DropList)
-                dataObj.SetData("Preferred DropEffect", audioData)
+                dataObj.SetData("Preferred DropEffect", effectStream)
                 My.Computer.Clipboard.SetDataObject(dataObj)
             End If
         Else
@@ -73,13 +73,13 @@ Partial Public Class frmMain
                 If SearchView.GetSelectedPath() = String.Empty = False Then
                     Dim dataObj As New DataObject
                     Dim Bytes3 As Byte() = {5, 0, 0, 0}
-                    Dim audioData As New IO.MemoryStream()
-                    audioData.Write(Bytes3, 0, Bytes3.Length)
+                    Dim effectStream As New IO.MemoryStream()
+                    effectStream.Write(Bytes3, 0, Bytes3.Length)
 
                     Dim DropList As New Specialized.StringCollection
                     DropList.Add(SearchView.GetSelectedPath())
                     dataObj.SetFileDropList(DropList)
-                    dataObj.SetData("Preferred DropEffect", audioData)
+                    dataObj.SetData("Preferred DropEffect", effectStream)
                     My.Computer.Clipboard.SetDataObject(dataObj)
                 End If
             End If
@@ -90,17 +90,17 @@ Partial Public Class frmMain
     ''' Copies or moves the clipboard files into the current folder of the file view, with the
     ''' shell's progress and overwrite dialogs.
     ''' </summary>
-    Private Sub PasteFiles(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemTwentyFirst.Click, PasteMenuItem.Click, ExportButtonItem.Click
+    Private Sub PasteFiles(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFirst.Click, PasteMenuItem.Click, ExportButtonItem.Click
         If My.Computer.Clipboard.ContainsFileDropList Then
             Dim formatobj As IDataObject = My.Computer.Clipboard.GetDataObject()
             Dim Pos As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
             InteractiveControl.PointToClient(Pos)
-            Dim filenames As String = String.Empty
+            Dim lastFile As String = String.Empty
 
             If formatobj.GetDataPresent(DataFormats.FileDrop) Then
                 ' The target folder always ends with a separator, so a file name can be appended
                 ' directly.
-                Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
+                Dim targetFolder As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
                 Dim buffer() As Byte = {5, 0, 0, 0}
@@ -118,23 +118,23 @@ Partial Public Class frmMain
                 End Select
 
                 Try
-                    If Brendl <> String.Empty Then
+                    If targetFolder <> String.Empty Then
                         Dim files As String() = formatobj.GetData(DataFormats.FileDrop)
-                        Dim a As Integer = files.Length - 1
-                        For i = 0 To a
-                            filenames = files(i)
+                        Dim lastIndex As Integer = files.Length - 1
+                        For i = 0 To lastIndex
+                            lastFile = files(i)
                             ' A file whose target equals its source, compared case-insensitively,
                             ' is skipped so that pasting into its own folder does not copy or move
                             ' it onto itself.
-                            If files(i).ToLower <> (Brendl + Path.GetFileName(files(i))).ToLower Then
+                            If files(i).ToLower <> (targetFolder + Path.GetFileName(files(i))).ToLower Then
                                 Select Case _dropMode
                                     Case DropMode.Copy
                                         ' With UICancelOption.DoNothing, cancelling the shell
                                         ' dialog does not throw. Any other failure leaves the
                                         ' loop, and the remaining files are not pasted.
-                                        My.Computer.FileSystem.CopyFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                        My.Computer.FileSystem.CopyFile(files(i), targetFolder + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
                                     Case DropMode.Move
-                                        My.Computer.FileSystem.MoveFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                        My.Computer.FileSystem.MoveFile(files(i), targetFolder + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
                                 End Select
                             End If
                         Next
@@ -146,9 +146,9 @@ Partial Public Class frmMain
                 Select Case _dropMode
                     Case DropMode.Copy
                         InteractiveControl.RefreshFileView = False
-                        ' filenames holds the last file attempted, so after a copy the view opens
+                        ' lastFile holds the last file attempted, so after a copy the view opens
                         ' at that name.
-                        InteractiveControl.CurrentFile(Path.GetFileName(filenames))
+                        InteractiveControl.CurrentFile(Path.GetFileName(lastFile))
                         Return
                     Case DropMode.Move
                         InteractiveControl.RefreshFileView = False
@@ -162,7 +162,7 @@ Partial Public Class frmMain
     ''' The tree's root can be neither removed nor opened. Paste is enabled only while the clipboard
     ''' holds a file drop list.
     ''' </summary>
-    Private Sub UpdateMenuState(ByVal e As Object, ByVal as1 As System.ComponentModel.CancelEventArgs) Handles ContextMenuMain.Opening
+    Private Sub UpdateMenuState(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuMain.Opening
         If ExplorerTree.SelectedItem.Path = ExplorerTree.RootItem.Path Then
             MenuItemTwentySixth.Enabled = False
             MenuItemTwentyFifth.Enabled = False
@@ -182,7 +182,7 @@ Partial Public Class frmMain
     ''' Same paste, but without catching errors, so a failure reaches the caller. The view is not
     ''' reopened afterwards.
     ''' </summary>
-    Private Sub PasteFilesQuiet(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuItemTwentySecond.Click
+    Private Sub PasteFilesQuiet(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentySecond.Click
         If My.Computer.Clipboard.ContainsFileDropList Then
             Dim formatobj As IDataObject = My.Computer.Clipboard.GetDataObject()
             Dim Pos As Point = New Point(System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y)
@@ -192,7 +192,7 @@ Partial Public Class frmMain
             ' Diese Informationen sind wichtig für das einfügen der Dateien!!!!
             If formatobj.GetDataPresent(DataFormats.FileDrop) Then
 
-                Dim Brendl As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
+                Dim targetFolder As String = InteractiveControl.CurrentPath + Path.DirectorySeparatorChar
                 _dropMode = DropMode.Copy
 
                 Dim buffer() As Byte = {5, 0, 0, 0}
@@ -207,18 +207,18 @@ Partial Public Class frmMain
                         Return
                 End Select
 
-                If Brendl <> String.Empty Then
+                If targetFolder <> String.Empty Then
                     Dim files As String() = formatobj.GetData(DataFormats.FileDrop)
 
-                    Dim a As Integer = files.Length - 1
-                    For i = 0 To a
+                    Dim lastIndex As Integer = files.Length - 1
+                    For i = 0 To lastIndex
                         ' As in PasteFiles, a file is not pasted onto itself in its own folder.
-                        If files(i).ToLower = (Brendl + Path.GetFileName(files(i))).ToLower Then Continue For
+                        If files(i).ToLower = (targetFolder + Path.GetFileName(files(i))).ToLower Then Continue For
                         Select Case _dropMode
                             Case DropMode.Copy
-                                My.Computer.FileSystem.CopyFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                My.Computer.FileSystem.CopyFile(files(i), targetFolder + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
                             Case DropMode.Move
-                                My.Computer.FileSystem.MoveFile(files(i), Brendl + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                                My.Computer.FileSystem.MoveFile(files(i), targetFolder + Path.GetFileName(files(i)), FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
                         End Select
                     Next
                 End If
@@ -237,7 +237,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub RefreshView(ByVal e As Object, ByVal as1 As EventArgs) Handles ContextMenuItemSeventh.Click, MenuItemTwentyFourth.Click
+    Private Sub RefreshView(ByVal sender As Object, ByVal e As EventArgs) Handles ContextMenuItemSeventh.Click, MenuItemTwentyFourth.Click
         InteractiveControl.RefreshList()
     End Sub
 
@@ -245,7 +245,7 @@ Partial Public Class frmMain
     ''' Runs NcTrace.exe elevated to write trace data into a temp file, then hands that file to
     ''' ExportJob for the machine chosen beforehand. The temp file is deleted on every path.
     ''' </summary>
-    Private Sub RunExternalConverterAndSave(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemSixth.Click
+    Private Sub RunExternalConverterAndSave(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemSixth.Click
         Dim sWorkingDirectory As String = Path.GetDirectoryName(Application.ExecutablePath)
         Const _ApplicationName As String = "NcTrace.exe"
         sWorkingDirectory = sWorkingDirectory & "\" & _ApplicationName
@@ -293,15 +293,15 @@ Partial Public Class frmMain
                 sDialog.Filter = "*.dat|*.dat|*.*|*.*" & _machineSettings.ReadString("General", "DefaultExt", ".m32")
                 sDialog.DefaultExt = _machineSettings.ReadString("General", "DefaultExt", ".m32")
                 If sDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    Dim ring As New ExportJob("#31608")
+                    Dim job As New ExportJob("#31608")
                     Me.Cursor = Cursors.WaitCursor
-                    ring.AddParameter(tempfilePath)
-                    ring.SetTargetFile(sDialog.FileName)
-                    ring.AddParameter(index)
+                    job.AddParameter(tempfilePath)
+                    job.SetTargetFile(sDialog.FileName)
+                    job.AddParameter(index)
                     ' The target extension comes from the machine settings, or ".m32" when it is
                     ' not set.
-                    ring.SetExtension(_machineSettings.ReadString("General", "DefaultExt", ".m32"))
-                    ring.Show()
+                    job.SetExtension(_machineSettings.ReadString("General", "DefaultExt", ".m32"))
+                    job.Show()
                     Me.Cursor = Cursors.Default
                 End If
             End If
@@ -320,7 +320,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub NoOpClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub NoOpClick(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -329,7 +329,7 @@ Partial Public Class frmMain
     ''' suggests M32TRACE.DAT and any other code MT640TRACE.DAT. If the helper cannot start, no
     ''' dialog appears.
     ''' </summary>
-    Private Sub ExportRawFile(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemSeventh.Click
+    Private Sub ExportRawFile(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemSeventh.Click
         Dim sWorkingDirectory As String = Path.GetDirectoryName(Application.ExecutablePath)
         Const _ApplicationName As String = "NcTrace.exe"
         sWorkingDirectory = sWorkingDirectory & "\" & _ApplicationName
@@ -397,7 +397,7 @@ Partial Public Class frmMain
     ''' is asked first, so it is chosen even if the file dialog is then cancelled. The source file
     ''' stays in place.
     ''' </summary>
-    Private Sub ImportFile(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemEighth.Click
+    Private Sub ImportFile(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemEighth.Click
 
         Dim ofd As New OpenFileDialog
         Dim Form As New frmSelectMazak
@@ -413,13 +413,13 @@ Partial Public Class frmMain
             sDialog.Filter = "*.dat|*.dat|*.*|*.*" & _machineSettings.ReadString("General", "DefaultExt", ".m32")
             sDialog.DefaultExt = _machineSettings.ReadString("General", "DefaultExt", ".m32")
             If sDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim ring As New ExportJob("#31608")
+                Dim job As New ExportJob("#31608")
                 Me.Cursor = Cursors.WaitCursor
-                ring.AddParameter(ofd.FileName)
-                ring.SetTargetFile(sDialog.FileName)
-                ring.AddParameter(index)
-                ring.SetExtension(_machineSettings.ReadString("General", "DefaultExt", ".m32"))
-                ring.Show()
+                job.AddParameter(ofd.FileName)
+                job.SetTargetFile(sDialog.FileName)
+                job.AddParameter(index)
+                job.SetExtension(_machineSettings.ReadString("General", "DefaultExt", ".m32"))
+                job.Show()
                 Me.Cursor = Cursors.Default
             End If
 
@@ -444,11 +444,11 @@ Partial Public Class frmMain
     ''' KeyDown fires before the pressed character is inserted, so SearchText receives the text as
     ''' it was before this key. The search itself runs only on Enter, in whichever view is visible.
     ''' </summary>
-    Private Sub OnSearchKeyDown(ByVal e As Object, ByVal as1 As System.Windows.Forms.KeyEventArgs) Handles TextBoxItemMain.KeyDown
+    Private Sub OnSearchKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxItemMain.KeyDown
 
         InteractiveControl.SearchText = TextBoxItemMain.Text
 
-        If as1.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter Then
             If InteractiveControl.Visible Then
                 InteractiveControl.SearchFiles(TextBoxItemMain.Text)
             Else
@@ -464,7 +464,7 @@ Partial Public Class frmMain
     ''' folder. For example, Options/Language=en loads "&lt;program folder&gt;\en.lng". With no language
     ''' set, only the panel title and the layout are refreshed.
     ''' </summary>
-    Private Sub ApplyLanguageSettings(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ApplyLanguageSettings(ByVal sender As Object, ByVal e As EventArgs)
         Dim Form As New frmFirstStart()
         Form.Settings = _appSettings
         Form.CurrentMachine = _machineSettings
@@ -522,7 +522,7 @@ Partial Public Class frmMain
     ''' source. Continue32 is set by an NC_TYP_WINDOWS file and stays set for the following files of
     ''' the selection. An exception stops the loop and is shown as a message.
     ''' </summary>
-    Private Sub ConvertSelectedFiles(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemSixteenth.Click
+    Private Sub ConvertSelectedFiles(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemSixteenth.Click
         If _isBusy Then
             MsgBox(_language.GetText(16086, 16182), MsgBoxStyle.Exclamation)
             Exit Sub
@@ -580,11 +580,11 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub RefreshSearch(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemTwelfth.Click
+    Private Sub RefreshSearch(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemTwelfth.Click
         InteractiveControl.SearchFiles(TextBoxItemMain.Text)
     End Sub
 
-    Private Sub OnIdlePlaceholder(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub OnIdlePlaceholder(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -593,7 +593,7 @@ Partial Public Class frmMain
     ''' extracts the text parts into a temp file and combines them into a ".PP3". Other types and
     ''' missing files are skipped.
     ''' </summary>
-    Private Sub ExtractSelectedFiles(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemSeventeenth.Click
+    Private Sub ExtractSelectedFiles(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemSeventeenth.Click
 
 
         Dim filterList As String() = InteractiveControl.SelectedFiles
@@ -606,21 +606,21 @@ Partial Public Class frmMain
 
                 If Result = LocalizedText.MachineType.Tool640 Or Result = LocalizedText.MachineType.MillTurn640 Then
                     Dim TemP2 As String = IO.Path.GetTempFileName()
-                    Dim TemP22 As String = IO.Path.GetTempFileName()
-                    Dim TemP68 As String = IO.Path.GetTempFileName()
-                    Dim TemPpp As String = IO.Path.ChangeExtension(item, ".P68")
-                    NullHost.P68Generator(item, String.Empty, TemP68, TemP22, TemPpp)
-                    For Each sTemp As String In {TemP2, TemP22, TemP68}
+                    Dim namesFile As String = IO.Path.GetTempFileName()
+                    Dim headerFile As String = IO.Path.GetTempFileName()
+                    Dim p68File As String = IO.Path.ChangeExtension(item, ".P68")
+                    NullHost.P68Generator(item, String.Empty, headerFile, namesFile, p68File)
+                    For Each sTemp As String In {TemP2, namesFile, headerFile}
                         File.Delete(sTemp)
                     Next
                 ElseIf Result = LocalizedText.MachineType.Model640 Then
-                    Dim tempp As String = Path.GetTempFileName()
-                    Dim ppp As String = Path.ChangeExtension(item, ".PP3")
-                    Dim pp As String = String.Empty
-                    Dim P As String = String.Empty
-                    NullHost.TextFilesExtractor(item, P, pp, tempp)
-                    NullHost.TextFilesKombinator(tempp, pp, ppp)
-                    File.Delete(tempp)
+                    Dim programsFile As String = Path.GetTempFileName()
+                    Dim pp3File As String = Path.ChangeExtension(item, ".PP3")
+                    Dim header As String = String.Empty
+                    Dim typeName As String = String.Empty
+                    NullHost.TextFilesExtractor(item, typeName, header, programsFile)
+                    NullHost.TextFilesKombinator(programsFile, header, pp3File)
+                    File.Delete(programsFile)
 
                 End If
             End If
@@ -631,7 +631,7 @@ Partial Public Class frmMain
     ''' Converts each selected existing file to ".m32" next to it, e.g. "D:\NC\A.PRG" becomes
     ''' "D:\NC\A.m32", using its long program name.
     ''' </summary>
-    Private Sub ConvertSelectedFilesToFormat(ByVal e As Object, ByVal as1 As EventArgs) Handles ButtonItemEighteenth.Click
+    Private Sub ConvertSelectedFilesToFormat(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonItemEighteenth.Click
         If InteractiveControl.SelectedFiles Is Nothing = False Then
             Dim filterList As String() = InteractiveControl.SelectedFiles
 
@@ -641,27 +641,27 @@ Partial Public Class frmMain
 
                 Dim item As String = filterList(index)
                 If File.Exists(item) Then
-                    Dim temp2 As String = Path.GetTempFileName
-                    Dim temppp As String = Path.GetTempFileName
-                    Dim temp68 As String = Path.GetTempFileName
+                    Dim headerFile As String = Path.GetTempFileName
+                    Dim p68File As String = Path.GetTempFileName
+                    Dim namesFile As String = Path.GetTempFileName
                     Dim tempi As String = Path.GetTempFileName
 
-                    Dim ppp As String()
-                    Dim pp As String
-                    Dim p As String = Path.ChangeExtension(item, ".m32")
-                    Dim pr As String
-                    Dim ge As String = String.Empty
+                    Dim longNames As String()
+                    Dim programName As String
+                    Dim m32File As String = Path.ChangeExtension(item, ".m32")
+                    Dim baseName As String
+                    Dim typeName As String = String.Empty
 
                     Dim Result As LocalizedText.MachineType = LocalizedText.DetectMachineType(item)
                     Dim deviceType As LocalizedText.FileKind = LocalizedText.GetFileKind(item)
 
 
-                    ppp = LocalizedText.GetProgramNames(item)
+                    longNames = LocalizedText.GetProgramNames(item)
                     ' The program name falls back to "O1001" when the file yields no long name.
                     ' Trailing NUL characters are trimmed from the name.
-                    pp = "O1001"
-                    If ppp.Length > 0 Then
-                        pp = ppp(0).TrimEnd(Chr(0))
+                    programName = "O1001"
+                    If longNames.Length > 0 Then
+                        programName = longNames(0).TrimEnd(ControlChars.NullChar)
                     End If
 
                     ' The file kind decides the target machine and replaces the detected device
@@ -683,12 +683,12 @@ Partial Public Class frmMain
                             End If
                     End Select
 
-                    pr = Path.GetFileNameWithoutExtension(item)
+                    baseName = Path.GetFileNameWithoutExtension(item)
 
-                    ' Both calls share temp2, temp68 and temppp, so they must run in this order.
-                    NullHost.P68Generator(item, ge, temp2, temp68, temppp)
-                    NullHost.P68Generator(p, pr, temp68, temp2, temppp, pp, Result)
-                    For Each sTemp As String In {temp2, temppp, temp68, tempi}
+                    ' Both calls share headerFile, namesFile and p68File, so they must run in this order.
+                    NullHost.P68Generator(item, typeName, headerFile, namesFile, p68File)
+                    NullHost.P68Generator(m32File, baseName, namesFile, headerFile, p68File, programName, Result)
+                    For Each sTemp As String In {headerFile, p68File, namesFile, tempi}
                         File.Delete(sTemp)
                     Next
 
@@ -701,7 +701,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub OnShownPlaceholder(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub OnShownPlaceholder(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -710,7 +710,7 @@ Partial Public Class frmMain
     ''' language file name, e.g. "EN.lng" gives "en" and opens RaldeFen_EN.chm. Unknown codes and an
     ''' unset language fall back to RaldeFen_DE.chm.
     ''' </summary>
-    Private Sub ShowHelp(ByVal e As Object, ByVal as1 As EventArgs) Handles HelpButtonItem.Click, MenuItemEleventh.Click
+    Private Sub ShowHelp(ByVal sender As Object, ByVal e As EventArgs) Handles HelpButtonItem.Click, MenuItemEleventh.Click
         Dim helpPath As String = Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\RaldeFen.pdf"
         If File.Exists(helpPath) = True Then
             Process.Start(helpPath)
