@@ -11,15 +11,15 @@ Public Class frmSelectMazak
 
     ''' <summary>
     ''' Compares against the same strings the designer adds as items, so both must change together.
-    ''' The first item gives 1, the second gives 4, and anything else gives 0.
+    ''' The first item gives Model1, the second MPLUS, and anything else Unknown.
     ''' </summary>
     Private Function GetMachineType() As Integer
         If cmbMachineType.Text = ac.oe(-1020393189) Then
-            Return 1
+            Return LocalizedText.MachineType.Model1
         ElseIf cmbMachineType.Text = ac.oe(-1020393152) Then
-            Return 4
+            Return LocalizedText.MachineType.MPLUS
         Else
-            Return 0
+            Return LocalizedText.MachineType.Unknown
         End If
     End Function
 
