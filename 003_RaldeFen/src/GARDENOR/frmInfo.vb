@@ -74,8 +74,8 @@ Public Class frmInfo
 
             ' The whole file is read only to count machinings; splitting is offered only for more
             ' than one.
-            Dim _mcf As New LocalizedText.LineList(File.ReadAllText(OrgFileName))
-            If _mcf.ProgramCount() > 1 Then
+            Dim originalLines As New LocalizedText.LineList(File.ReadAllText(OrgFileName))
+            If originalLines.ProgramCount() > 1 Then
                 btnSplitSave.Enabled = True
             Else
                 btnSplitSave.Enabled = False
@@ -85,9 +85,9 @@ Public Class frmInfo
             txtFileComment.Enabled = True
             txtFileName.SelectAll()
             txtFileName.Focus()
-            Dim _mc As New LocalizedText.LineList(IO.File.ReadAllText(TempFileName))
+            Dim tempLines As New LocalizedText.LineList(IO.File.ReadAllText(TempFileName))
 
-            If _mc.ProgramCount() > 1 Then
+            If tempLines.ProgramCount() > 1 Then
                 btnSplitSave.Enabled = True
             Else
                 btnSplitSave.Enabled = False
@@ -339,14 +339,14 @@ Public Class frmInfo
             End If
 
             For Each strItem As String In listOfFiles
-                Dim mcs As New LocalizedText.LineList(strItem)
-                Call mcs.GetProgramName(oLeng)
+                Dim partLines As New LocalizedText.LineList(strItem)
+                Call partLines.GetProgramName(oLeng)
                 ' OrElse means the overwrite prompt appears only when the target file already
                 ' exists, and a No skips just that piece.
-                If Not File.Exists(txtLocation.Text & "\" & mcs.GetProgramName(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), mcs.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If Not File.Exists(txtLocation.Text & "\" & partLines.GetProgramName(0) & ".xml") OrElse MsgBox(String.Format(oLeng.GetText("FileExistsMsg", ""), partLines.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     ' Each piece is named after its first machining name, so two pieces with the
                     ' same name ask again for the same file.
-                    File.WriteAllText(txtLocation.Text & "\" & mcs.GetProgramName(0) & ".xml", strItem)
+                    File.WriteAllText(txtLocation.Text & "\" & partLines.GetProgramName(0) & ".xml", strItem)
                     HasChanged = True
                 End If
             Next

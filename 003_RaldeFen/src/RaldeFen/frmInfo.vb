@@ -87,7 +87,7 @@ Public Class frmInfo
                     ProgramNameBox.Enabled = False
             End Select
 
-            Dim ReadMachTime As New LocalizedText.LineList(System.IO.File.ReadAllText(OrgFileName))
+            Dim originalLines As New LocalizedText.LineList(System.IO.File.ReadAllText(OrgFileName))
 
             SaveAllButton.Enabled = True
 
@@ -98,9 +98,9 @@ Public Class frmInfo
             FileNameBox.SelectAll()
             FileNameBox.Focus()
 
-            Dim Times As New LocalizedText.LineList(System.IO.File.ReadAllText(TempFileName))
+            Dim tempLines As New LocalizedText.LineList(System.IO.File.ReadAllText(TempFileName))
 
-            If Times.ProgramCount() > 1 Then
+            If tempLines.ProgramCount() > 1 Then
                 SaveAllButton.Enabled = True
 
             Else
@@ -429,14 +429,14 @@ Public Class frmInfo
             System.IO.Directory.CreateDirectory(cFilename)
 
             For Each FF As String In nFiles
-                Dim nparse As New LocalizedText.LineList(FF, Machine)
-                nparse.GetProgramName(mLanguage)
+                Dim partLines As New LocalizedText.LineList(FF, Machine)
+                partLines.GetProgramName(mLanguage)
                 ' OrElse short-circuits, so the overwrite prompt appears only for files that
                 ' already exist. Answering No skips just that part.
-                If Not System.IO.File.Exists(cFilename & "\" & nparse.GetProgramName(0) & ".cnc") OrElse _
-                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If Not System.IO.File.Exists(cFilename & "\" & partLines.GetProgramName(0) & ".cnc") OrElse _
+                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), partLines.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 
-                    System.IO.File.WriteAllText(cFilename & "\" & nparse.GetProgramName(0) & ".cnc", FF)
+                    System.IO.File.WriteAllText(cFilename & "\" & partLines.GetProgramName(0) & ".cnc", FF)
                     HasChanged = True
                 End If
             Next
@@ -452,11 +452,11 @@ Public Class frmInfo
 
             ' In temp mode the parts go straight into the DirectoryBox folder, with no subfolder.
             For Each FF As String In nFiles
-                Dim nparse As New LocalizedText.LineList(FF)
-                nparse.GetProgramName(mLanguage)
-                If Not System.IO.File.Exists(Me.DirectoryBox.Text & "\" & nparse.GetProgramName(0) & ".cnc") OrElse _
-                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), nparse.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                    System.IO.File.WriteAllText(Me.DirectoryBox.Text & "\" & nparse.GetProgramName(0) & ".cnc", FF)
+                Dim partLines As New LocalizedText.LineList(FF)
+                partLines.GetProgramName(mLanguage)
+                If Not System.IO.File.Exists(Me.DirectoryBox.Text & "\" & partLines.GetProgramName(0) & ".cnc") OrElse _
+                                    MsgBox(String.Format(mLanguage.GetText("OverwriteExist", "{0} already exist.Do you want to overwrite it?"), partLines.GetProgramName(0)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                    System.IO.File.WriteAllText(Me.DirectoryBox.Text & "\" & partLines.GetProgramName(0) & ".cnc", FF)
                     HasChanged = True
                 End If
             Next
