@@ -1,7 +1,7 @@
 Namespace GARDENOR
 ''' <summary>
-''' The offline view of a machine's archive folder (basePath), opened at workingPath. Written from
-''' GARDENOR.frmMain's calls only (OpenFile, ArchiveFile), which nothing in the program reaches.
+''' The offline view of a machine's archive folder (basePath), opened at workingPath. GARDENOR.frmMain's
+''' OpenFile and ArchiveFile use it; nothing in the program reaches them.
 ''' </summary>
 Public Class frmOfflineView
     Inherits Form
