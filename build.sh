@@ -45,7 +45,7 @@ if [ -z "${DISPLAY:-}" ]; then
 fi
 if [ "${1:-}" = start ]; then
   shift
-  mono 003_RaldeFen/src/bin/Debug/net48/RaldeFen.exe "$@"
+  mono RaldeFen/bin/Debug/net48/RaldeFen.exe "$@"
   exit
 fi
 # The runner runs from a copy in this checkout, since the tests put files "beside the program" (its folder).

@@ -170,7 +170,7 @@ Public Class ViewConvertTests
     Public Sub ViewerCommandLineShowsTheFileAndEndsWithIt()
         Dim file = Path.Combine(Path.GetTempPath(), "vc" & Guid.NewGuid().ToString("N") & ".PRG")
         IO.File.WriteAllText(file, "%" & vbCrLf & "(MillTurn640)" & vbCrLf & "O1000" & vbCrLf & "M30" & vbCrLf)
-        Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../003_RaldeFen/src/bin/Debug/net48/RaldeFen.exe"))
+        Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../RaldeFen/bin/Debug/net48/RaldeFen.exe"))
         Using program = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}""", exe, StringResolver.Resolve(1285877179), file)) With {.UseShellExecute = False})
             Try
                 Using search = Process.Start(New ProcessStartInfo("timeout", "60 xdotool search --sync --onlyvisible --pid " & program.Id & " --name "" - MillTurn640$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
