@@ -47,7 +47,7 @@ Partial Public Class frmMain
         If pProcess IsNot Nothing Then pProcess.Dispose()
 
     End Sub
-    Private Sub ExportCurrentView(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemFourteenth.Click
+    Private Sub CloseCurrentTab(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemFourteenth.Click
         ' With the workspace shown nothing happens. Otherwise the tab is closed unless a process
         ' is running.
         If InteractiveControl.Visible Then
@@ -386,7 +386,7 @@ Partial Public Class frmMain
 
                 ExplorerTree.TreeView.SelectedNode = tn
 
-                ContextMenuMain.Show(CType(ExplorerTree.TreeView, Control), p)
+                ContextMenuMain.Show(ExplorerTree.TreeView, p)
             End If
         End If
     End Sub
